@@ -175,6 +175,20 @@ Public Class ConfigMan_GUI
 
     End Sub
 
+    Private Sub chkUpdates_Click(sender As Object, e As EventArgs) Handles chkUpdates.Click
+
+        If chkUpdates.Checked Then
+
+            My.Settings.UpdaterEnabled = True
+
+        Else
+
+            My.Settings.UpdaterEnabled = False
+
+        End If
+
+    End Sub
+
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
 
         Me.Close()

@@ -208,8 +208,10 @@ Public Class MainForm
     Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' This automatically sets the Location and Size based on settings'
         LoadAppSettings()
-        ' Checks for updates quietly by default.
-        AutoUpdaterDotNET.AutoUpdater.Start("https://updates.example/melmenix/melmenix_app.xml", False)
+        ' Checks for updates quietly unless the auto-updater is switched off in Settings.
+        If My.Settings.UpdaterEnabled Then
+            AutoUpdaterDotNET.AutoUpdater.Start("https://updates.example/melmenix/melmenix_app.xml", False)
+        End If
     End Sub
 
     Private Sub SaveAppSettings()

@@ -335,7 +335,7 @@ Partial Public Class RTE_Adv
         KeyMon()
     End Sub
 
-    Private Sub RTE_Adv_Load(sender As Object, e As EventArgs)
+    Private Sub RTE_Adv_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         BindCombo()
 
         Console.WriteLine("RTE_ADV editor version " & My.Application.Info.Version.ToString & " successfully created!")

@@ -42,10 +42,10 @@ Public Class TextStyle_EditDialog
             Dim valsUnderline As String = srcTb.Lines(1), iUnderline As TXTextControl.FontUnderlineStyle
             If valsUnderline.Contains("Doubled") Then
                 iUnderline = 4672
-            ElseIf valsUnderline.Contains("Single") Then
-                iUnderline = 16912
             ElseIf valsUnderline.Contains("SingleWordsOnly") Then
                 iUnderline = 16528
+            ElseIf valsUnderline.Contains("Single") Then
+                iUnderline = 16912
             Else
                 iUnderline = 20992
             End If
@@ -205,7 +205,7 @@ Public Class TextStyle_EditDialog
         gTextAlign = txcMain.ParagraphFormat.Alignment
 
         If DocName = "" Then
-            DocName = CInputBox.GetInput("Enter the name for the style", , "New Style", "OK", vbInformation, "Cancel", 0)
+            DocName = CInputBox.GetInput("Enter the name for the style", , "New Style", vbInformation, "OK", "Cancel", 0)
         End If
         ' File layout, one value per line: name, font style and underline, "font, points", fore
         ' colour, back colour, alignment, list type. StartEditing reads these lines by index, so

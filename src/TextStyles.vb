@@ -137,13 +137,13 @@ Public Class TextStyles
                 'UNDERLINE_T_DOUBLE
                 usingUL = 4672
 
-            ElseIf txtCodeInput.Lines(1).Contains(", Single") Then
-                'UNDERLINE_T_SINGLE
-                usingUL = 16912
-
             ElseIf txtCodeInput.Lines(1).Contains(", SingleWordsOnly") Then
                 'UNDERLINE_T_WORDS
                 usingUL = 16528
+
+            ElseIf txtCodeInput.Lines(1).Contains(", Single") Then
+                'UNDERLINE_T_SINGLE
+                usingUL = 16912
 
             Else
                 'UNDERLINE_T_NONE
@@ -326,9 +326,9 @@ Public Class TextStyles
         strNewName = CInputBox.GetInput("Enter the new name of this style.", strOldName, "Rename Style", MessageBoxIcon.Information, "OK", "Cancel", 0)
 
         'After all that, actually start the rename logic!
-        If strNewName = "False" Then Exit Sub
+        If strNewName = "cx.False" Then Exit Sub
 
-        ' A result of "False" from the input box has already ended the rename with no change.
+        ' A result of "cx.False" from the input box has already ended the rename with no change.
         Try
             ' RenameFile takes a bare file name, so the style stays in StyleDir. It throws if that
             ' name is already taken.

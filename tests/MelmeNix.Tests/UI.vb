@@ -1,0 +1,135 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' The tests' window work runs on one thread with its own message loop, as the program's main
+''' thread does; My.Forms keeps its default forms per thread, so every test meets the same
+''' MainForm. Modal windows the program opens are answered in order from a timer on that thread.
+''' </summary>
+Friend Module UI
+    Private Host As Control
+    Private WithEvents Poll As Windows.Forms.Timer
+    Private ReadOnly Answers As New Queue(Of Action(Of Form))
+    Private ReadOnly Answered As New HashSet(Of Form)
+    Private Unanswered As String
+    Private Waited As Integer
+
+    Public ReadOnly Property Main As MainForm
+        Get
+            Return App.Forms.MainForm
+        End Get
+    End Property
+
+    ''' <summary>Runs Work on the window thread; fails on its exception, on a window nobody
+    ''' answered and on an answer no window took.</summary>
+    Public Sub Run(Work As Action)
+        If Host Is Nothing Then Start()
+        Dim failure As Exception = Nothing
+        Host.Invoke(Sub()
+                        Try
+                            Work()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                    End Sub)
+        Dim left As Integer = Answers.Count, shut As String = Unanswered
+        Answers.Clear()
+        Unanswered = Nothing
+        If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
+        Assert.True(shut Is Nothing, "No answer for the window """ & shut & """")
+        Assert.True(left = 0, left & " window(s) expected and never opened")
+    End Sub
+
+    ''' <summary>A new main window with one tab of the default editor and the default settings.</summary>
+    Public Sub Fresh(Optional Editor As Short = 0)
+        Run(Sub()
+                Main.Close()
+                Main.Dispose()
+                App.Settings.Reset()
+                App.Settings.DefEdit = Editor
+                Common.CancelClose = False
+                Common.RunStartupOptions(Editor)
+                Main.Show()
+                Application.DoEvents()
+            End Sub)
+    End Sub
+
+    Private Sub Start()
+        Dim ready As New ManualResetEvent(False)
+        Dim loopThread As New Thread(Sub()
+                                         Host = New Control()
+                                         Host.CreateControl()
+                                         Poll = New Windows.Forms.Timer With {.Interval = 100}
+                                         Poll.Start()
+                                         ready.Set()
+                                         Application.Run()
+                                     End Sub)
+        loopThread.SetApartmentState(ApartmentState.STA)
+        loopThread.IsBackground = True
+        loopThread.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>Answers the next modal window that opens with Handler.</summary>
+    Public Sub Answer(Handler As Action(Of Form))
+        Answers.Enqueue(Handler)
+    End Sub
+
+    ''' <summary>Answers the next modal window with a click on its button Caption.</summary>
+    Public Sub Press(Caption As String)
+        Answer(Sub(w) Click(w, Caption))
+    End Sub
+
+    ''' <summary>Answers the next file dialog with the file Path.</summary>
+    Public Sub PickFile(Path As String)
+        Answer(Sub(w)
+                   Find(Of ComboBox)(w).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path
+                   Press(DirectCast(w.AcceptButton, Button))
+               End Sub)
+    End Sub
+
+    Public Sub Click(Window As Control, Caption As String)
+        Press(Find(Of Button)(Window).First(Function(b) b.Visible AndAlso b.Text.Replace("&", "") = Caption))
+    End Sub
+
+    ''' <summary>Clicks Target as the mouse does; Mono's PerformClick passes over a window without focus.</summary>
+    Public Sub Press(Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
+    End Sub
+
+    Public Function Find(Of T As Control)(Root As Control) As IEnumerable(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In Root.Controls
+            If TypeOf c Is T Then found.Add(DirectCast(c, T))
+            found.AddRange(Find(Of T)(c))
+        Next
+        Return found
+    End Function
+
+    Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
+        Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not Answered.Contains(f))
+        If top Is Nothing Then
+            Waited = 0
+        ElseIf Answers.Count > 0 Then
+            ' A dialog the program shows again (a default instance) is answered again once hidden.
+            Answered.Add(top)
+            Dim release As EventHandler = Nothing
+            release = Sub()
+                          If top.Visible Then Return
+                          Answered.Remove(top)
+                          RemoveHandler top.VisibleChanged, release
+                      End Sub
+            AddHandler top.VisibleChanged, release
+            Dim handler As Action(Of Form) = Answers.Dequeue()
+            Host.BeginInvoke(Sub() handler(top))
+        Else
+            ' A window nobody expected is closed after five seconds, so the test fails rather than hangs.
+            Waited += 1
+            If Waited > 50 Then
+                Unanswered = top.Text
+                top.DialogResult = DialogResult.Cancel
+            End If
+        End If
+    End Sub
+End Module
