@@ -50,6 +50,7 @@ Public Class ChartForm
             ' while the combo's text matches a chart series name exactly.
             Dim Ser As Series = chtMain.Series(cmbSeriesList.SelectedItem)
             Ser.Points.Clear()
+            GetPoints()
         End If
     End Sub
 
@@ -148,8 +149,7 @@ Public Class ChartForm
             ' The index is read once so removal and insertion use the same slot. The point count
             ' does not change, so the point lists are not rebuilt.
             Dim index As Integer = cmbPointRemove.SelectedIndex
-            Dim p As DataVisualization.Charting.DataPoint = chtMain.Series(cmbSeriesList.SelectedIndex).Points(index)
-            chtMain.Series(cmbSeriesList.SelectedIndex).Points.Remove(p)
+            chtMain.Series(cmbSeriesList.SelectedIndex).Points.RemoveAt(index)
             chtMain.Series(cmbSeriesList.SelectedIndex).Points.InsertY(index, Ans)
         End If
     End Sub
@@ -160,8 +160,8 @@ Public Class ChartForm
     ''' </summary>
     Private Sub btnDeleteAtPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteAtPoint.Click
         If CMsgBox.Show("Are you sure you want to remove the data from this point? All data in it will be lost forever!", "Delete Data", "OK", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, "No", "Cancel") = Windows.Forms.DialogResult.Yes Then
-            Dim p As DataVisualization.Charting.DataPoint = chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointRemove.SelectedIndex)
-            chtMain.Series(cmbSeriesList.SelectedIndex).Points.Remove(p)
+            ' A duplicated point appears twice in the series, so it is removed by its place.
+            chtMain.Series(cmbSeriesList.SelectedIndex).Points.RemoveAt(cmbPointRemove.SelectedIndex)
             GetPoints()
         End If
     End Sub

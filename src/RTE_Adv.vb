@@ -694,9 +694,9 @@ Partial Public Class RTE_Adv
     End Sub
     Private Sub btnShowHideStatusBar_CheckStateChanged(sender As System.Object, e As System.EventArgs) Handles btnShowHideStatusBar.CheckStateChanged
 
-        My.Settings.AutoHideTop = btnMenuBar.Checked
-        Autohide = btnMenuBar.Checked
-        MainForm.AutoHideMenuBarToolStripMenuItem.Checked = btnMenuBar.Checked
+        My.Settings.ShowStatusBar = btnShowHideStatusBar.Checked
+        tstStatus.Visible = btnShowHideStatusBar.Checked
+        MainForm.ShowStatusBarToolStripMenuItem.Checked = btnShowHideStatusBar.Checked
     End Sub
     Private Sub txcMain_MouseLeave(sender As Object, e As System.EventArgs) Handles txcMain.MouseLeave
 

@@ -48,6 +48,7 @@ Partial Public Class RTE_Adv
                 IsClosing = False
                 DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
             ElseIf result = DialogResult.Cancel Then
+                IsClosing = False
                 CancelClose = True
                 Exit Sub
             End If
@@ -293,13 +294,13 @@ Partial Public Class RTE_Adv
         If MyFile.ShowDialog = DialogResult.OK Then
             Dim filex As New IO.FileStream(MyFile.FileName, IO.FileMode.OpenOrCreate)
             If MyFile.FileName.Contains(".ertf") Or MyFile.FileName.Contains(".html") Then
-                txcMain.Load(filex, StreamType.HTMLFormat)
+                txcMain.Selection.Load(filex, StreamType.HTMLFormat)
             Else
                 If MyFile.FileName.Contains(".rtf") Or MyFile.FileName.Contains(".dild") Then
-                    txcMain.Load(filex, StreamType.RichTextFormat)
+                    txcMain.Selection.Load(filex, StreamType.RichTextFormat)
                 Else
 
-                    txcMain.Load(filex, StreamType.PlainText)
+                    txcMain.Selection.Load(filex, StreamType.PlainText)
                 End If
             End If
         End If
@@ -542,8 +543,14 @@ Partial Public Class RTE_Adv
 
         End If
 
-        ' The Insert toggle state decides the control's insertion mode as well as the label.
-        If Control.IsKeyLocked(Keys.Insert) Then
+        ' The Insert toggle state decides the control's insertion mode as well as the label. Mono
+        ' reads only the Caps, Num and Scroll locks and throws for Insert, so there it stays INS.
+        Dim Overwrite As Boolean
+        Try
+            Overwrite = Control.IsKeyLocked(Keys.Insert)
+        Catch ex As NotSupportedException
+        End Try
+        If Overwrite Then
             lblInsert.Text = "OVR"
             txcMain.InsertionMode = InsertionMode.Overwrite
         Else

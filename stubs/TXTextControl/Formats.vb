@@ -91,6 +91,14 @@ Namespace TXTextControl
             End Set
         End Property
 
+        ' Inserts a document in place of the selection, as Append does.
+        Public Sub Load(stream As IO.Stream, type As StreamType)
+            Using other As New TextControl
+                other.Load(stream, type)
+                tc.SelectedRtf = other.Rtf
+            End Using
+        End Sub
+
         Public Property Text As String
             Get
                 Return tc.SelectedText
