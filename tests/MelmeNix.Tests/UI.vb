@@ -44,7 +44,7 @@ Friend Module UI
     ''' <summary>A new main window with one tab of the default editor and the default settings.</summary>
     Public Sub Fresh(Optional Editor As Short = 0)
         Run(Sub()
-                Main.Close()
+                ' Disposed rather than closed, so no tab left modified asks to be saved.
                 Main.Dispose()
                 App.Settings.Reset()
                 App.Settings.DefEdit = Editor
