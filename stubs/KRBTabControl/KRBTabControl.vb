@@ -131,15 +131,15 @@ Namespace KRBTabControl
             Return New Rectangle(tab.Right - 15, tab.Top + (tab.Height - 9) \ 2, 9, 9)
         End Function
 
-        ' Header path: rounded top corners for VS2010 and RoundAngles, else a rectangle.
+        ' Header path: rounded top corners for VS2010, else a rectangle. (RoundAngles, the designer's
+        ' value, is replaced by the settings' theme at start and drawn as a rectangle.)
         Private Function HeaderPath(r As Rectangle) As GraphicsPath
             Dim p As New GraphicsPath
-            Dim d As Integer = If(style = TabStyle.VS2010, 6, If(style = TabStyle.RoundAngles, 12, 0))
-            If d = 0 Then
+            If style <> TabStyle.VS2010 Then
                 p.AddRectangle(r)
             Else
-                p.AddArc(r.Left, r.Top, d, d, 180, 90)
-                p.AddArc(r.Right - d, r.Top, d, d, 270, 90)
+                p.AddArc(r.Left, r.Top, 6, 6, 180, 90)
+                p.AddArc(r.Right - 6, r.Top, 6, 6, 270, 90)
                 p.AddLine(r.Right, r.Bottom, r.Left, r.Bottom)
                 p.CloseFigure()
             End If
@@ -162,7 +162,7 @@ Namespace KRBTabControl
                         g.FillPath(wash, path)
                     End Using
                 End If
-                If style = TabStyle.OfficeXP OrElse style = TabStyle.RoundAngles Then
+                If style = TabStyle.OfficeXP Then
                     g.DrawPath(Pens.DimGray, path)
                 End If
             End Using
