@@ -170,12 +170,12 @@ Public Class MainWindowTests
     ' Job 14: Check for Updates says the program is up to date, offers a newer version and downloads it; the start offers it quietly.
     <Fact>
     Public Sub CheckForUpdates()
+        UI.Fresh(0)
         Dim dir As String = StartTests.TempDir(), cast As String = Path.Combine(dir, "appcast.xml")
         Dim running As Version = GetType(MainForm).Assembly.GetName().Version
         Dim newer As New Version(running.Major, running.Minor, running.Build, running.Revision + 1)
         Dim setup As String = Path.Combine(Folder, "MelmeNixSetup.zip")
         File.WriteAllText(Path.Combine(dir, "MelmeNixSetup.zip"), "new build")
-        UI.Fresh(0)
         Dim before As String = Environment.GetEnvironmentVariable("MELMENIX_APPCAST")
         Environment.SetEnvironmentVariable("MELMENIX_APPCAST", cast)
         Try
@@ -210,8 +210,8 @@ Public Class MainWindowTests
     ' Job 14: an unreadable appcast is reported by the manual check; with the auto-updater off the start offers nothing.
     <Fact>
     Public Sub UpdateErrorsAndSwitchedOff()
-        Dim dir As String = StartTests.TempDir(), cast As String = Path.Combine(dir, "appcast.xml")
         UI.Fresh(0)
+        Dim dir As String = StartTests.TempDir(), cast As String = Path.Combine(dir, "appcast.xml")
         Dim before As String = Environment.GetEnvironmentVariable("MELMENIX_APPCAST")
         Environment.SetEnvironmentVariable("MELMENIX_APPCAST", cast)
         Try
