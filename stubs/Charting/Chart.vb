@@ -68,12 +68,14 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             SaveImage(fileName, ImageFormat.Png)
         End Sub
 
+        ''' <summary>Written through a managed stream, so Mono's MONO_IOMAP maps a Windows path such as
+        ''' StartupPath + "\chart.png" as it does when the file is read back.</summary>
         Public Sub SaveImage(fileName As String, format As ImageFormat)
-            Using bmp As New Bitmap(Width, Height)
+            Using bmp As New Bitmap(Width, Height), file As New IO.FileStream(fileName, IO.FileMode.Create)
                 Using g = Graphics.FromImage(bmp)
                     ChartRenderer.Draw(Me, g, bmp.Size)
                 End Using
-                bmp.Save(fileName, format)
+                bmp.Save(file, format)
             End Using
         End Sub
 
