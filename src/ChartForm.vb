@@ -448,7 +448,13 @@ Public Class ChartForm
     End Sub
 
     Private Sub btnLegendColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLegendColour.Click
-
+        Dim clrDlg As New ColorDialog
+        clrDlg.Color = chtMain.Legends("Default").ForeColor
+        If clrDlg.ShowDialog = DialogResult.OK Then
+            For Each leg As Legend In chtMain.Legends
+                leg.ForeColor = clrDlg.Color
+            Next
+        End If
     End Sub
 
     Private Sub btnWider_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

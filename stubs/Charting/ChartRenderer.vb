@@ -89,7 +89,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                     g.DrawRectangle(pen, box)
                 End Using
             End If
-            Using text As New SolidBrush(chart.ForeColor), bold As New Font(font, FontStyle.Bold)
+            Using text As New SolidBrush(legend.ForeColor), bold As New Font(font, FontStyle.Bold)
                 g.DrawString(legend.Title, bold, text, box.Left + 6, box.Top + 4)
                 For i = 0 To chart.Series.Count - 1
                     Dim y = box.Top + 4 + row * (i + 1)

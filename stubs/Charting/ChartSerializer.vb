@@ -6,7 +6,7 @@
 '       <AxisX Title LineColor LabelForeColor GridLineColor/>  and the same for <AxisY/>
 '       <Area3DStyle Enable3D Rotation Inclination Perspective IsRightAngleAxes IsClustered LightStyle/>
 '     </ChartArea>
-'     <Legend Name Title BackColor BorderColor BorderDashStyle/>
+'     <Legend Name Title ForeColor BackColor BorderColor BorderDashStyle/>
 '     <Series Name ChartType Color ChartArea Legend>
 '       <Point Y AxisLabel Color IsValueShownAsLabel/>
 '     </Series>
@@ -39,7 +39,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                         Att("IsRightAngleAxes", s3.IsRightAngleAxes), Att("IsClustered", s3.IsClustered), Att("LightStyle", s3.LightStyle))))
             Next
             For Each l In Owner.Legends
-                root.Add(New XElement("Legend", Att("Name", l.Name), Att("Title", l.Title), Att("BackColor", l.BackColor),
+                root.Add(New XElement("Legend", Att("Name", l.Name), Att("Title", l.Title), Att("ForeColor", l.ForeColor), Att("BackColor", l.BackColor),
                     Att("BorderColor", l.BorderColor), Att("BorderDashStyle", l.BorderDashStyle)))
             Next
             For Each s In Owner.Series
@@ -81,7 +81,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Owner.ChartAreas.Add(a)
             Next
             For Each e In root.Elements("Legend")
-                Owner.Legends.Add(New Legend With {.Name = Text(e, "Name"), .Title = Text(e, "Title"),
+                Owner.Legends.Add(New Legend With {.Name = Text(e, "Name"), .Title = Text(e, "Title"), .ForeColor = ColorOf(e, "ForeColor"),
                     .BackColor = ColorOf(e, "BackColor"), .BorderColor = ColorOf(e, "BorderColor"),
                     .BorderDashStyle = EnumOf(Of ChartDashStyle)(e, "BorderDashStyle")})
             Next

@@ -328,6 +328,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
     Public Class Legend
         Private _title As String = ""
+        Private _foreColor As Color = Color.Black
         Private _backColor As Color
         Private _borderColor As Color = Color.Black
         Private _borderDashStyle As ChartDashStyle
@@ -340,6 +341,16 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
             Set(value As String)
                 _title = value : Chart.Redraw()
+            End Set
+        End Property
+
+        ''' <summary>Colour of the title and the series names.</summary>
+        Public Property ForeColor As Color
+            Get
+                Return _foreColor
+            End Get
+            Set(value As Color)
+                _foreColor = value : Chart.Redraw()
             End Set
         End Property
 
