@@ -122,7 +122,11 @@ Friend Module UI
                       End Sub
             AddHandler top.VisibleChanged, release
             Dim handler As Action(Of Form) = Answers.Dequeue()
-            Host.BeginInvoke(Sub() handler(top))
+            ' A window its answer left open is answered again, or closed as unanswered.
+            Host.BeginInvoke(Sub()
+                                 handler(top)
+                                 If top.DialogResult = DialogResult.None Then Answered.Remove(top)
+                             End Sub)
         Else
             ' A window nobody expected is closed after five seconds, so the test fails rather than hangs.
             Waited += 1
