@@ -39,15 +39,37 @@ Namespace TXTextControl
             End Set
         End Property
 
-        ' The RichTextBox has one kind of underline, so every style but None draws it.
+        ' The RichTextBox has one kind of underline, so every style but None draws it; words
+        ' only leaves the selection's spaces without it, and a selection whose spaces all have
+        ' none reads as words only.
         Public Property Underline As FontUnderlineStyle
             Get
-                Return If(tc.FirstFont().Underline, FontUnderlineStyle.Single, FontUnderlineStyle.None)
+                If Not tc.FirstFont().Underline Then Return FontUnderlineStyle.None
+                Dim s = tc.SelectionStart, n = tc.SelLength, words = False
+                For Each i In SpacesAt()
+                    tc.Select(i, 1)
+                    words = Not tc.FirstFont().Underline
+                    If Not words Then Exit For
+                Next
+                tc.Select(s, n)
+                Return If(words, FontUnderlineStyle.SingleWordsOnly, FontUnderlineStyle.Single)
             End Get
             Set(value As FontUnderlineStyle)
                 SetStyle(FontStyle.Underline, value <> FontUnderlineStyle.None)
+                If value <> FontUnderlineStyle.SingleWordsOnly Then Return
+                Dim s = tc.SelectionStart, n = tc.SelLength
+                For Each i In SpacesAt()
+                    tc.Select(i, 1)
+                    SetStyle(FontStyle.Underline, False)
+                Next
+                tc.Select(s, n)
             End Set
         End Property
+
+        Private Function SpacesAt() As List(Of Integer)
+            Dim s = tc.SelectionStart
+            Return tc.SelectedText.Select(Function(c, i) If(c = " "c, s + i, -1)).Where(Function(i) i >= 0).ToList()
+        End Function
 
         Private Sub SetStyle(style As FontStyle, value As Boolean)
             tc.ChangeFonts(Function(f) New Font(f, If(value, f.Style Or style, f.Style And Not style)))
@@ -91,11 +113,22 @@ Namespace TXTextControl
             End Set
         End Property
 
-        ' Inserts a document in place of the selection, as Append does.
+        ' Inserts a document in place of the selection, as Append does: its text, then each
+        ' character's font and colour and each paragraph's alignment (Mono's RichTextBox
+        ' puts inserted RTF paragraphs in the wrong places and adds a line break).
         Public Sub Load(stream As IO.Stream, type As StreamType)
             Using other As New TextControl
                 other.Load(stream, type)
-                tc.SelectedRtf = other.Rtf
+                Dim s = tc.SelectionStart, t = other.Text
+                tc.SelectedText = t
+                For i = 0 To t.Length - 1
+                    other.Select(i, 1)
+                    tc.Select(s + i, 1)
+                    tc.SelectionFont = If(other.SelectionFont, other.Font)
+                    tc.SelectionColor = other.SelectionColor
+                    If i = 0 OrElse t(i - 1) = vbLf Then tc.SelectionAlignment = other.SelectionAlignment
+                Next
+                tc.Select(s + t.Length, 0)
             End Using
         End Sub
 
