@@ -303,6 +303,7 @@ Partial Public Class RTE_Adv
                     txcMain.Selection.Load(filex, StreamType.PlainText)
                 End If
             End If
+            filex.Close()
         End If
 
     End Sub

@@ -294,8 +294,8 @@ Public Class TextStyles
         ' Disposing the default instance makes the next reference create a fresh edit dialog.
         If Edited = True Then TextStyle_EditDialog.Dispose() 'Recreate the window if recalled.
         TextStyle_EditDialog.editing = True
-        ' DocName is the file name including its extension.
-        TextStyle_EditDialog.DocName = CStr(lstStyles.SelectedItem)
+        ' DocName is the style's name; the save adds the extension again, as Rename does.
+        TextStyle_EditDialog.DocName = CStr(lstStyles.SelectedItem).Replace(".cxstl", "")
         TextStyle_EditDialog.Show()
     End Sub
 
