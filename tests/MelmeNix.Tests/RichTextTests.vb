@@ -1,0 +1,511 @@
+Imports TXTextControl
+
+''' <summary>What the rich-text tests do as a user does: type, select with the mouse, open menus.</summary>
+Friend Module Rich
+    ''' <summary>The selected tab's rich-text editor.</summary>
+    Public Function Tab() As RTE_Adv
+        Return DirectCast(UI.Main.tbcMain.SelectedTab.Controls(0), RTE_Adv)
+    End Function
+
+    ''' <summary>Types Text at the input position; the editor counts on key up.</summary>
+    Public Sub Enter(Text As String)
+        Tab().txcMain.SelectedText = Text
+        Raise(Tab().txcMain, "OnKeyUp", New KeyEventArgs(Keys.A))
+    End Sub
+
+    ''' <summary>Selects with the mouse, so the toolbar follows the selection.</summary>
+    Public Sub Pick(Start As Integer, Length As Integer)
+        Tab().txcMain.Select(Start, Length)
+        Raise(Tab().txcMain, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+    End Sub
+
+    Private Sub Raise(Target As Control, Name As String, e As EventArgs)
+        GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
+    End Sub
+
+    ''' <summary>Opens the drop-downs along Path, as the mouse does, and gives the last item.</summary>
+    Public Function Item(Root As ToolStripDropDownItem, ParamArray Path As String()) As ToolStripMenuItem
+        Dim cur As ToolStripDropDownItem = Root
+        For Each p In Path
+            cur.ShowDropDown()
+            cur = cur.DropDownItems.OfType(Of ToolStripMenuItem).First(Function(i) i.Text.Replace("&", "") = p)
+        Next
+        Return DirectCast(cur, ToolStripMenuItem)
+    End Function
+
+    Public Sub Choose(Root As ToolStripDropDownItem, ParamArray Path As String())
+        Item(Root, Path).PerformClick()
+        Root.HideDropDown()
+    End Sub
+
+    ''' <summary>Runs Work on a fresh rich-text tab with a new folder of the tests' own under
+    ''' the temp folder, deleted afterwards.</summary>
+    Public Sub InFolder(Work As Action(Of String))
+        Dim d = Path.Combine(Path.GetTempPath(), "melmenix-rte")
+        If Directory.Exists(d) Then Directory.Delete(d, True)
+        Directory.CreateDirectory(d)
+        Try
+            UI.Fresh(1)
+            UI.Run(Sub() Work(d))
+        Finally
+            Directory.Delete(d, True)
+        End Try
+    End Sub
+
+    ''' <summary>Answers an input window with Text.</summary>
+    Public Sub Reply(w As Form, Text As String)
+        UI.Find(Of TextBox)(w).First().Text = Text
+        UI.Click(w, "OK")
+    End Sub
+
+    ''' <summary>Answers a colour dialog with its light red square.</summary>
+    Public Sub AnswerColour()
+        UI.Answer(Sub(w)
+                      UI.Press(UI.Find(Of Control)(w).Where(Function(c) c.GetType().Name = "SmallColorControl")(16))
+                      UI.Click(w, "OK")
+                  End Sub)
+    End Sub
+End Module
+
+Public Class RichTextTests
+    Private Shared ReadOnly LightRed As Integer = Color.FromArgb(255, 128, 128).ToArgb()
+
+    ' Job 15: character and paragraph format from the toolbar, which follows the selection.
+    <Fact>
+    Public Sub FormatsCharactersAndParagraphs()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), s = t.txcMain.Selection
+                   Enter("Hello big world")
+                   Pick(0, 9)
+                   t.btnBold.PerformClick()
+                   t.btnItalic.PerformClick()
+                   t.cmbFontSize.SelectedItem = "14"
+                   Dim face = t.cmbFonts.Items.Cast(Of String).First(Function(f) f <> s.FontName)
+                   t.cmbFonts.SelectedItem = face
+                   AnswerColour()
+                   t.btnFontColour.PerformClick()
+                   AnswerColour()
+                   t.btnBackColour.PerformClick()
+                   Assert.True(s.Bold AndAlso s.Italic)
+                   Assert.Equal(280, s.FontSize)
+                   Assert.Equal(face, s.FontName)
+                   Assert.Equal(LightRed, s.ForeColor.ToArgb())
+                   Assert.Equal(LightRed, s.TextBackColor.ToArgb())
+                   t.SingleToolStripMenuItem.PerformClick()
+                   Assert.Equal(FontUnderlineStyle.Single, s.Underline)
+                   t.SingleWordsOnlyToolStripMenuItem.PerformClick()
+                   Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
+                   Assert.False(t.SingleToolStripMenuItem.Checked)
+                   t.NoneToolStripMenuItem.PerformClick()
+                   Assert.Equal(FontUnderlineStyle.None, s.Underline)
+                   t.btnCenterAlign.PerformClick()
+                   Assert.Equal(TXTextControl.HorizontalAlignment.Center, s.ParagraphFormat.Alignment)
+                   t.btnRightAlign.PerformClick()
+                   Assert.Equal(TXTextControl.HorizontalAlignment.Right, s.ParagraphFormat.Alignment)
+                   Assert.False(t.btnCenterAlign.Checked)
+                   ' The character, paragraph and tabs dialogs open on the selection.
+                   UI.Press("OK")
+                   UI.Press("OK")
+                   UI.Press("OK")
+                   Choose(t.btnFormat, "Character...")
+                   Choose(t.btnFormat, "Paragraph...")
+                   Choose(t.btnFormat, "Tabs...")
+                   Assert.True(s.Bold)
+                   Pick(10, 5)
+                   Assert.False(t.btnBold.Checked OrElse t.btnItalic.Checked)
+                   Assert.Equal("10", t.cmbFontSize.Text)
+                   Pick(0, 5)
+                   Assert.True(t.btnBold.Checked AndAlso t.btnItalic.Checked AndAlso t.btnRightAlign.Checked)
+                   Assert.Equal("14", t.cmbFontSize.Text)
+                   Assert.Equal(face, t.cmbFonts.Text)
+               End Sub)
+    End Sub
+
+    ' Job 16: bullets, numbers, letters and roman numbers, level up and down, list properties.
+    <Fact>
+    Public Sub MakesLists()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Enter("one" & vbLf & "two")
+                   tc.SelectAll()
+                   Choose(t.btnBullets, "1, 2, 3")
+                   Assert.Equal(ListType.Numbered, tc.Selection.ListFormat.Type)
+                   Assert.Contains("1." & vbTab & "one" & vbLf, tc.Text)
+                   Assert.Contains("2." & vbTab & "two", tc.Text)
+                   Dim level = tc.Selection.ListFormat.Level
+                   Choose(t.btnBullets, "Increase Level")
+                   Assert.Equal(level + 1, tc.Selection.ListFormat.Level)
+                   Choose(t.btnBullets, "Decrease Level")
+                   Assert.Equal(level, tc.Selection.ListFormat.Level)
+                   For Each k In {"A, B, C|B)", "a, b, c|b)", "I, II, III, IV|II.", "i, ii, iii, iv|ii.", "Bullets|•"}
+                       Dim p = k.Split("|"c)
+                       Choose(t.btnBullets, p(0))
+                       Assert.Contains(p(1) & vbTab & "two", tc.Text)
+                   Next
+                   Assert.Equal(ListType.Bulleted, tc.Selection.ListFormat.Type)
+                   UI.Press("OK")
+                   Choose(t.btnBullets, "Properties...")
+                   ' A second click on the checked item ends the list.
+                   Choose(t.btnBullets, "Bullets")
+                   Assert.Equal("one" & vbLf & "two", tc.Text)
+               End Sub)
+    End Sub
+
+    ' The list level stays between 1 and 10: its menu items turn off at the ends and outside a list.
+    <Fact>
+    Public Sub ListLevelsStayWithinOneToTen()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), f = t.txcMain.Selection.ListFormat
+                   Enter("one")
+                   Assert.False(Item(t.btnBullets, "Increase Level").Enabled OrElse Item(t.btnBullets, "Decrease Level").Enabled)
+                   Choose(t.btnBullets, "1, 2, 3")
+                   While Item(t.btnBullets, "Increase Level").Enabled
+                       Choose(t.btnBullets, "Increase Level")
+                   End While
+                   Assert.Equal(10, f.Level)
+                   While Item(t.btnBullets, "Decrease Level").Enabled
+                       Choose(t.btnBullets, "Decrease Level")
+                   End While
+                   t.btnBullets.HideDropDown()
+                   Assert.Equal(1, f.Level)
+               End Sub)
+    End Sub
+
+    ' Job 17: insert a table, add and remove rows and columns, grid lines, delete the table.
+    <Fact>
+    Public Sub EditsTables()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Dim rows = Function() tc.Text.Split(ChrW(10)).Where(Function(l) l.Length > 2 AndAlso l.EndsWith(vbTab & l(0))).ToList()
+                   Dim columns = Function() rows()(0).Count(Function(c) c = vbTab)
+                   Enter("Text" & vbLf)
+                   Assert.False(Item(t.btnTable, "Insert", "Row Below").Enabled)
+                   Choose(t.btnTable, "Insert", "Table")
+                   Assert.NotNull(tc.Tables.GetItem())
+                   Assert.Equal(3, rows().Count)
+                   Assert.Equal(3, columns())
+                   Choose(t.btnTable, "Insert", "Row Below")
+                   Choose(t.btnTable, "Insert", "Column To The Right")
+                   Assert.Equal(4, rows().Count)
+                   Assert.Equal(4, columns())
+                   Choose(t.btnTable, "Delete", "Rows")
+                   Choose(t.btnTable, "Delete", "Column")
+                   Assert.Equal(3, rows().Count)
+                   Assert.Equal(3, columns())
+                   Choose(t.btnTable, "Grid Lines")
+                   Assert.DoesNotContain("│", tc.Text)
+                   Assert.Equal(3, rows().Count)
+                   Choose(t.btnTable, "Delete", "Table")
+                   Assert.Equal("Text", tc.Text)
+                   Assert.Null(tc.Tables.GetItem())
+               End Sub)
+    End Sub
+
+    ' Job 18: insert an image, its attributes, a new page, delete the image.
+    <Fact>
+    Public Sub InsertsImagesAndPages()
+        InFolder(Sub(dir)
+                     Dim png = Path.Combine(dir, "dot.png")
+                     Using b As New Bitmap(4, 3)
+                         b.Save(png, Imaging.ImageFormat.Png)
+                     End Using
+                     Dim t = Tab(), tc = t.txcMain
+                     Enter("ab")
+                     UI.PickFile(png)
+                     Choose(t.btnInsert, "Image")
+                     Assert.Single(tc.Images.Cast(Of Object))
+                     Assert.Equal(png, tc.Images.Cast(Of TXTextControl.Image).Single().FileName)
+                     UI.Press("OK")
+                     Choose(t.btnFormat, "Image...")
+                     tc.Select(tc.TextLength, 0)
+                     Choose(t.btnInsert, "New page")
+                     Assert.Equal(2, tc.Pages)
+                     tc.Select(2, 1)
+                     t.DeleteToolStripMenuItem.PerformClick()
+                     Assert.Empty(tc.Images.Cast(Of Object))
+                     Assert.Equal("ab" & vbFormFeed, tc.Text)
+                 End Sub)
+    End Sub
+
+    ' Job 19: cut, copy, paste plain and formatted, undo, redo, select all, case, find and replace.
+    <Fact>
+    Public Sub EditsText()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Enter("Hello big world")
+                   Pick(0, 5)
+                   t.btnBold.PerformClick()
+                   t.CopyToolStripButton.PerformClick()
+                   tc.Select(15, 0)
+                   t.PlainTextToolButton.PerformClick()
+                   t.KeepFormattingToolButton.PerformClick()
+                   Assert.Equal("Hello big worldHelloHello", tc.Text)
+                   tc.Select(15, 5)
+                   Assert.False(tc.Selection.Bold)
+                   tc.Select(20, 5)
+                   Assert.True(tc.Selection.Bold)
+                   Pick(5, 4)
+                   Assert.True(t.CutToolStripButton.Enabled)
+                   t.CutToolStripButton.PerformClick()
+                   Assert.Equal("Hello worldHelloHello", tc.Text)
+                   t.Undo_stripbutton.PerformClick()
+                   Assert.Equal("Hello big worldHelloHello", tc.Text)
+                   t.Redo_stripbutton.PerformClick()
+                   Assert.Equal("Hello worldHelloHello", tc.Text)
+                   t.SelectAllToolStripMenuItem.PerformClick()
+                   t.UPPERCASEToolStripMenuItem.PerformClick()
+                   Assert.Equal("HELLO WORLDHELLOHELLO", tc.Text)
+                   tc.Select(0, 5)
+                   t.LowercaseToolStripMenuItem.PerformClick()
+                   Assert.Equal("hello WORLDHELLOHELLO", tc.Text)
+                   tc.Select(0, 0)
+                   UI.Answer(Sub(w) Reply(w, "WORLD"))
+                   t.Find_stripbutton.PerformClick()
+                   Assert.Equal(6, tc.SelectionStart)
+                   Assert.Equal("WORLD", tc.SelectedText)
+                   UI.Answer(Sub(w) Reply(w, "hello"))
+                   UI.Answer(Sub(w) Reply(w, "bye"))
+                   UI.Press("OK")
+                   t.Replace_stripbutton.PerformClick()
+                   Assert.Equal("bye WORLDbyebye", tc.Text)
+               End Sub)
+    End Sub
+
+    ' Job 20: draft and page layout, rulers, text frame and target markers.
+    <Fact>
+    Public Sub ChangesTheView()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Choose(t.btnView, "Draft")
+                   Assert.Equal(ViewMode.NormalView, tc.ViewMode)
+                   Assert.True(Item(t.btnView, "Draft").Checked)
+                   Assert.False(Item(t.btnView, "Page Layout").Checked)
+                   Choose(t.btnView, "Page Layout")
+                   Assert.Equal(ViewMode.PageView, tc.ViewMode)
+                   Dim marks = tc.TextFrameMarkerLines
+                   For Each k In {"Horizontal Ruler", "Vertical Ruler", "Text Frame Marker Lines", "Target Markers"}
+                       Choose(t.btnView, k)
+                   Next
+                   Assert.False(t.rlrHorizontal.Visible OrElse t.rlrVertical.Visible)
+                   Assert.NotEqual(marks, tc.TextFrameMarkerLines)
+                   Assert.True(tc.DocumentTargetMarkers)
+                   Assert.False(Item(t.btnView, "Vertical Ruler").Checked)
+                   t.btnView.HideDropDown()
+               End Sub)
+    End Sub
+
+    ' Job 21: the status bar counts characters, words and pages, shows zoom, INS and the locks.
+    <Fact>
+    Public Sub StatusBarFollowsTheText()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab()
+                   Enter("Hello  big world")
+                   Assert.Equal("16", t.lblLength.Text)
+                   Assert.Equal("3", t.lblWords.Text)
+                   Assert.True(t.IsModified)
+                   Assert.Equal(1, UI.Main.tbcMain.SelectedTab.ImageIndex)
+                   Choose(t.btnInsert, "New page")
+                   Assert.Equal("2", t.lblPageTotal.Text)
+                   t.btnZoomIn.PerformClick()
+                   Assert.Equal("110", t.lblZoomLevel.Text)
+                   t.btnZoomOut.PerformClick()
+                   t.btnZoomOut.PerformClick()
+                   Assert.Equal("90", t.lblZoomLevel.Text)
+                   t.btnResetZoom.PerformClick()
+                   Assert.Equal("100", t.lblZoomLevel.Text)
+                   Assert.Equal("INS", t.lblInsert.Text)
+                   Assert.Equal(If(Control.IsKeyLocked(Keys.CapsLock), ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.Image), t.lblCapsLock.DisplayStyle)
+                   Assert.Equal(If(Control.IsKeyLocked(Keys.NumLock), ToolStripItemDisplayStyle.Text, ToolStripItemDisplayStyle.Image), t.lblNumlock.DisplayStyle)
+               End Sub)
+    End Sub
+
+    ' Job 22: Convert to ERTF saves an .rtf as .ertf and deletes the old file on request.
+    <Fact>
+    Public Sub ConvertsRtfToErtf()
+        InFolder(Sub(dir)
+                     Dim rtf = Path.Combine(dir, "old.rtf"), ertf = Path.Combine(dir, "new.ertf")
+                     File.WriteAllText(rtf, "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\b Converted\b0  text}")
+                     Enter("Mine")
+                     UI.Press("Yes")
+                     UI.PickFile(rtf)
+                     UI.PickFile(ertf)
+                     UI.Press("Yes")
+                     Tab().ConvertToERTFToolStripMenuItem.PerformClick()
+                     Assert.False(File.Exists(rtf))
+                     Assert.Contains("<p>Converted text</p>", File.ReadAllText(ertf))
+                     Assert.Equal("Mine", Tab().txcMain.Text)
+                 End Sub)
+    End Sub
+
+    ' Job 5: open a file in a new tab and in the current one, which asks to save its changes first.
+    <Fact>
+    Public Sub OpensInNewAndCurrentTab()
+        InFolder(Sub(dir)
+                     Dim a = Path.Combine(dir, "a.txt"), b = Path.Combine(dir, "b.txt")
+                     File.WriteAllText(a, "First file")
+                     File.WriteAllText(b, "Second file")
+                     UI.PickFile(a)
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Assert.Equal(2, UI.Main.tbcMain.TabCount)
+                     Assert.Equal("a.txt", UI.Main.tbcMain.SelectedTab.Text.Trim())
+                     Assert.Equal("First file", Tab().txcMain.Text)
+                     Enter("Changed ")
+                     UI.Press("No")
+                     UI.PickFile(b)
+                     UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
+                     Assert.Equal(2, UI.Main.tbcMain.TabCount)
+                     Assert.Equal("b.txt", UI.Main.tbcMain.SelectedTab.Text.Trim())
+                     Assert.Equal("Second file", Tab().txcMain.Text)
+                     Assert.Equal("First file", File.ReadAllText(a))
+                 End Sub)
+    End Sub
+
+    ' Cancelled opens: the new tab goes again; Cancel on the save question keeps the changed text.
+    <Fact>
+    Public Sub CancelledOpenKeepsTheTabs()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   UI.Press("Cancel")
+                   UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                   Assert.Equal(1, UI.Main.tbcMain.TabCount)
+                   Enter("Kept")
+                   UI.Press("Cancel")
+                   UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
+                   Assert.Equal("Kept", Tab().txcMain.Text)
+                   Assert.True(Tab().IsModified)
+               End Sub)
+    End Sub
+
+    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf keeps the formatting.
+    <Fact>
+    Public Sub SavesAsEachFormat()
+        InFolder(Sub(dir)
+                     Enter("Bold plain")
+                     Pick(0, 4)
+                     Tab().btnBold.PerformClick()
+                     For Each ext In {"txt", "rtf", "ertf"}
+                         UI.PickFile(Path.Combine(dir, "doc." & ext))
+                         UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                         Assert.Equal("doc." & ext, UI.Main.tbcMain.SelectedTab.Text.Trim())
+                         Assert.False(Tab().IsModified)
+                     Next
+                     Assert.Equal("Bold plain", File.ReadAllText(Path.Combine(dir, "doc.txt")))
+                     Pick(0, 0)
+                     Enter("Saved ")
+                     UI.Main.SaveToolStripMenuItem.PerformClick()
+                     For Each ext In {"txt", "rtf", "ertf"}
+                         UI.PickFile(Path.Combine(dir, "doc." & ext))
+                         UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                         Dim tc = Tab().txcMain
+                         Assert.Equal(If(ext = "ertf", "Saved Bold plain", "Bold plain"), tc.Text)
+                         tc.Select(tc.Text.IndexOf("Bold"), 4)
+                         Assert.Equal(ext = "rtf", tc.Selection.Bold)
+                     Next
+                 End Sub)
+    End Sub
+
+    ' Job 7: Append to current adds a file's text at the input position.
+    <Fact>
+    Public Sub AppendsAFile()
+        InFolder(Sub(dir)
+                     Dim a = Path.Combine(dir, "add.txt")
+                     File.WriteAllText(a, "one" & Environment.NewLine & "two")
+                     Enter("Start end")
+                     Tab().txcMain.Select(6, 0)
+                     UI.PickFile(a)
+                     UI.Main.AppendTextToolStripMenuItem.PerformClick()
+                     Assert.Equal("Start one" & vbLf & "twoend", Tab().txcMain.Text)
+                     ' The file is closed again: it can be written.
+                     File.WriteAllText(a, "")
+                 End Sub)
+    End Sub
+
+    ' Job 8: Reload Document asks first; No keeps the changes, Yes reads the file again.
+    <Fact>
+    Public Sub ReloadsFromDisk()
+        InFolder(Sub(dir)
+                     Dim a = Path.Combine(dir, "a.rtf")
+                     File.WriteAllText(a, "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 On disk}")
+                     UI.PickFile(a)
+                     UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
+                     Enter("Changed ")
+                     UI.Press("No")
+                     UI.Main.ReloadDocumentToolStripMenuItem.PerformClick()
+                     Assert.Equal("Changed On disk", Tab().txcMain.Text)
+                     UI.Press("Yes")
+                     UI.Main.ReloadDocumentToolStripMenuItem.PerformClick()
+                     Assert.Equal("On disk", Tab().txcMain.Text)
+                     Assert.False(Tab().IsModified)
+                 End Sub)
+    End Sub
+
+    ' Job 10: Print Preview shows the document, Print makes a PDF, Page Setup turns the page.
+    <Fact>
+    Public Sub PrintsPreviewsAndSetsUpPages()
+        Dim spools = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
+        Dim pdfs = Function() spools.Where(AddressOf Directory.Exists).SelectMany(Function(d) Directory.GetFiles(d)).ToList()
+        Dim before = pdfs()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Enter("Printed")
+                   Dim shown As String = Nothing
+                   UI.Answer(Sub(w)
+                                 shown = DirectCast(w, PrintPreviewDialog).Document.DocumentName
+                                 w.Close()
+                             End Sub)
+                   UI.Main.PrintPreviewToolStripMenuItem.PerformClick()
+                   Assert.Equal(UI.Main.tbcMain.SelectedTab.Text, shown)
+                   UI.Answer(Sub(w)
+                                 UI.Find(Of RadioButton)(w).First(Function(r) r.Text.Replace("&", "") = "Landscape").Checked = True
+                                 UI.Click(w, "OK")
+                             End Sub)
+                   UI.Main.PageSetupToolStripMenuItem.PerformClick()
+                   Dim section = Tab().txcMain.Selection.SectionFormat
+                   Assert.True(section.Landscape)
+                   Assert.True(section.PageSize.Width > section.PageSize.Height)
+                   UI.Press("OK")
+                   UI.Main.PrintToolStripMenuItem.PerformClick()
+               End Sub)
+        Dim made = pdfs().Except(before).ToList()
+        Dim waited = Diagnostics.Stopwatch.StartNew()
+        While made.Count = 0 AndAlso waited.Elapsed.TotalSeconds < 30
+            Threading.Thread.Sleep(100)
+            made = pdfs().Except(before).ToList()
+        End While
+        Assert.NotEmpty(made)
+        made.ForEach(AddressOf File.Delete)
+    End Sub
+
+    ' Job 11: zoom in, out and reset from the View menu with the label following; rich text always wraps.
+    <Fact>
+    Public Sub ZoomsAndAlwaysWraps()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), m = UI.Main
+                   m.ZoomInToolStripMenuItem.PerformClick()
+                   m.ZoomInToolStripMenuItem.PerformClick()
+                   Assert.Equal("120", t.lblZoomLevel.Text)
+                   m.ZoomOutToolStripMenuItem.PerformClick()
+                   Assert.Equal("110", t.lblZoomLevel.Text)
+                   m.ResetZoomToolStripMenuItem.PerformClick()
+                   Assert.Equal("100", t.lblZoomLevel.Text)
+                   Assert.Equal(100, t.txcMain.ZoomFactor)
+                   m.ViewToolStripMenuItem.HideDropDown()
+                   Dim wrap = m.WordWrapToolStripMenuItem.Checked, said As String = Nothing
+                   UI.Answer(Sub(w)
+                                 said = w.Text
+                                 UI.Click(w, "Got it")
+                             End Sub)
+                   m.WordWrapToolStripMenuItem.PerformClick()
+                   Assert.Equal("Wordwrap", said)
+                   Assert.Equal(wrap, m.WordWrapToolStripMenuItem.Checked)
+               End Sub)
+    End Sub
+End Class
