@@ -196,9 +196,9 @@ Public Class ChartTests
                               Assert.Contains("{\pict\pngblip", Text.Encoding.ASCII.GetString(rtf.ToArray()))
                           End Using
 
-                          For Each item In f.btnHelp.DropDownItems.OfType(Of ToolStripMenuItem)()
+                          For Each helpItem In f.btnHelp.DropDownItems.OfType(Of ToolStripMenuItem)()
                               Note()
-                              item.PerformClick()
+                              helpItem.PerformClick()
                           Next
                           Assert.Equal({"Export to RTE", "Rename Points", "Wrong name in series legend", "Charts in RTE", "Using charts in another program"}, Seen)
                       End Sub)

@@ -65,6 +65,12 @@ Friend Module UI
                                          ready.Set()
                                          Application.Run()
                                      End Sub)
+        ' Windows left at the end are disposed on their own thread: Mono's finalizers fail on them.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Host.Invoke(Sub()
+                                                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                                                              f.Dispose()
+                                                                          Next
+                                                                      End Sub)
         loopThread.SetApartmentState(ApartmentState.STA)
         loopThread.IsBackground = True
         loopThread.Start()
