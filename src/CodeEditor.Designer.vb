@@ -23,12 +23,6 @@ Partial Class CodeEditor
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.tstMain = New System.Windows.Forms.ToolStrip()
-        Me.Save_stripbutton = New System.Windows.Forms.ToolStripButton()
-        Me.SaveAs_stripbutton = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
-        Me.Close_stripbutton = New System.Windows.Forms.ToolStripButton()
-        Me.Print_stripbutton = New System.Windows.Forms.ToolStripButton()
-        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.btnSyntaxManager = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.btnShowHideStatusBar = New System.Windows.Forms.ToolStripButton()
@@ -44,59 +38,13 @@ Partial Class CodeEditor
         'tstMain
         '
         Me.tstMain.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.tstMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Save_stripbutton, Me.SaveAs_stripbutton, Me.ToolStripSeparator1, Me.Close_stripbutton, Me.Print_stripbutton, Me.ToolStripSeparator2, Me.btnSyntaxManager, Me.ToolStripSeparator3, Me.btnShowHideStatusBar, Me.btnMenuBar})
+        Me.tstMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.btnSyntaxManager, Me.ToolStripSeparator3, Me.btnShowHideStatusBar, Me.btnMenuBar})
         Me.tstMain.Location = New System.Drawing.Point(0, 0)
         Me.tstMain.Name = "tstMain"
         Me.tstMain.Size = New System.Drawing.Size(926, 25)
         Me.tstMain.Stretch = True
         Me.tstMain.TabIndex = 20
         Me.tstMain.Text = "ToolStrip1"
-        '
-        'Save_stripbutton
-        '
-        Me.Save_stripbutton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.Save_stripbutton.Image = My.Resources.Resources.diskette
-        Me.Save_stripbutton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.Save_stripbutton.Name = "Save_stripbutton"
-        Me.Save_stripbutton.Size = New System.Drawing.Size(23, 22)
-        Me.Save_stripbutton.Text = "&Save"
-        '
-        'SaveAs_stripbutton
-        '
-        Me.SaveAs_stripbutton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.SaveAs_stripbutton.Image = My.Resources.Resources.disk_multiple
-        Me.SaveAs_stripbutton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.SaveAs_stripbutton.Name = "SaveAs_stripbutton"
-        Me.SaveAs_stripbutton.Size = New System.Drawing.Size(23, 22)
-        Me.SaveAs_stripbutton.Text = "Save As"
-        '
-        'ToolStripSeparator1
-        '
-        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
-        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
-        '
-        'Close_stripbutton
-        '
-        Me.Close_stripbutton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.Close_stripbutton.Image = My.Resources.Resources.page_delete
-        Me.Close_stripbutton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.Close_stripbutton.Name = "Close_stripbutton"
-        Me.Close_stripbutton.Size = New System.Drawing.Size(23, 22)
-        Me.Close_stripbutton.Text = "Close Tab"
-        '
-        'Print_stripbutton
-        '
-        Me.Print_stripbutton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.Print_stripbutton.Image = My.Resources.Resources.printer
-        Me.Print_stripbutton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.Print_stripbutton.Name = "Print_stripbutton"
-        Me.Print_stripbutton.Size = New System.Drawing.Size(23, 22)
-        Me.Print_stripbutton.Text = "Print"
-        '
-        'ToolStripSeparator2
-        '
-        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
-        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
         '
         'btnSyntaxManager
         '
@@ -178,12 +126,6 @@ Partial Class CodeEditor
 
     End Sub
     Friend WithEvents tstMain As System.Windows.Forms.ToolStrip
-    Friend WithEvents Save_stripbutton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SaveAs_stripbutton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents Close_stripbutton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents Print_stripbutton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnSyntaxManager As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents btnShowHideStatusBar As System.Windows.Forms.ToolStripButton

@@ -29,7 +29,7 @@ Public Class CodeEditor
 
     ''' <summary>
     ''' Creates a new editor instance in its own tab and selects it, so every later SelectedTab
-    ''' reference points at the new page. With Autoload the file Filename is opened into it.
+    ''' reference points at the new page. Its callers pass False and "" and open files themselves.
     ''' </summary>
     Public Sub AddControl(ByVal Autoload As Boolean, ByVal Filename As String)
 
@@ -45,11 +45,10 @@ Public Class CodeEditor
         ' Named like the rich text tabs: the third open tab is "unnamed 3", and the trailing
         ' spaces are padding that the save prompt trims off.
         DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
-        MainForm.Text = "MelmeNix - " & "unnamed " & MainForm.tbcMain.TabCount.ToString()
+        ' numcheck titles the window after the tab.
         Common.numcheck()
 
         DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
-        If Autoload = True Then newcontrol.AutoOpen(Filename)
     End Sub
 
     Public Sub CloseDocument()
@@ -101,13 +100,11 @@ Public Class CodeEditor
 
         If NewTab = False And IsModified = True Then
             Dim saveResult As DialogResult = SaveChangesBox()
+            ' No opens without saving; the tab stays modified until a file is loaded into it. The
+            ' prompt is skipped entirely when opening into a new tab.
             If saveResult = DialogResult.Yes Then
                 SaveChanges()
-            ElseIf saveResult = DialogResult.No Then
-                ' Choosing No discards the changes before the open dialog is shown. The prompt is
-                ' skipped entirely when opening into a new tab.
-                IsModified = False
-            Else
+            ElseIf saveResult <> DialogResult.No Then
                 Exit Sub
             End If
         End If
@@ -266,30 +263,6 @@ Public Class CodeEditor
 
     Private Sub ScintillaText_TextChanged(sender As Object, e As EventArgs) Handles ScintillaText.TextChanged
         ChangeMonitor()
-    End Sub
-
-    Private Sub CodeEditor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        DirectCast(tstMain.Renderer, ToolStripProfessionalRenderer).RoundedEdges = False
-        DirectCast(tstStatus.Renderer, ToolStripProfessionalRenderer).RoundedEdges = False
-        btnShowHideStatusBar.Checked = My.Settings.ShowStatusBar
-        btnMenuBar.Checked = My.Settings.AutoHideTop
-        tstStatus.Visible = My.Settings.ShowStatusBar
-    End Sub
-
-    Private Sub Save_stripbutton_Click(sender As System.Object, e As System.EventArgs) Handles Save_stripbutton.Click
-        SaveChanges()
-    End Sub
-
-    Private Sub SaveAs_stripbutton_Click(sender As System.Object, e As System.EventArgs) Handles SaveAs_stripbutton.Click
-        SaveAs()
-    End Sub
-
-    Private Sub Close_stripbutton_Click(sender As System.Object, e As System.EventArgs) Handles Close_stripbutton.Click
-        CloseDocument()
-    End Sub
-
-    Private Sub Print_stripbutton_Click(sender As System.Object, e As System.EventArgs) Handles Print_stripbutton.Click
-        Print(0)
     End Sub
 
     Private Sub btnSyntaxManager_Click(sender As System.Object, e As System.EventArgs) Handles btnSyntaxManager.Click
