@@ -139,6 +139,13 @@ Public Class CodeEditorTests
                    UI.Main.ReloadDocumentToolStripMenuItem.PerformClick()
                    Assert.Equal("on disk", Code().ScintillaText.Text)
                    Assert.Equal(0, Tab().ImageIndex)
+                   ' A file gone from disk is reported; the tab keeps its text and file.
+                   File.Delete(a)
+                   UI.Press("Yes")
+                   UI.Press("OK")
+                   UI.Main.ReloadDocumentToolStripMenuItem.PerformClick()
+                   Assert.Equal("on disk", Code().ScintillaText.Text)
+                   Assert.Equal(a, Tab().Tag)
                End Sub)
     End Sub
 
