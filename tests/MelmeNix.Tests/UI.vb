@@ -13,6 +13,7 @@ Friend Module UI
     Private ReadOnly Answers As New Queue(Of Action(Of Form))
     Private ReadOnly Answered As New HashSet(Of Form)
     Private Unanswered As String
+    Private Failed As Exception
     Private Waited As Integer
 
     Public ReadOnly Property Main As MainForm
@@ -34,8 +35,10 @@ Friend Module UI
                         End Try
                     End Sub)
         Dim left As Integer = Answers.Count, shut As String = Unanswered
+        If failure Is Nothing Then failure = Failed
         Answers.Clear()
         Unanswered = Nothing
+        Failed = Nothing
         If failure IsNot Nothing Then Throw New Exception(failure.ToString(), failure)
         Assert.True(shut Is Nothing, "No answer for the window """ & shut & """")
         Assert.True(left = 0, left & " window(s) expected and never opened")
@@ -129,8 +132,14 @@ Friend Module UI
             AddHandler top.VisibleChanged, release
             Dim handler As Action(Of Form) = Answers.Dequeue()
             ' A window its answer left open is answered again, or closed as unanswered.
+            ' A failing answer closes its window and fails the test.
             Host.BeginInvoke(Sub()
-                                 handler(top)
+                                 Try
+                                     handler(top)
+                                 Catch ex As Exception
+                                     Failed = ex
+                                     top.DialogResult = DialogResult.Cancel
+                                 End Try
                                  If top.DialogResult = DialogResult.None Then Answered.Remove(top)
                              End Sub)
         Else
