@@ -200,6 +200,12 @@ Namespace KRBTabControl
             Next
         End Sub
 
+        ' Mono takes a page out before it moves SelectedIndex; when the focus was in that page it
+        ' comes here in between, and Enter would read the old index.
+        Protected Overrides Sub OnEnter(e As EventArgs)
+            If SelectedIndex < TabCount Then MyBase.OnEnter(e)
+        End Sub
+
         ' Mono leaves every page hidden when the selected tab is removed and the next one takes
         ' its index (as after CloseDocument's SelectedTab.Dispose()); show the selected page.
         Protected Overrides Sub OnControlRemoved(e As ControlEventArgs)

@@ -77,6 +77,41 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    ' Job 9: with the caret in an editor, Exit and Close All ask about each modified tab in turn and the window lives on.
+    <Fact>
+    Public Sub ClosingWithTheCaretInAnEditor()
+        Dim dir As String = StartTests.TempDir(), saved As String = Path.Combine(dir, "draft.txt")
+        UI.Fresh(0)
+        Try
+            UI.Run(Sub()
+                       Dim tabs As KRBTabControl.KRBTabControl = UI.Main.tbcMain, asked As New List(Of String)
+                       For Each b As String In {"No", "Cancel", "Yes"}
+                           UI.Answer(Sub(w)
+                                         asked.Add(DirectCast(w, CMsgBox).lblMessage.Text.Split("?"c)(0))
+                                         UI.Click(w, b)
+                                     End Sub)
+                       Next
+                       UI.PickFile(saved)
+                       Code().ScintillaText.Text = "draft"
+                       UI.Main.RichTextToolStripMenuItem.PerformClick()
+                       Rich.Enter("a few words")
+                       Rich.Tab().txcMain.Focus()
+                       UI.Main.ExitToolStripMenuItem.PerformClick()
+                       UI.Main.Refresh()
+                       Assert.Equal({"Save changes to unnamed 2", "Save changes to unnamed 1"}, asked)
+                       Assert.True(UI.Main.Visible)
+                       Code().ScintillaText.Focus()
+                       UI.Main.CloseAllDocumentsToolStripMenuItem.PerformClick()
+                       UI.Main.Refresh()
+                       Assert.Equal(0, tabs.TabCount)
+                       Assert.Equal("MelmeNix - Empty", UI.Main.Text)
+                       Assert.Equal("draft", File.ReadAllText(saved))
+                   End Sub)
+        Finally
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
     ' Job 12: Settings change the tab strip at once, OK keeps every choice, and the next start shows them.
     <Fact>
     Public Sub SettingsAreKept()
