@@ -109,6 +109,26 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    ' Job 1: on a first start every setting has its default; the close's Save keeps them, so the next start has the same tab colours.
+    <Fact>
+    Public Sub DefaultsSurviveARestart()
+        ' No user.config, as on a first start: Mono keeps the runner's under <company>/<exe>_*/.
+        Dim exe As String = Path.GetFileName(Assembly.GetEntryAssembly().Location)
+        For Each d In Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)).GetDirectories().SelectMany(Function(c) c.GetDirectories(exe & "_*"))
+            File.Delete(Path.Combine(d.FullName, "user.config"))
+        Next
+        UI.Run(Sub()
+                   App.Settings.Reload()
+                   Start()
+                   UI.Main.Close()
+                   App.Settings.Reload()
+                   Start()
+                   With UI.Main.tbcMain
+                       Assert.Equal({Color.White, Color.Gainsboro, Color.Black, Color.Black}, {.TabGradient.ColorStart, .TabGradient.ColorEnd, .TabGradient.TabPageSelectedTextColor, .TabPageCloseIconColor})
+                   End With
+               End Sub)
+    End Sub
+
     ' Job 2: a file on the command line: the Open File dialog asks which editor and the file opens in it; "don't show again" opens straight away.
     <Fact>
     Public Sub StartWithAFile()
