@@ -78,7 +78,7 @@ Namespace KRBTabControl
             End Property
         End Class
 
-        ' Kept only; not drawn.
+        ' The header's hatch in the Texture style.
         Public Class Hatcher
             Public Property HatchType As HatchStyle
         End Class
@@ -88,6 +88,7 @@ Namespace KRBTabControl
         Private ReadOnly grad As Gradient
         Private style As TabStyle = TabStyle.KRBStyle
         Private closeColor As Color = Color.Black
+        Private drawHeader As Boolean
 
         Public Sub New()
             grad = New Gradient(Me)
@@ -103,7 +104,16 @@ Namespace KRBTabControl
 
         Public ReadOnly Property BackgroundHatcher As New Hatcher
         Public Property HeaderStyle As TabHeaderStyle
+
         Public Property IsDrawHeader As Boolean
+            Get
+                Return drawHeader
+            End Get
+            Set(value As Boolean)
+                drawHeader = value : Invalidate()
+            End Set
+        End Property
+
         Public Property IsCaptionVisible As Boolean
         Public Property IsDocumentTabStyle As Boolean
         Public Property UpDownStyle As UpDown32Style
@@ -152,6 +162,15 @@ Namespace KRBTabControl
             Dim page As TabPage = TabPages(e.Index)
             Dim r As Rectangle = GetTabRect(e.Index)
             Dim selected As Boolean = (e.Index = SelectedIndex)
+            If drawHeader Then ' the strip behind the tabs: hatched (Texture) or plain (OneNote)
+                Using strip As New Region(New Rectangle(0, 0, Width, r.Bottom)),
+                      br As Brush = If(HeaderStyle = TabHeaderStyle.Texture, New HatchBrush(BackgroundHatcher.HatchType, SystemColors.ControlDark, SystemColors.Control), CType(New SolidBrush(grad.ColorEnd), Brush))
+                    For i As Integer = 0 To TabCount - 1
+                        strip.Exclude(GetTabRect(i))
+                    Next
+                    g.FillRegion(br, strip)
+                End Using
+            End If
             g.SmoothingMode = SmoothingMode.AntiAlias
             g.FillRectangle(SystemBrushes.Control, r) ' under the rounded corners
             Using path = HeaderPath(New Rectangle(r.X, r.Y, r.Width - 1, r.Height - 1)),

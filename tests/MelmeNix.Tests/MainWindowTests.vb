@@ -185,6 +185,31 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    ' Job 12: Draw Header fills the strip beside the tabs with a hatch; unticked, the strip is plain again.
+    <Fact>
+    Public Sub DrawHeaderPaintsTheStrip()
+        UI.Fresh(0)
+        UI.Run(Sub()
+                   Dim colours As New List(Of Integer)
+                   For Each tick As Boolean In {True, False}
+                       ' The dialog keeps its box between shows; the click then sets it to tick.
+                       UI.Answer(Sub(w)
+                                     DirectCast(w, ConfigMan_GUI).chkDrawHeader.Checked = Not tick
+                                     UI.Press(DirectCast(w, ConfigMan_GUI).chkDrawHeader)
+                                     UI.Click(w, "OK")
+                                 End Sub)
+                       UI.Main.SettingsToolStripMenuItem.PerformClick()
+                       UI.Main.Refresh()
+                       Dim t As Rectangle = UI.Main.tbcMain.GetTabRect(0)
+                       Using shot As New Bitmap(60, t.Height - 4), g As Graphics = Graphics.FromImage(shot)
+                           g.CopyFromScreen(UI.Main.tbcMain.PointToScreen(New Point(t.Right + 20, t.Top + 2)), Point.Empty, shot.Size)
+                           colours.Add(Enumerable.Range(0, 60 * shot.Height).Select(Function(i) shot.GetPixel(i Mod 60, i \ 60)).Distinct().Count())
+                       End Using
+                   Next
+                   Assert.Equal({2, 1}, colours)
+               End Sub)
+    End Sub
+
     ' Job 13: About MelmeNix shows the name and version; OK closes it.
     <Fact>
     Public Sub AboutShowsNameAndVersion()
