@@ -29,7 +29,7 @@ Partial Public Class RTE_Adv
             tx.Text = txcMain.Text
             Dim OpenDlg As New OpenFileDialog
             With OpenDlg
-                .DefaultExt = "*.dild"
+                .DefaultExt = "dild"
                 .Filter = "DILD Files (*.dild)|*.dild|Rich Text Files (*.rtf)|*.rtf"
                 If OpenDlg.ShowDialog() = DialogResult.OK Then
                     Dim FS As New FileStream(OpenDlg.FileName, FileMode.OpenOrCreate)
@@ -47,7 +47,7 @@ Partial Public Class RTE_Adv
 
                     Dim SaveDlg As New SaveFileDialog
                     With SaveDlg
-                        .DefaultExt = "*.ertf"
+                        .DefaultExt = "ertf"
                         .Filter = "ERTF File (*.ertf)|*.ertf"
                         If SaveDlg.ShowDialog() = DialogResult.OK Then
                             Dim FS2 As New FileStream(SaveDlg.FileName, FileMode.Create)

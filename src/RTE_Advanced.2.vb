@@ -106,7 +106,7 @@ Partial Public Class RTE_Adv
 
     Public Sub OpenFile(Optional NewTab As Boolean = False)
         Dim opendox As New OpenFileDialog()
-        opendox.DefaultExt = "*.ertf"
+        opendox.DefaultExt = "ertf"
         opendox.Filter = rte_FileTypeFilter
 
         If NewTab = False And IsModified = True Then
@@ -207,7 +207,7 @@ Partial Public Class RTE_Adv
     End Sub
     Public Sub SaveAs()
         Dim savebox As New SaveFileDialog()
-        savebox.DefaultExt = "*.ertf"
+        savebox.DefaultExt = "ertf"
         savebox.Filter = rte_FileTypeFilter
         If savebox.ShowDialog = DialogResult.OK Then
             Dim filename As String
@@ -288,7 +288,7 @@ Partial Public Class RTE_Adv
 
     Public Sub AppendText()
         Dim MyFile As New OpenFileDialog()
-        MyFile.DefaultExt = "*.ertf"
+        MyFile.DefaultExt = "ertf"
         MyFile.Filter = rte_FileTypeFilter
 
         If MyFile.ShowDialog = DialogResult.OK Then

@@ -411,6 +411,17 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
+    ' Job 6: Save As without an extension adds .ertf.
+    <Fact>
+    Public Sub SaveAsAddsTheExtension()
+        InFolder(Sub(dir)
+                     Enter("Text")
+                     UI.PickFile(Path.Combine(dir, "out3"))
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Assert.True(File.Exists(Path.Combine(dir, "out3.ertf")))
+                 End Sub)
+    End Sub
+
     ' Job 7: Append to current adds a file's text at the input position.
     <Fact>
     Public Sub AppendsAFile()
