@@ -9,8 +9,10 @@ Namespace TXTextControl
 
     ' RTF is written here from the RichTextBox's character and paragraph formats (Mono's own
     ' writer drops alignment, page breaks and characters past ASCII) and read by the
-    ' RichTextBox, after images and page breaks are taken out of it. Mono keeps no text
-    ' background per character, so none is written.
+    ' RichTextBox, after images and page breaks are taken out of it; the runs of characters
+    ' are then read here and given their formats again, as Mono's reader gives a run of one
+    ' character the format of the run before it. Mono keeps no text background per
+    ' character, so none is written.
     Friend Module RtfFormat
 
         Public Function Write(tc As TextControl) As String
@@ -96,8 +98,67 @@ Namespace TXTextControl
                     Dim c = AscW(tc.Images.Register(New Image With {.Data = data}))
                     Return "\u" & CShort(If(c > 32767, c - 65536, c)) & "?"
                 End Function)
-            tc.Rtf = Regex.Replace(rtf, "(?<!\\)\\page\b ?", "\u12?")
+            rtf = Regex.Replace(rtf, "(?<!\\)\\page\b ?", "\u12?")
+            tc.Rtf = rtf
+            Dim runs = ReadRuns(tc, rtf)
+            If runs.Sum(Function(r) r.Length) = tc.Text.Length Then Run.Apply(tc, runs)
         End Sub
+
+        ' The runs of the RTF's text, its characters counted as Mono's reader counts them.
+        Private Function ReadRuns(tc As TextControl, rtf As String) As List(Of Run)
+            Dim runs As New List(Of Run), fonts As New Dictionary(Of Integer, String), colors As New List(Of Color)
+            Dim plain As New Run With {.Name = tc.Font.Name, .Size = tc.Font.SizeInPoints, .Color = tc.ForeColor}
+            Dim cur = plain.Copy(), stack As New Stack(Of Run), dest = "", depth = 0, skipOne = False
+            Dim fi = 0, name = "", rgb As Color = Color.Empty
+            For Each m As Match In Regex.Matches(rtf, "\\([a-z]+)(-?\d+)? ?|([{}])|(\\\*)|(\\'[0-9a-fA-F]{2}|\\[\\{}]|[^\\{}\r\n])|\\.|[\r\n]")
+                Dim word = m.Groups(1).Value, n = If(m.Groups(2).Success, CInt(m.Groups(2).Value), 1), text = m.Groups(5).Value
+                If m.Groups(3).Value = "{" Then
+                    stack.Push(cur.Copy())
+                ElseIf m.Groups(3).Success Then
+                    If stack.Count > 0 Then cur = stack.Pop()
+                    If stack.Count < depth Then dest = ""
+                ElseIf dest <> "" Then
+                    ' The font and colour tables; other destinations are passed over.
+                    If word = "f" Then fi = n
+                    If word = "red" Then rgb = Color.FromArgb(n, rgb.G, rgb.B)
+                    If word = "green" Then rgb = Color.FromArgb(rgb.R, n, rgb.B)
+                    If word = "blue" Then rgb = Color.FromArgb(rgb.R, rgb.G, n)
+                    If text = ";" AndAlso dest = "fonttbl" Then
+                        fonts(fi) = name.Trim()
+                        name = ""
+                    ElseIf text = ";" AndAlso dest = "colortbl" Then
+                        colors.Add(rgb)
+                        rgb = Color.Empty
+                    ElseIf dest = "fonttbl" AndAlso stack.Count <= depth + 1 Then
+                        name &= text
+                    End If
+                ElseIf m.Groups(4).Success OrElse {"fonttbl", "colortbl", "stylesheet", "info"}.Contains(word) Then
+                    dest = If(word = "", "*", word)
+                    depth = stack.Count
+                ElseIf text <> "" Then
+                    If Not skipOne Then Run.Add(runs, cur)
+                    skipOne = False
+                Else
+                    Select Case word
+                        Case "plain" : cur = plain.Copy()
+                        Case "f" : If fonts.ContainsKey(n) Then cur.Name = fonts(n)
+                        Case "fs" : cur.Size = n / 2.0F
+                        Case "b" : cur.SetStyle(FontStyle.Bold, n <> 0)
+                        Case "i" : cur.SetStyle(FontStyle.Italic, n <> 0)
+                        Case "ul" : cur.SetStyle(FontStyle.Underline, n <> 0)
+                        Case "ulnone" : cur.SetStyle(FontStyle.Underline, False)
+                        Case "strike" : cur.SetStyle(FontStyle.Strikeout, n <> 0)
+                        Case "cf" : cur.Color = If(colors.ElementAtOrDefault(n).IsEmpty, tc.ForeColor, colors(n))
+                        Case "par", "line", "tab" : Run.Add(runs, cur)
+                        Case "u"
+                            Run.Add(runs, cur)
+                            skipOne = True
+                    End Select
+                End If
+            Next
+            Return runs
+        End Function
+
 
     End Module
 
@@ -119,5 +180,41 @@ Namespace TXTextControl
         End Function
 
     End Module
+
+    ' A run of characters of one font and colour, as the RTF reader finds them; Apply gives
+    ' the runs their formats from the start of the text, as Selection.Load does.
+    Friend Class Run
+        Public Name As String, Size As Single, Style As FontStyle, Color As Color, Length As Integer
+
+        Public Function Copy() As Run
+            Return DirectCast(MemberwiseClone(), Run)
+        End Function
+
+        Public Sub SetStyle(s As FontStyle, value As Boolean)
+            Style = If(value, Style Or s, Style And Not s)
+        End Sub
+
+        ' One more character of the format f.
+        Public Shared Sub Add(runs As List(Of Run), f As Run)
+            Dim l = runs.LastOrDefault()
+            If l IsNot Nothing AndAlso l.Name = f.Name AndAlso l.Size = f.Size AndAlso l.Style = f.Style AndAlso l.Color = f.Color Then
+                l.Length += 1
+            Else
+                l = f.Copy()
+                l.Length = 1
+                runs.Add(l)
+            End If
+        End Sub
+
+        Public Shared Sub Apply(tc As TextControl, runs As List(Of Run))
+            Dim p = 0
+            For Each r In runs
+                tc.Select(p, r.Length)
+                tc.SelectionFont = New Font(r.Name, r.Size, r.Style)
+                tc.SelectionColor = r.Color
+                p += r.Length
+            Next
+        End Sub
+    End Class
 
 End Namespace

@@ -411,6 +411,30 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
+    ' Jobs 6, 15: a one-character run and words-only underline come back from an .rtf file.
+    <Fact>
+    Public Sub RtfKeepsOneCharacterRuns()
+        InFolder(Sub(dir)
+                     Dim t = Tab()
+                     Enter("aXb Alpha beta gamma")
+                     Pick(1, 1)
+                     t.btnBold.PerformClick()
+                     Pick(4, 16)
+                     t.SingleWordsOnlyToolStripMenuItem.PerformClick()
+                     UI.PickFile(Path.Combine(dir, "x.rtf"))
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     UI.PickFile(Path.Combine(dir, "x.rtf"))
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim s = Tab().txcMain.Selection
+                     Pick(1, 1)
+                     Assert.True(s.Bold)
+                     Pick(2, 1)
+                     Assert.False(s.Bold)
+                     Pick(4, 16)
+                     Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
+                 End Sub)
+    End Sub
+
     ' Job 6: Save As without an extension adds .ertf.
     <Fact>
     Public Sub SaveAsAddsTheExtension()
