@@ -42,7 +42,7 @@ Namespace TXTextControl
                 End If
                 Dim c = t(i), img As Image = Nothing
                 If tc.Images.Items.TryGetValue(c, img) AndAlso img.Data IsNot Nothing Then
-                    body.Append(Picture(img.Data))
+                    body.Append(Picture(img))
                 ElseIf c = "\"c OrElse c = "{"c OrElse c = "}"c Then
                     body.Append("\" & c)
                 ElseIf c = vbLf Then
@@ -78,24 +78,29 @@ Namespace TXTextControl
             Return i + 1
         End Function
 
-        ' The image as PNG data in a \pict group.
-        Private Function Picture(data As Byte()) As String
-            Using src As New MemoryStream(data), bmp = Drawing.Image.FromStream(src), png As New MemoryStream
+        ' The image as PNG data in a \pict group; its goal size (in twips, 15 to a pixel) is
+        ' scaled as the image is.
+        Private Function Picture(img As Image) As String
+            Using src As New MemoryStream(img.Data), bmp = Drawing.Image.FromStream(src), png As New MemoryStream
                 bmp.Save(png, Imaging.ImageFormat.Png)
-                Return "{\pict\pngblip\picw" & bmp.Width & "\pich" & bmp.Height & "\picwgoal" & bmp.Width * 15 &
-                    "\pichgoal" & bmp.Height * 15 & " " & BitConverter.ToString(png.ToArray()).Replace("-", "") & "}"
+                Return "{\pict\pngblip\picw" & bmp.Width & "\pich" & bmp.Height & "\picwgoal" & CInt(bmp.Width * 15 * img.HorizontalScaling / 100) &
+                    "\pichgoal" & CInt(bmp.Height * 15 * img.VerticalScaling / 100) & " " & BitConverter.ToString(png.ToArray()).Replace("-", "") & "}"
             End Using
         End Function
 
         Public Sub Load(tc As TextControl, rtf As String)
-            rtf = Regex.Replace(rtf, "\{\\pict(?:\\[a-z]+-?\d*)*\s*([0-9a-fA-F\s]+)\}",
+            rtf = Regex.Replace(rtf, "\{\\pict((?:\\[a-z]+-?\d*)*)\s*([0-9a-fA-F\s]+)\}",
                 Function(m)
-                    Dim hex = Regex.Replace(m.Groups(1).Value, "\s", "")
+                    Dim hex = Regex.Replace(m.Groups(2).Value, "\s", "")
                     Dim data(hex.Length \ 2 - 1) As Byte
                     For i = 0 To data.Length - 1
                         data(i) = Convert.ToByte(hex.Substring(2 * i, 2), 16)
                     Next
-                    Dim c = AscW(tc.Images.Register(New Image With {.Data = data}))
+                    Dim img As New Image With {.Data = data}, pic = img.Picture()
+                    Dim w = Regex.Match(m.Groups(1).Value, "\\picwgoal(-?\d+)"), h = Regex.Match(m.Groups(1).Value, "\\pichgoal(-?\d+)")
+                    If pic IsNot Nothing AndAlso w.Success Then img.HorizontalScaling = CInt(CInt(w.Groups(1).Value) * 100 / (pic.Width * 15))
+                    If pic IsNot Nothing AndAlso h.Success Then img.VerticalScaling = CInt(CInt(h.Groups(1).Value) * 100 / (pic.Height * 15))
+                    Dim c = AscW(tc.Images.Register(img))
                     Return "\u" & CShort(If(c > 32767, c - 65536, c)) & "?"
                 End Function)
             rtf = Regex.Replace(rtf, "(?<!\\)\\page\b ?", "\u12?")

@@ -2,8 +2,9 @@
 ' real library.
 '
 ' The RichTextBox under Mono cannot show pictures, so an image stands in the text as one
-' private-use character of its own (U+E000 on), and the collection keeps the image's data
-' under that character. RTF files carry the data as \pict groups.
+' private-use character of its own (U+E000 on), over which TextControl draws it, and the
+' collection keeps the image's data under that character. RTF files carry the data as \pict
+' groups.
 
 Namespace TXTextControl
 
@@ -26,11 +27,14 @@ Namespace TXTextControl
             Return c
         End Function
 
-        ' Puts the image at a character position, or at the input position for -1.
-        Public Sub Add(image As Image, position As Integer)
+        ' Puts the image at a character position, or at the input position for -1; data that
+        ' is no picture GDI+ reads is not added, and gives False.
+        Public Function Add(image As Image, position As Integer) As Boolean
+            If image.Picture() Is Nothing Then Return False
             tc.Select(If(position < 0, tc.SelectionStart, position), 0)
             tc.SelectedText = Register(image)
-        End Sub
+            Return True
+        End Function
 
         ' The image at the input position (or just before it), else Nothing.
         Public Function GetItem() As Image
@@ -60,7 +64,7 @@ Namespace TXTextControl
     End Class
 
     Public Class Image
-        Private _fileName As String
+        Private _fileName As String, _picture As Drawing.Image
         Friend Data As Byte()
         Friend Marker As Char
 
@@ -72,13 +76,27 @@ Namespace TXTextControl
             Set(value As String)
                 _fileName = value
                 Data = IO.File.ReadAllBytes(value)
+                _picture = Nothing
             End Set
         End Property
 
         Public Property SaveMode As ImageSaveMode
+        ' In percent of the picture's size, as it is shown and saved.
         Public Property HorizontalScaling As Integer = 100
+        Public Property VerticalScaling As Integer = 100
         Public Property ExportFilterIndex As Integer
         Public Property ExportCompressionQuality As Integer
+
+        ' The picture the data holds, or Nothing when it is no picture GDI+ reads.
+        Friend Function Picture() As Drawing.Image
+            If _picture Is Nothing Then
+                Try
+                    _picture = Drawing.Image.FromStream(New IO.MemoryStream(Data))
+                Catch ex As ArgumentException
+                End Try
+            End If
+            Return _picture
+        End Function
     End Class
 
 End Namespace

@@ -128,6 +128,20 @@ Namespace TXTextControl
             End If
         End Sub
 
+        ' Mono's RichTextBox draws no pictures: after it paints, each image is drawn over its
+        ' character at its size scaled as set.
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            MyBase.WndProc(m)
+            If m.Msg <> &HF OrElse Images.Items.Count = 0 Then Return
+            Dim t = Text
+            Using g = CreateGraphics()
+                For Each img As Image In Images
+                    Dim p = GetPositionFromCharIndex(t.IndexOf(img.Marker)), pic = img.Picture()
+                    If pic IsNot Nothing Then g.DrawImage(pic, p.X, p.Y, pic.Width * img.HorizontalScaling \ 100, pic.Height * img.VerticalScaling \ 100)
+                Next
+            End Using
+        End Sub
+
         ' Overwrite mode: a typed character takes the place of the next one.
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If InsertionMode = InsertionMode.Overwrite AndAlso SelectionLength = 0 AndAlso Not Char.IsControl(e.KeyChar) _
@@ -284,6 +298,7 @@ Namespace TXTextControl
 
         Public Sub ImageAttributesDialog()
             ShowGrid("Image", Images.GetItem())
+            Invalidate()
         End Sub
 
         ' One small form with a PropertyGrid that edits the object in place.

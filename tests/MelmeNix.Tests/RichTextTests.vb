@@ -435,6 +435,39 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
+    ' Job 18: image scaling is saved and read back; a file that is no image is not inserted.
+    <Fact>
+    Public Sub ScalesImagesAndRefusesOthers()
+        InFolder(Sub(dir)
+                     Dim png = Path.Combine(dir, "dot.png"), fake = Path.Combine(dir, "fake.png"), rtf = Path.Combine(dir, "p.rtf")
+                     Using b As New Bitmap(4, 3)
+                         b.Save(png, Imaging.ImageFormat.Png)
+                     End Using
+                     File.WriteAllText(fake, "not a picture")
+                     Dim t = Tab(), tc = t.txcMain
+                     UI.PickFile(png)
+                     Choose(t.btnInsert, "Image")
+                     UI.PickFile(fake)
+                     Choose(t.btnInsert, "Image")
+                     Assert.Single(tc.Images.Cast(Of Object))
+                     UI.Answer(Sub(w)
+                                   Dim img = DirectCast(UI.Find(Of PropertyGrid)(w).First().SelectedObject, TXTextControl.Image)
+                                   img.HorizontalScaling = 50
+                                   img.VerticalScaling = 200
+                                   UI.Click(w, "OK")
+                               End Sub)
+                     Choose(t.btnFormat, "Image...")
+                     UI.PickFile(rtf)
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Assert.Contains("\picwgoal30\pichgoal90 ", File.ReadAllText(rtf))
+                     UI.PickFile(rtf)
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim img2 = Tab().txcMain.Images.Cast(Of TXTextControl.Image).Single()
+                     Assert.Equal(50, img2.HorizontalScaling)
+                     Assert.Equal(200, img2.VerticalScaling)
+                 End Sub)
+    End Sub
+
     ' Job 6: Save As without an extension adds .ertf.
     <Fact>
     Public Sub SaveAsAddsTheExtension()
