@@ -15,11 +15,21 @@ Namespace TXTextControl
     ' character, so none is written.
     Friend Module RtfFormat
 
+        ' Selects each character of the text in turn and gives its index; the selection is
+        ' put back at the end. The RTF and HTML writers read the formats from it.
+        Public Iterator Function Walk(tc As TextControl) As IEnumerable(Of Integer)
+            Dim s0 = tc.SelectionStart, n0 = tc.SelLength
+            For i = 0 To tc.Text.Length - 1
+                tc.Select(i, 1)
+                Yield i
+            Next
+            tc.Select(s0, n0)
+        End Function
+
         Public Function Write(tc As TextControl) As String
             Dim fonts As New List(Of String), colors As New List(Of Color), body As New StringBuilder
-            Dim t = tc.Text, s0 = tc.SelectionStart, n0 = tc.SelLength, last = ""
-            For i = 0 To t.Length - 1
-                tc.Select(i, 1)
+            Dim t = tc.Text, last = ""
+            For Each i In Walk(tc)
                 If i = 0 OrElse t(i - 1) = vbLf Then
                     Select Case tc.SelectionAlignment
                         Case Windows.Forms.HorizontalAlignment.Center : body.Append("\pard\qc ")
@@ -57,7 +67,6 @@ Namespace TXTextControl
                     body.Append(c)
                 End If
             Next
-            tc.Select(s0, n0)
             Dim head As New StringBuilder("{\rtf1\ansi\deff0{\fonttbl")
             For i = 0 To fonts.Count - 1
                 head.Append("{\f" & i & " " & fonts(i) & ";}")
@@ -164,30 +173,95 @@ Namespace TXTextControl
             Return runs
         End Function
 
-
     End Module
 
-    ' HTML as a plain document: one escaped paragraph per line.
+    ' HTML as a plain document: one paragraph per line, with its alignment, and each run of
+    ' one format in a span of its font, size and colour holding <b>, <i>, <u> and <s> as set.
     Friend Module HtmlFormat
 
-        Public Function Write(text As String) As String
+        Public Function Write(tc As TextControl) As String
             Dim sb As New StringBuilder("<!DOCTYPE html>" & vbCrLf & "<html><head><meta charset=""utf-8""></head><body>" & vbCrLf)
-            For Each line In text.Split(ControlChars.Lf)
-                sb.Append("<p>" & WebUtility.HtmlEncode(line) & "</p>" & vbCrLf)
+            Dim t = tc.Text, last = "", close = ""
+            For Each i In RtfFormat.Walk(tc)
+                If i = 0 OrElse t(i - 1) = vbLf Then
+                    Dim al = tc.SelectionAlignment
+                    sb.Append(If(al = Windows.Forms.HorizontalAlignment.Left, "<p>", "<p style=""text-align:" & al.ToString().ToLower() & """>"))
+                    last = ""
+                End If
+                If t(i) = vbLf Then
+                    sb.Append(close & "</p>" & vbCrLf)
+                    close = ""
+                    Continue For
+                End If
+                Dim f = If(tc.SelectionFont, tc.Font), fc = tc.SelectionColor
+                Dim key = f.Name & f.SizeInPoints & f.Style.ToString() & fc.ToArgb()
+                If key <> last Then
+                    last = key
+                    sb.Append(close & "<span style=""font-family:'" & f.Name & "';font-size:" &
+                        f.SizeInPoints.ToString(Globalization.CultureInfo.InvariantCulture) & "pt;color:#" & (fc.ToArgb() And &HFFFFFF).ToString("X6") & """>")
+                    close = "</span>"
+                    ' FontStyle's flags in order: bold, italic, underline, strikeout.
+                    For Each tag In {"b", "i", "u", "s"}.Where(Function(x, k) (f.Style And CType(1 << k, FontStyle)) <> 0)
+                        sb.Append("<" & tag & ">")
+                        close = "</" & tag & ">" & close
+                    Next
+                End If
+                sb.Append(WebUtility.HtmlEncode(t(i)))
             Next
+            sb.Append(If(t = "" OrElse t.EndsWith(vbLf), "<p></p>", close & "</p>") & vbCrLf)
             Return sb.Append("</body></html>" & vbCrLf).ToString()
         End Function
 
-        Public Function Read(html As String) As String
-            Dim ps = Regex.Matches(html, "<p[^>]*>(.*?)</p>", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
-            Return String.Join(vbLf, ps.Cast(Of Match).Select(
-                Function(m) WebUtility.HtmlDecode(Regex.Replace(m.Groups(1).Value, "<[^>]*>", ""))))
-        End Function
+        ' Sets the text of the paragraphs, then gives each run its format and each paragraph its
+        ' alignment.
+        Public Sub Read(tc As TextControl, html As String)
+            Dim text As New StringBuilder, runs As New List(Of Run), aligns As New List(Of String)
+            Dim plain As New Run With {.Name = tc.Font.Name, .Size = tc.Font.SizeInPoints, .Color = tc.ForeColor}
+            For Each p As Match In Regex.Matches(html, "<p([^>]*)>(.*?)</p>", RegexOptions.Singleline Or RegexOptions.IgnoreCase)
+                If aligns.Count > 0 Then
+                    text.Append(vbLf)
+                    Run.Add(runs, If(runs.LastOrDefault(), plain))
+                End If
+                aligns.Add(Regex.Match(p.Groups(1).Value, "text-align:\s*(\w+)", RegexOptions.IgnoreCase).Groups(1).Value.ToLower())
+                Dim cur = plain.Copy(), stack As New Stack(Of Run), tags = {"span", "b", "strong", "i", "em", "u", "s", "strike"}
+                For Each m As Match In Regex.Matches(p.Groups(2).Value, "<(/?)(\w+)([^>]*)>|[^<]+")
+                    Dim tag = m.Groups(2).Value.ToLower(), st = m.Groups(3).Value
+                    If Not m.Groups(2).Success Then
+                        For Each c In WebUtility.HtmlDecode(m.Value)
+                            text.Append(c)
+                            Run.Add(runs, cur)
+                        Next
+                    ElseIf tags.Contains(tag) AndAlso m.Groups(1).Value = "/" Then
+                        If stack.Count > 0 Then cur = stack.Pop()
+                    ElseIf tags.Contains(tag) Then
+                        stack.Push(cur.Copy())
+                        Select Case tag
+                            Case "b", "strong" : cur.SetStyle(FontStyle.Bold, True)
+                            Case "i", "em" : cur.SetStyle(FontStyle.Italic, True)
+                            Case "u" : cur.SetStyle(FontStyle.Underline, True)
+                            Case "s", "strike" : cur.SetStyle(FontStyle.Strikeout, True)
+                        End Select
+                        Dim face = Regex.Match(st, "font-family:\s*'?([^;'""]+)"), size = Regex.Match(st, "font-size:\s*([\d.]+)pt"), fc = Regex.Match(st, "color:\s*#([0-9a-fA-F]{6})")
+                        If face.Success Then cur.Name = face.Groups(1).Value.Trim()
+                        If size.Success Then cur.Size = Single.Parse(size.Groups(1).Value, Globalization.CultureInfo.InvariantCulture)
+                        If fc.Success Then cur.Color = Color.FromArgb(&HFF000000 Or Convert.ToInt32(fc.Groups(1).Value, 16))
+                    End If
+                Next
+            Next
+            tc.Text = text.ToString()
+            Run.Apply(tc, runs)
+            Dim t = tc.Text, start = 0
+            For Each al In aligns
+                tc.Select(start, 0)
+                tc.SelectionAlignment = If(al = "center", Windows.Forms.HorizontalAlignment.Center, If(al = "right", Windows.Forms.HorizontalAlignment.Right, Windows.Forms.HorizontalAlignment.Left))
+                start = t.IndexOf(vbLf, start) + 1
+            Next
+        End Sub
 
     End Module
 
-    ' A run of characters of one font and colour, as the RTF reader finds them; Apply gives
-    ' the runs their formats from the start of the text, as Selection.Load does.
+    ' A run of characters of one font and colour, as the RTF and HTML readers find them;
+    ' Apply gives the runs their formats from the start of the text, as Selection.Load does.
     Friend Class Run
         Public Name As String, Size As Single, Style As FontStyle, Color As Color, Length As Integer
 

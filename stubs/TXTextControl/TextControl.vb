@@ -168,7 +168,7 @@ Namespace TXTextControl
             End Using
             Select Case type
                 Case StreamType.RichTextFormat : RtfFormat.Load(Me, s)
-                Case StreamType.HTMLFormat : Text = HtmlFormat.Read(s)
+                Case StreamType.HTMLFormat : HtmlFormat.Read(Me, s)
                 Case Else : Text = s.Replace(vbCrLf, vbLf)
             End Select
             [Select](0, 0)
@@ -179,7 +179,7 @@ Namespace TXTextControl
             Dim s As String, enc As Encoding = New UTF8Encoding(False)
             Select Case type
                 Case StreamType.RichTextFormat : s = RtfFormat.Write(Me) : enc = Encoding.ASCII
-                Case StreamType.HTMLFormat : s = HtmlFormat.Write(Text)
+                Case StreamType.HTMLFormat : s = HtmlFormat.Write(Me)
                 Case StreamType.PlainAnsiText : s = Text.Replace(vbLf, Environment.NewLine) : enc = Encoding.Default
                 Case Else : s = Text.Replace(vbLf, Environment.NewLine) : enc = New UTF8Encoding(True)
             End Select

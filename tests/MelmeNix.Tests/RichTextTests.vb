@@ -339,7 +339,7 @@ Public Class RichTextTests
                      UI.Press("Yes")
                      Tab().ConvertToERTFToolStripMenuItem.PerformClick()
                      Assert.False(File.Exists(rtf))
-                     Assert.Contains("<p>Converted text</p>", File.ReadAllText(ertf))
+                     Assert.Contains("<b>Converted</b>", File.ReadAllText(ertf))
                      Assert.Equal("Mine", Tab().txcMain.Text)
                  End Sub)
     End Sub
@@ -383,7 +383,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf keeps the formatting.
+    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf and .ertf keep the formatting.
     <Fact>
     Public Sub SavesAsEachFormat()
         InFolder(Sub(dir)
@@ -406,7 +406,7 @@ Public Class RichTextTests
                          Dim tc = Tab().txcMain
                          Assert.Equal(If(ext = "ertf", "Saved Bold plain", "Bold plain"), tc.Text)
                          tc.Select(tc.Text.IndexOf("Bold"), 4)
-                         Assert.Equal(ext = "rtf", tc.Selection.Bold)
+                         Assert.Equal(ext <> "txt", tc.Selection.Bold)
                      Next
                  End Sub)
     End Sub
@@ -432,6 +432,39 @@ Public Class RichTextTests
                      Assert.False(s.Bold)
                      Pick(4, 16)
                      Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
+                 End Sub)
+    End Sub
+
+    ' Jobs 6, 22: .ertf keeps each run's format and each paragraph's alignment, as HTML.
+    <Fact>
+    Public Sub ErtfKeepsFormatting()
+        InFolder(Sub(dir)
+                     Dim t = Tab(), y = Path.Combine(dir, "y.ertf")
+                     Enter("Plain Bold end" & vbLf & "Red line")
+                     Pick(6, 4)
+                     t.btnBold.PerformClick()
+                     t.cmbFontSize.SelectedItem = "14"
+                     Pick(15, 3)
+                     AnswerColour()
+                     t.btnFontColour.PerformClick()
+                     t.btnCenterAlign.PerformClick()
+                     UI.PickFile(y)
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Dim html = File.ReadAllText(y)
+                     Assert.Matches("font-size:14pt[^>]*><b>Bold</b>", html)
+                     Assert.Matches("<p style=""text-align:center""><span [^>]*color:#FF8080"">Red</span>", html)
+                     UI.PickFile(y)
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim s = Tab().txcMain.Selection
+                     Assert.Equal("Plain Bold end" & vbLf & "Red line", Tab().txcMain.Text)
+                     Pick(6, 4)
+                     Assert.True(s.Bold)
+                     Assert.Equal(280, s.FontSize)
+                     Pick(15, 3)
+                     Assert.Equal(LightRed, s.ForeColor.ToArgb())
+                     Assert.Equal(TXTextControl.HorizontalAlignment.Center, s.ParagraphFormat.Alignment)
+                     Pick(0, 5)
+                     Assert.False(s.Bold)
                  End Sub)
     End Sub
 
