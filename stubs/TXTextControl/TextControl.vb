@@ -128,6 +128,20 @@ Namespace TXTextControl
             End If
         End Sub
 
+        ' Mono's RichTextBox draws no pictures: after it paints, each image is drawn over its
+        ' character at its size scaled as set.
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            MyBase.WndProc(m)
+            If m.Msg <> &HF OrElse Images.Items.Count = 0 Then Return
+            Dim t = Text
+            Using g = CreateGraphics()
+                For Each img As Image In Images
+                    Dim p = GetPositionFromCharIndex(t.IndexOf(img.Marker)), pic = img.Picture()
+                    If pic IsNot Nothing Then g.DrawImage(pic, p.X, p.Y, pic.Width * img.HorizontalScaling \ 100, pic.Height * img.VerticalScaling \ 100)
+                Next
+            End Using
+        End Sub
+
         ' Overwrite mode: a typed character takes the place of the next one.
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
             If InsertionMode = InsertionMode.Overwrite AndAlso SelectionLength = 0 AndAlso Not Char.IsControl(e.KeyChar) _
@@ -154,7 +168,7 @@ Namespace TXTextControl
             End Using
             Select Case type
                 Case StreamType.RichTextFormat : RtfFormat.Load(Me, s)
-                Case StreamType.HTMLFormat : Text = HtmlFormat.Read(s)
+                Case StreamType.HTMLFormat : HtmlFormat.Read(Me, s)
                 Case Else : Text = s.Replace(vbCrLf, vbLf)
             End Select
             [Select](0, 0)
@@ -165,7 +179,7 @@ Namespace TXTextControl
             Dim s As String, enc As Encoding = New UTF8Encoding(False)
             Select Case type
                 Case StreamType.RichTextFormat : s = RtfFormat.Write(Me) : enc = Encoding.ASCII
-                Case StreamType.HTMLFormat : s = HtmlFormat.Write(Text)
+                Case StreamType.HTMLFormat : s = HtmlFormat.Write(Me)
                 Case StreamType.PlainAnsiText : s = Text.Replace(vbLf, Environment.NewLine) : enc = Encoding.Default
                 Case Else : s = Text.Replace(vbLf, Environment.NewLine) : enc = New UTF8Encoding(True)
             End Select
@@ -284,6 +298,7 @@ Namespace TXTextControl
 
         Public Sub ImageAttributesDialog()
             ShowGrid("Image", Images.GetItem())
+            Invalidate()
         End Sub
 
         ' One small form with a PropertyGrid that edits the object in place.

@@ -339,7 +339,7 @@ Public Class RichTextTests
                      UI.Press("Yes")
                      Tab().ConvertToERTFToolStripMenuItem.PerformClick()
                      Assert.False(File.Exists(rtf))
-                     Assert.Contains("<p>Converted text</p>", File.ReadAllText(ertf))
+                     Assert.Contains("<b>Converted</b>", File.ReadAllText(ertf))
                      Assert.Equal("Mine", Tab().txcMain.Text)
                  End Sub)
     End Sub
@@ -383,7 +383,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf keeps the formatting.
+    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf and .ertf keep the formatting.
     <Fact>
     Public Sub SavesAsEachFormat()
         InFolder(Sub(dir)
@@ -406,8 +406,109 @@ Public Class RichTextTests
                          Dim tc = Tab().txcMain
                          Assert.Equal(If(ext = "ertf", "Saved Bold plain", "Bold plain"), tc.Text)
                          tc.Select(tc.Text.IndexOf("Bold"), 4)
-                         Assert.Equal(ext = "rtf", tc.Selection.Bold)
+                         Assert.Equal(ext <> "txt", tc.Selection.Bold)
                      Next
+                 End Sub)
+    End Sub
+
+    ' Jobs 6, 15: a one-character run and words-only underline come back from an .rtf file.
+    <Fact>
+    Public Sub RtfKeepsOneCharacterRuns()
+        InFolder(Sub(dir)
+                     Dim t = Tab()
+                     Enter("aXb Alpha beta gamma")
+                     Pick(1, 1)
+                     t.btnBold.PerformClick()
+                     Pick(4, 16)
+                     t.SingleWordsOnlyToolStripMenuItem.PerformClick()
+                     UI.PickFile(Path.Combine(dir, "x.rtf"))
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     UI.PickFile(Path.Combine(dir, "x.rtf"))
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim s = Tab().txcMain.Selection
+                     Pick(1, 1)
+                     Assert.True(s.Bold)
+                     Pick(2, 1)
+                     Assert.False(s.Bold)
+                     Pick(4, 16)
+                     Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
+                 End Sub)
+    End Sub
+
+    ' Jobs 6, 22: .ertf keeps each run's format and each paragraph's alignment, as HTML.
+    <Fact>
+    Public Sub ErtfKeepsFormatting()
+        InFolder(Sub(dir)
+                     Dim t = Tab(), y = Path.Combine(dir, "y.ertf")
+                     Enter("Plain Bold end" & vbLf & "Red line")
+                     Pick(6, 4)
+                     t.btnBold.PerformClick()
+                     t.cmbFontSize.SelectedItem = "14"
+                     Pick(15, 3)
+                     AnswerColour()
+                     t.btnFontColour.PerformClick()
+                     t.btnCenterAlign.PerformClick()
+                     UI.PickFile(y)
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Dim html = File.ReadAllText(y)
+                     Assert.Matches("font-size:14pt[^>]*><b>Bold</b>", html)
+                     Assert.Matches("<p style=""text-align:center""><span [^>]*color:#FF8080"">Red</span>", html)
+                     UI.PickFile(y)
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim s = Tab().txcMain.Selection
+                     Assert.Equal("Plain Bold end" & vbLf & "Red line", Tab().txcMain.Text)
+                     Pick(6, 4)
+                     Assert.True(s.Bold)
+                     Assert.Equal(280, s.FontSize)
+                     Pick(15, 3)
+                     Assert.Equal(LightRed, s.ForeColor.ToArgb())
+                     Assert.Equal(TXTextControl.HorizontalAlignment.Center, s.ParagraphFormat.Alignment)
+                     Pick(0, 5)
+                     Assert.False(s.Bold)
+                 End Sub)
+    End Sub
+
+    ' Job 18: image scaling is saved and read back; a file that is no image is not inserted.
+    <Fact>
+    Public Sub ScalesImagesAndRefusesOthers()
+        InFolder(Sub(dir)
+                     Dim png = Path.Combine(dir, "dot.png"), fake = Path.Combine(dir, "fake.png"), rtf = Path.Combine(dir, "p.rtf")
+                     Using b As New Bitmap(4, 3)
+                         b.Save(png, Imaging.ImageFormat.Png)
+                     End Using
+                     File.WriteAllText(fake, "not a picture")
+                     Dim t = Tab(), tc = t.txcMain
+                     UI.PickFile(png)
+                     Choose(t.btnInsert, "Image")
+                     UI.PickFile(fake)
+                     Choose(t.btnInsert, "Image")
+                     Assert.Single(tc.Images.Cast(Of Object))
+                     UI.Answer(Sub(w)
+                                   Dim img = DirectCast(UI.Find(Of PropertyGrid)(w).First().SelectedObject, TXTextControl.Image)
+                                   img.HorizontalScaling = 50
+                                   img.VerticalScaling = 200
+                                   UI.Click(w, "OK")
+                               End Sub)
+                     Choose(t.btnFormat, "Image...")
+                     UI.PickFile(rtf)
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Assert.Contains("\picwgoal30\pichgoal90 ", File.ReadAllText(rtf))
+                     UI.PickFile(rtf)
+                     UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
+                     Dim img2 = Tab().txcMain.Images.Cast(Of TXTextControl.Image).Single()
+                     Assert.Equal(50, img2.HorizontalScaling)
+                     Assert.Equal(200, img2.VerticalScaling)
+                 End Sub)
+    End Sub
+
+    ' Job 6: Save As without an extension adds .ertf.
+    <Fact>
+    Public Sub SaveAsAddsTheExtension()
+        InFolder(Sub(dir)
+                     Enter("Text")
+                     UI.PickFile(Path.Combine(dir, "out3"))
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Assert.True(File.Exists(Path.Combine(dir, "out3.ertf")))
                  End Sub)
     End Sub
 
