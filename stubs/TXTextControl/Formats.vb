@@ -55,14 +55,17 @@ Namespace TXTextControl
                 Return If(words, FontUnderlineStyle.SingleWordsOnly, FontUnderlineStyle.Single)
             End Get
             Set(value As FontUnderlineStyle)
-                SetStyle(FontStyle.Underline, value <> FontUnderlineStyle.None)
-                If value <> FontUnderlineStyle.SingleWordsOnly Then Return
-                Dim s = tc.SelectionStart, n = tc.SelLength
-                For Each i In SpacesAt()
-                    tc.Select(i, 1)
-                    SetStyle(FontStyle.Underline, False)
-                Next
-                tc.Select(s, n)
+                tc.OneChange(
+                    Sub()
+                        SetStyle(FontStyle.Underline, value <> FontUnderlineStyle.None)
+                        If value <> FontUnderlineStyle.SingleWordsOnly Then Return
+                        Dim s = tc.SelectionStart, n = tc.SelLength
+                        For Each i In SpacesAt()
+                            tc.Select(i, 1)
+                            SetStyle(FontStyle.Underline, False)
+                        Next
+                        tc.Select(s, n)
+                    End Sub)
             End Set
         End Property
 
@@ -99,6 +102,7 @@ Namespace TXTextControl
                 Return tc.SelectionColor
             End Get
             Set(value As Color)
+                tc.Snap()
                 tc.SelectionColor = value
             End Set
         End Property
@@ -109,6 +113,7 @@ Namespace TXTextControl
                 Return tc.SelectionBackColor
             End Get
             Set(value As Color)
+                tc.Snap()
                 tc.SelectionBackColor = value
             End Set
         End Property
@@ -200,6 +205,7 @@ Namespace TXTextControl
                 End Select
             End Get
             Set(value As HorizontalAlignment)
+                tc.Snap()
                 Select Case value
                     Case HorizontalAlignment.Center : tc.SelectionAlignment = Windows.Forms.HorizontalAlignment.Center
                     Case HorizontalAlignment.Right : tc.SelectionAlignment = Windows.Forms.HorizontalAlignment.Right

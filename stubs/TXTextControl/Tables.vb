@@ -73,18 +73,21 @@ Namespace TXTextControl
                 If value = grid Then Return
                 grid = value
                 Dim t = tc.Text, s = tc.SelectionStart, n = tc.SelLength, p = 0
-                Do
-                    Dim line = TextControl.LineAt(t, p)
-                    If IsRow(line) Then
-                        For k = 0 To line.Length - 1
-                            If line(k) = line(0) AndAlso (k = 0 OrElse line(k - 1) = vbTab) Then
-                                tc.Select(p + k, 1)
-                                tc.SelectedText = Sep
+                tc.OneChange(
+                    Sub()
+                        Do
+                            Dim line = TextControl.LineAt(t, p)
+                            If IsRow(line) Then
+                                For k = 0 To line.Length - 1
+                                    If line(k) = line(0) AndAlso (k = 0 OrElse line(k - 1) = vbTab) Then
+                                        tc.Select(p + k, 1)
+                                        tc.SelectedText = Sep
+                                    End If
+                                Next
                             End If
-                        Next
-                    End If
-                    p += line.Length + 1
-                Loop While p <= t.Length
+                            p += line.Length + 1
+                        Loop While p <= t.Length
+                    End Sub)
                 tc.Select(s, n)
             End Set
         End Property

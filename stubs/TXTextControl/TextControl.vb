@@ -121,6 +121,8 @@ Namespace TXTextControl
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
             MyBase.OnTextChanged(e)
+            typedAt = If(keyed, SelectionStart, -1)
+            keyed = False
             Dim p = Pages
             If p <> lastPages Then
                 lastPages = p
@@ -130,6 +132,7 @@ Namespace TXTextControl
 
         ' Overwrite mode: a typed character takes the place of the next one.
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+            If Not Char.IsControl(e.KeyChar) OrElse (vbBack & vbCr & vbTab).Contains(e.KeyChar) Then Typed()
             If InsertionMode = InsertionMode.Overwrite AndAlso SelectionLength = 0 AndAlso Not Char.IsControl(e.KeyChar) _
                 AndAlso SelectionStart < TextLength AndAlso Text(SelectionStart) <> vbLf Then SelectionLength = 1
             MyBase.OnKeyPress(e)
@@ -139,7 +142,13 @@ Namespace TXTextControl
             If format = ClipboardFormat.PlainText Then
                 If Clipboard.ContainsText() Then SelectedText = Clipboard.GetText()
             Else
-                MyBase.Paste()
+                ' Mono leaves the input position one short of the end of pasted RTF.
+                Dim rest = Text.Length - SelectionStart - SelLength
+                OneChange(Sub()
+                              Snap()
+                              MyBase.Paste()
+                          End Sub)
+                [Select](Text.Length - rest, 0)
             End If
         End Sub
 
@@ -158,6 +167,8 @@ Namespace TXTextControl
                 Case Else : Text = s.Replace(vbCrLf, vbLf)
             End Select
             [Select](0, 0)
+            undos.Clear()
+            redos.Clear()
         End Sub
 
         ' RTF always carries the images' data, as both image save modes ask.
@@ -191,7 +202,7 @@ Namespace TXTextControl
             End If
         End Sub
 
-        ' Replaces every match; an empty answer (or Cancel) replaces nothing.
+        ' Replaces every match, as one change; an empty answer (or Cancel) replaces nothing.
         Public Sub Replace()
             Dim what = InputBox("Find what:", "Replace", lastFind)
             If what = "" Then Return
@@ -199,12 +210,14 @@ Namespace TXTextControl
             Dim withText = InputBox("Replace """ & what & """ with:", "Replace")
             If withText = "" Then Return
             Dim count = 0, i = FindFrom(what, 0)
-            While i >= 0
-                [Select](i, what.Length)
-                SelectedText = withText
-                count += 1
-                i = FindFrom(what, i + withText.Length)
-            End While
+            OneChange(Sub()
+                          While i >= 0
+                              [Select](i, what.Length)
+                              SelectedText = withText
+                              count += 1
+                              i = FindFrom(what, i + withText.Length)
+                          End While
+                      End Sub)
             MessageBox.Show(count & " replaced.", "Replace")
         End Sub
 
@@ -260,6 +273,7 @@ Namespace TXTextControl
         Public Overloads Sub FontDialog()
             Using d As New Global.System.Windows.Forms.FontDialog With {.ShowColor = True, .Font = FirstFont(), .Color = SelectionColor}
                 If d.ShowDialog(Me) = DialogResult.OK Then
+                    Snap()
                     SelectionFont = d.Font
                     SelectionColor = d.Color
                 End If
@@ -327,14 +341,16 @@ Namespace TXTextControl
             Return If(f, Font)
         End Function
 
-        ' Gives each run of one font in the selection the font change makes from it.
+        ' Gives each run of one font in the selection the font change makes from it. Only a
+        ' change of the text's fonts keeps a copy for Undo: not one of the font for typing, nor
+        ' one that leaves every font as it was.
         Friend Sub ChangeFonts(change As Func(Of Font, Font))
             Dim s = SelectionStart, n = SelLength
             If n = 0 Then
                 SelectionFont = change(FirstFont())
                 Return
             End If
-            Dim i = s
+            Dim i = s, runs As New List(Of Tuple(Of Integer, Integer, Font))
             While i < s + n
                 [Select](i, 1)
                 Dim f = If(SelectionFont, Font), j = i + 1
@@ -343,10 +359,15 @@ Namespace TXTextControl
                     If Not f.Equals(SelectionFont) Then Exit While
                     j += 1
                 End While
-                [Select](i, j - i)
-                SelectionFont = change(f)
+                runs.Add(Tuple.Create(i, j - i, f))
                 i = j
             End While
+            [Select](s, n)
+            If runs.Exists(Function(r) Not change(r.Item3).Equals(r.Item3)) Then Snap()
+            For Each r In runs
+                [Select](r.Item1, r.Item2)
+                SelectionFont = change(r.Item3)
+            Next
             [Select](s, n)
         End Sub
 
@@ -365,8 +386,12 @@ Namespace TXTextControl
         End Function
 
         ' Rewrites the head of each selected paragraph, renumbers the lists and keeps the
-        ' selection on the same text (heads change only at paragraph starts).
+        ' selection on the same text (heads change only at paragraph starts), as one change.
         Friend Sub EditParagraphs(edit As Action(Of ParaHead))
+            If editing = 0 Then
+                OneChange(Sub() EditParagraphs(edit))
+                Return
+            End If
             Dim t = Text, s = Math.Min(SelectionStart, t.Length), e = Math.Min(s + SelLength, t.Length)
             Dim a1 = PlaceOf(t, s), a2 = PlaceOf(t, e)
             Dim starts As New List(Of Integer) From {LineStart(t, s)}

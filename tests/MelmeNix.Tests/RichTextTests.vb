@@ -276,6 +276,42 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
+    ' Job 19: Undo takes back each change, text and format, one by one; Redo does them again; the menu follows.
+    <Fact>
+    Public Sub UndoesAndRedoesEachChange()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Dim bold = Function()
+                                  tc.Select(0, 5)
+                                  Return tc.Selection.Bold
+                              End Function
+                   Enter("hello world")
+                   Pick(0, 5)
+                   t.btnBold.PerformClick()
+                   t.CopyToolStripButton.PerformClick()
+                   Pick(0, 11)
+                   t.UPPERCASEToolStripMenuItem.PerformClick()
+                   tc.Select(11, 0)
+                   t.KeepFormattingToolButton.PerformClick()
+                   t.KeepFormattingToolButton.PerformClick()
+                   Assert.True(t.UndoToolStripMenuItem.Enabled)
+                   Assert.False(t.RedoToolStripMenuItem.Enabled)
+                   Dim before = {"HELLO WORLDhello", "HELLO WORLD", "hello world|True", "hello world|False", ""}
+                   For Each b In before
+                       t.Undo_stripbutton.PerformClick()
+                       Assert.Equal(b, tc.Text & If(b.Contains("|"), "|" & bold(), ""))
+                   Next
+                   Assert.False(t.UndoToolStripMenuItem.Enabled)
+                   For Each b In before.Reverse().Skip(1).Concat({"HELLO WORLDhellohello"})
+                       Assert.True(t.RedoToolStripMenuItem.Enabled)
+                       t.Redo_stripbutton.PerformClick()
+                       Assert.Equal(b, tc.Text & If(b.Contains("|"), "|" & bold(), ""))
+                   Next
+                   Assert.False(t.RedoToolStripMenuItem.Enabled)
+               End Sub)
+    End Sub
+
     ' Job 20: draft and page layout, rulers, text frame and target markers.
     <Fact>
     Public Sub ChangesTheView()
