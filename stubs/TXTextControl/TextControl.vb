@@ -202,13 +202,14 @@ Namespace TXTextControl
             End If
         End Sub
 
-        ' Replaces every match, as one change; an empty answer (or Cancel) replaces nothing.
+        ' Replaces every match, as one change; an empty replacement deletes them, and Cancel
+        ' replaces nothing.
         Public Sub Replace()
             Dim what = InputBox("Find what:", "Replace", lastFind)
             If what = "" Then Return
             lastFind = what
-            Dim withText = InputBox("Replace """ & what & """ with:", "Replace")
-            If withText = "" Then Return
+            Dim withText = Ask("Replace """ & what & """ with:", "Replace")
+            If withText Is Nothing Then Return
             Dim count = 0, i = FindFrom(what, 0)
             OneChange(Sub()
                           While i >= 0
@@ -220,6 +221,23 @@ Namespace TXTextControl
                       End Sub)
             MessageBox.Show(count & " replaced.", "Replace")
         End Sub
+
+        ' An input box whose Cancel gives Nothing, so an empty answer is told from it.
+        Private Function Ask(prompt As String, title As String) As String
+            Using f As New Form With {.Text = title, .Size = New Size(360, 150), .StartPosition = FormStartPosition.CenterParent,
+                                      .MinimizeBox = False, .MaximizeBox = False, .ShowInTaskbar = False}
+                Dim box As New TextBox With {.Dock = DockStyle.Top}
+                Dim ok As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+                Dim cancel As New Button With {.Text = "Cancel", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.Cancel}
+                f.Controls.Add(box)
+                f.Controls.Add(New Label With {.Text = prompt, .Dock = DockStyle.Top})
+                f.Controls.Add(ok)
+                f.Controls.Add(cancel)
+                f.AcceptButton = ok
+                f.CancelButton = cancel
+                Return If(f.ShowDialog(Me) = DialogResult.OK, box.Text, Nothing)
+            End Using
+        End Function
 
         Private Function FindFrom(what As String, start As Integer) As Integer
             If start >= TextLength Then Return -1

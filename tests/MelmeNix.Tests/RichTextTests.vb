@@ -312,6 +312,25 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
+    ' Job 19: an empty replacement deletes every match and says how many.
+    <Fact>
+    Public Sub ReplacesWithNothing()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim said As String = Nothing
+                   Enter("foo bar foo")
+                   UI.Answer(Sub(w) Reply(w, "foo"))
+                   UI.Answer(Sub(w) Reply(w, ""))
+                   UI.Answer(Sub(w)
+                                 said = StartTests.Said(w)
+                                 UI.Click(w, "OK")
+                             End Sub)
+                   Tab().Replace_stripbutton.PerformClick()
+                   Assert.Equal(" bar ", Tab().txcMain.Text)
+                   Assert.Equal("2 replaced.", said)
+               End Sub)
+    End Sub
+
     ' Job 20: draft and page layout, rulers, text frame and target markers.
     <Fact>
     Public Sub ChangesTheView()
