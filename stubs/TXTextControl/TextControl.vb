@@ -230,13 +230,10 @@ Namespace TXTextControl
         Private Function MakeDocument(name As String) As PrintDocument
             Dim doc As New PrintDocument With {.DocumentName = name}
             Dim ps = doc.DefaultPageSettings, m = Section.PageMargins, sz = Section.PageSize
-            ps.Landscape = Section.Landscape
             ps.Margins = New Margins(CInt(m.Left), CInt(m.Right), CInt(m.Top), CInt(m.Bottom))
-            If Section.Landscape Then
-                ps.PaperSize = New PaperSize("Custom", CInt(sz.Height), CInt(sz.Width))
-            Else
-                ps.PaperSize = New PaperSize("Custom", CInt(sz.Width), CInt(sz.Height))
-            End If
+            ' A landscape page goes as paper in its turned size: told Landscape, Mono's printing
+            ' turns every page after the first and cuts off its lines.
+            ps.PaperSize = New PaperSize("Custom", CInt(sz.Width), CInt(sz.Height))
             AddHandler doc.BeginPrint, Sub() printPos = 0
             AddHandler doc.PrintPage, AddressOf PrintPage
             Return doc
@@ -247,9 +244,16 @@ Namespace TXTextControl
             Dim ff = t.IndexOf(ChrW(12), printPos)
             Dim part = t.Substring(printPos, If(ff < 0, t.Length, ff) - printPos)
             Dim chars, lines As Integer
-            e.Graphics.MeasureString(part, Font, e.MarginBounds.Size, StringFormat.GenericDefault, chars, lines)
+            ' Mono places text right on a printer page only in points (72 to every 100 of the
+            ' margins' hundredths of an inch), and on a preview page only in the default unit.
+            Dim area As RectangleF = e.MarginBounds
+            If Not DirectCast(sender, PrintDocument).PrintController.IsPreview Then
+                e.Graphics.PageUnit = GraphicsUnit.Point
+                area = New RectangleF(area.X * 0.72F, area.Y * 0.72F, area.Width * 0.72F, area.Height * 0.72F)
+            End If
+            e.Graphics.MeasureString(part, Font, area.Size, StringFormat.GenericDefault, chars, lines)
             If part.Length > 0 Then chars = Math.Max(1, chars)
-            e.Graphics.DrawString(part.Substring(0, chars), Font, Brushes.Black, e.MarginBounds)
+            e.Graphics.DrawString(part.Substring(0, chars), Font, Brushes.Black, area)
             printPos += chars
             If printPos = ff Then printPos += 1
             e.HasMorePages = printPos < t.Length

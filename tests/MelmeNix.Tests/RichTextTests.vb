@@ -446,14 +446,15 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 10: Print Preview shows the document, Print makes a PDF, Page Setup turns the page.
+    ' Job 10: Print Preview shows the document, Page Setup turns the page, Print starts at the
+    ' margins and puts every word on the PDF, a long paragraph over two pages and a new page after.
     <Fact>
     Public Sub PrintsPreviewsAndSetsUpPages()
-        Dim spools = {Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF"), "/var/spool/cups-pdf/ANONYMOUS"}
-        Dim pdfs = Function() spools.Where(AddressOf Directory.Exists).SelectMany(Function(d) Directory.GetFiles(d)).ToList()
-        Dim before = pdfs()
+        Dim words = String.Join(" ", Enumerable.Range(1, 1000).Select(Function(i) "w" & i)), first As PointF
         UI.Fresh(1)
         UI.Run(Sub()
+                   Enter(words)
+                   Choose(Tab().btnInsert, "New page")
                    Enter("Printed")
                    Dim shown As String = Nothing
                    UI.Answer(Sub(w)
@@ -470,17 +471,15 @@ Public Class RichTextTests
                    Dim section = Tab().txcMain.Selection.SectionFormat
                    Assert.True(section.Landscape)
                    Assert.True(section.PageSize.Width > section.PageSize.Height)
-                   UI.Press("OK")
-                   UI.Main.PrintToolStripMenuItem.PerformClick()
                End Sub)
-        Dim made = pdfs().Except(before).ToList()
-        Dim waited = Diagnostics.Stopwatch.StartNew()
-        While made.Count = 0 AndAlso waited.Elapsed.TotalSeconds < 30
-            Threading.Thread.Sleep(100)
-            made = pdfs().Except(before).ToList()
-        End While
-        Assert.NotEmpty(made)
-        made.ForEach(AddressOf File.Delete)
+        Dim pages = UI.Printed(Sub()
+                                   UI.Press("OK")
+                                   UI.Main.PrintToolStripMenuItem.PerformClick()
+                               End Sub, first)
+        Assert.Equal(words & " Printed", String.Join(" ", pages))
+        Assert.Equal({"Printed", 3}, {pages.Last(), pages.Length})
+        Assert.InRange(first.X, 70, 76)
+        Assert.InRange(first.Y, 70, 76)
     End Sub
 
     ' Job 11: zoom in, out and reset from the View menu with the label following; rich text always wraps.

@@ -1,4 +1,5 @@
 Imports System.Threading
+Imports System.Text.RegularExpressions
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -57,6 +58,30 @@ Friend Module UI
                 Application.DoEvents()
             End Sub)
     End Sub
+
+    ''' <summary>Runs Work, which prints once to the PDF printer, and gives each page's words (from
+    ''' pdftotext) joined by spaces; First is where the first word starts, in points from the page's
+    ''' top left. The PDF is deleted.</summary>
+    Public Function Printed(Work As Action, Optional ByRef First As PointF = Nothing) As String()
+        Dim spool As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+        Directory.CreateDirectory(spool)
+        Dim before As String() = Directory.GetFiles(spool)
+        Run(Work)
+        Dim made As String = Nothing, pdf As String = ""
+        Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do While Not pdf.Contains("%%EOF") AndAlso watch.Elapsed.TotalSeconds < 60
+            Thread.Sleep(200)
+            made = Directory.GetFiles(spool).Except(before).FirstOrDefault()
+            If made IsNot Nothing Then pdf = File.ReadAllText(made)
+        Loop
+        Assert.True(made IsNot Nothing, "No PDF in " & spool)
+        Dim text As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & made & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim html As String = text.StandardOutput.ReadToEnd()
+        File.Delete(made)
+        Dim at As Match = Regex.Match(html, "<word xMin=""([\d.]+)"" yMin=""([\d.]+)""")
+        First = New PointF(CSng(Val(at.Groups(1).Value)), CSng(Val(at.Groups(2).Value)))
+        Return html.Split({"<page "}, StringSplitOptions.None).Skip(1).Select(Function(p) String.Join(" ", Regex.Matches(p, ">([^<]*)</word>").Cast(Of Match).Select(Function(w) w.Groups(1).Value))).ToArray()
+    End Function
 
     Private Sub Start()
         Dim ready As New ManualResetEvent(False)
