@@ -206,7 +206,8 @@ Public Class CodeEditor
 
     Private Sub pdcMain_PrintPage(sender As Object, e As PrintPageEventArgs) Handles pdcMain.PrintPage
         ' Each page takes as many of the remaining lines as fit between the margins, at least
-        ' one, in the editor's font. Long lines are not wrapped.
+        ' one, in the editor's font. A line wider than the margins wraps: the words that fit
+        ' print on one row and the rest stays for the next.
         ' Mono places text right on a printer page only in points (72 to every 100 of the
         ' margins' hundredths of an inch), and on a preview page only in the default unit.
         Dim UnitScale As Single = 1
@@ -218,8 +219,16 @@ Public Class CodeEditor
         Dim y As Single = e.MarginBounds.Top * UnitScale
 
         Do While PrintedLines < PrintLines.Length
-            e.Graphics.DrawString(PrintLines(PrintedLines), ScintillaText.Font, Brushes.Black, e.MarginBounds.Left * UnitScale, y)
-            PrintedLines += 1
+            Dim Line As String = PrintLines(PrintedLines)
+            Dim Fitted, Rows As Integer
+            e.Graphics.MeasureString(Line, ScintillaText.Font, New SizeF(e.MarginBounds.Width * UnitScale, LineHeight), StringFormat.GenericDefault, Fitted, Rows)
+            If Line <> "" Then Fitted = Math.Max(1, Fitted)
+            e.Graphics.DrawString(Line.Substring(0, Fitted), ScintillaText.Font, Brushes.Black, e.MarginBounds.Left * UnitScale, y)
+            If Fitted < Line.Length Then
+                PrintLines(PrintedLines) = Line.Substring(Fitted)
+            Else
+                PrintedLines += 1
+            End If
             y += LineHeight
             If y + LineHeight > e.MarginBounds.Bottom * UnitScale Then Exit Do
         Loop

@@ -1,6 +1,3 @@
-Imports System.Text.RegularExpressions
-Imports System.Threading
-
 ''' <summary>
 ''' The code editor's tab, made through File > New Document > Code Editor at start (UI.Fresh(0)) and
 ''' driven from the main window's menus and the tab's toolbar. Each test has its own temp folder.
@@ -176,16 +173,15 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 10: Page Setup keeps its margins, Print Preview shows the tab, Print makes a page on the PDF printer.
+    ' Job 10: Page Setup keeps its margins, Print Preview shows the tab, Print makes a page on the PDF
+    ' printer with a line wider than the page wrapped.
     <Fact>
     Public Sub PrintsPreviewsAndSetsUpPage()
-        Dim pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
-        Directory.CreateDirectory(pdfs)
-        Dim before As String() = Directory.GetFiles(pdfs)
         Dim shown As Boolean
+        Dim wide As String = String.Join(" ", Enumerable.Range(1, 60).Select(Function(i) "word" & i))
         UI.Fresh(0)
         UI.Run(Sub()
-                   Code().ScintillaText.Text = "printed line"
+                   Code().ScintillaText.Text = wide & vbLf & "printed line"
                    UI.Answer(Sub(w)
                                  For Each margin As TextBox In UI.Find(Of TextBox)(w)
                                      margin.Text = "50"
@@ -201,18 +197,9 @@ Public Class CodeEditorTests
                              End Sub)
                    UI.Main.PrintPreviewToolStripMenuItem.PerformClick()
                    Assert.True(shown)
-                   UI.Main.PrintToolStripMenuItem.PerformClick()
                End Sub)
-        Dim made As String = Nothing, pdf As String = ""
-        Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
-        Do While Not pdf.Contains("%%EOF") AndAlso watch.Elapsed.TotalSeconds < 60
-            Thread.Sleep(200)
-            made = Directory.GetFiles(pdfs).Except(before).FirstOrDefault()
-            If made IsNot Nothing Then pdf = File.ReadAllText(made)
-        Loop
-        Assert.True(made IsNot Nothing, "No PDF in " & pdfs)
-        File.Delete(made)
-        Assert.Equal(1, Regex.Matches(pdf, "/Type\s*/Page\b").Count)
+        Dim pages As String() = UI.Printed(Sub() UI.Main.PrintToolStripMenuItem.PerformClick())
+        Assert.Equal(wide & " printed line", String.Join(" | ", pages))
     End Sub
 
     ' Job 11: View > Zoom In / Zoom Out / Reset Zoom, WordWrap, Show Status Bar and Auto-Hide Menu Bar.
