@@ -58,18 +58,29 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             Add(s)
             Return s
         End Function
+
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            MyBase.InsertItem(index, item)
+            item.Owner = Me
+        End Sub
     End Class
 
     Public Class Series
         Private _name As String = ""
         Private _chartType As SeriesChartType = SeriesChartType.Column
         Private _color As Color
+        ''' <summary>The collection the series was last added to.</summary>
+        Friend Owner As SeriesCollection
 
+        ''' <summary>A name another series of its chart has is refused, as Add refuses it.</summary>
         Public Property Name As String
             Get
                 Return _name
             End Get
             Set(value As String)
+                If Owner IsNot Nothing AndAlso Owner.Contains(Me) AndAlso Owner.Any(Function(s) s IsNot Me AndAlso s.Name = value) Then
+                    Throw New ArgumentException("The chart already has an element named """ & value & """.")
+                End If
                 _name = value : Chart.Redraw()
             End Set
         End Property

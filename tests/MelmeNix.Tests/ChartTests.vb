@@ -18,6 +18,11 @@ Public Class ChartTests
                       UI.Press(f.btnRenameSeries)
                       Assert.Equal({"Series1", "Sales"}, Names(f))
                       f.cmbSeriesList.SelectedIndex = 1
+                      ' A name in use is refused as Add refuses it, so Remove and Clear Data below meet the right series.
+                      Input("Series1")
+                      Dim refused = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() UI.Press(f.btnRenameSeries))
+                      Assert.Equal("The chart already has an element named ""Series1"".", refused.InnerException.Message)
+                      Assert.Equal({"Series1", "Sales"}, Names(f))
                       Input("4")
                       UI.Press(f.btnAddData)
                       Input("6")
