@@ -184,7 +184,21 @@ Public Class CodeEditor
                     ' Mono's preview leaves its own controller on the document, so the printer's
                     ' is set each time.
                     pdcMain.PrintController = New StandardPrintController()
-                    pdcMain.Print()
+                    ' Told Landscape, Mono's printing turns every page after the first: a
+                    ' landscape page goes to the printer as paper in its turned size.
+                    Dim Page As PageSettings = pdcMain.DefaultPageSettings, Paper As PaperSize = Page.PaperSize
+                    If Page.Landscape Then
+                        Page.Landscape = False
+                        Page.PaperSize = New PaperSize(Paper.PaperName, Paper.Height, Paper.Width)
+                        Try
+                            pdcMain.Print()
+                        Finally
+                            Page.Landscape = True
+                            Page.PaperSize = Paper
+                        End Try
+                    Else
+                        pdcMain.Print()
+                    End If
                 Case 1
                     Dim preview As New PrintPreviewDialog()
                     preview.Document = pdcMain

@@ -173,16 +173,17 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 10: Page Setup keeps its margins, Print Preview shows the tab, Print makes a page on the PDF
-    ' printer with a line wider than the page wrapped.
+    ' Job 10: Page Setup keeps its margins and landscape, Print Preview shows the tab, Print makes
+    ' landscape pages on the PDF printer with a line wider than the page wrapped.
     <Fact>
     Public Sub PrintsPreviewsAndSetsUpPage()
         Dim shown As Boolean
         Dim wide As String = String.Join(" ", Enumerable.Range(1, 60).Select(Function(i) "word" & i))
         UI.Fresh(0)
         UI.Run(Sub()
-                   Code().ScintillaText.Text = wide & vbLf & "printed line"
+                   Code().ScintillaText.Text = wide & vbLf & String.Join(vbLf, Enumerable.Repeat("printed line", 40))
                    UI.Answer(Sub(w)
+                                 UI.Find(Of RadioButton)(w).First(Function(r) r.Text.Replace("&", "") = "Landscape").Checked = True
                                  For Each margin As TextBox In UI.Find(Of TextBox)(w)
                                      margin.Text = "50"
                                  Next
@@ -199,7 +200,8 @@ Public Class CodeEditorTests
                    Assert.True(shown)
                End Sub)
         Dim pages As String() = UI.Printed(Sub() UI.Main.PrintToolStripMenuItem.PerformClick())
-        Assert.Equal(wide & " printed line", String.Join(" | ", pages))
+        Assert.Equal(2, pages.Length)
+        Assert.Equal(wide & String.Concat(Enumerable.Repeat(" printed line", 40)), String.Join(" ", pages))
     End Sub
 
     ' Job 11: View > Zoom In / Zoom Out / Reset Zoom, WordWrap, Show Status Bar and Auto-Hide Menu Bar.

@@ -61,7 +61,7 @@ Friend Module UI
 
     ''' <summary>Runs Work, which prints once to the PDF printer, and gives each page's words (from
     ''' pdftotext) joined by spaces; First is where the first word starts, in points from the page's
-    ''' top left. The PDF is deleted.</summary>
+    ''' top left. No page may be turned on its side. The PDF is deleted.</summary>
     Public Function Printed(Work As Action, Optional ByRef First As PointF = Nothing) As String()
         Dim spool As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(spool)
@@ -75,6 +75,7 @@ Friend Module UI
             If made IsNot Nothing Then pdf = File.ReadAllText(made)
         Loop
         Assert.True(made IsNot Nothing, "No PDF in " & spool)
+        Assert.DoesNotContain("/Rotate 90", pdf)
         Dim text As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("pdftotext", "-bbox """ & made & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim html As String = text.StandardOutput.ReadToEnd()
         File.Delete(made)
