@@ -25,11 +25,15 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             End Get
         End Property
 
-        ' Adding an element whose name is already present throws.
-        Protected Overrides Sub InsertItem(index As Integer, item As T)
-            If Me.Any(Function(x) GetName(x) = GetName(item)) Then
-                Throw New ArgumentException("The chart already has an element named """ & GetName(item) & """.")
+        ' A name that an element other than except already has throws: on adding, and on renaming.
+        Friend Sub CheckName(name As String, except As Object)
+            If Me.Any(Function(x) Not ReferenceEquals(x, except) AndAlso GetName(x) = name) Then
+                Throw New ArgumentException("The chart already has an element named """ & name & """.")
             End If
+        End Sub
+
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
+            CheckName(GetName(item), Nothing)
             MyBase.InsertItem(index, item)
             Chart.Redraw()
         End Sub
@@ -78,9 +82,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 Return _name
             End Get
             Set(value As String)
-                If Owner IsNot Nothing AndAlso Owner.Contains(Me) AndAlso Owner.Any(Function(s) s IsNot Me AndAlso s.Name = value) Then
-                    Throw New ArgumentException("The chart already has an element named """ & value & """.")
-                End If
+                If Owner IsNot Nothing AndAlso Owner.Contains(Me) Then Owner.CheckName(value, Me)
                 _name = value : Chart.Redraw()
             End Set
         End Property

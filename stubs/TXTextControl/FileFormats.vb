@@ -250,12 +250,7 @@ Namespace TXTextControl
             Next
             tc.Text = text.ToString()
             Run.Apply(tc, runs)
-            Dim t = tc.Text, start = 0
-            For Each al In aligns
-                tc.Select(start, 0)
-                tc.SelectionAlignment = If(al = "center", Windows.Forms.HorizontalAlignment.Center, If(al = "right", Windows.Forms.HorizontalAlignment.Right, Windows.Forms.HorizontalAlignment.Left))
-                start = t.IndexOf(vbLf, start) + 1
-            Next
+            tc.SetAlignments(aligns.Select(Function(al) If(al = "center", Windows.Forms.HorizontalAlignment.Center, If(al = "right", Windows.Forms.HorizontalAlignment.Right, Windows.Forms.HorizontalAlignment.Left))))
         End Sub
 
     End Module

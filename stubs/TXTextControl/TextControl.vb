@@ -387,18 +387,7 @@ Namespace TXTextControl
                 SelectionFont = change(FirstFont())
                 Return
             End If
-            Dim i = s, runs As New List(Of Tuple(Of Integer, Integer, Font))
-            While i < s + n
-                [Select](i, 1)
-                Dim f = If(SelectionFont, Font), j = i + 1
-                While j < s + n
-                    [Select](j, 1)
-                    If Not f.Equals(SelectionFont) Then Exit While
-                    j += 1
-                End While
-                runs.Add(Tuple.Create(i, j - i, f))
-                i = j
-            End While
+            Dim runs = RunsIn(s, s + n)
             [Select](s, n)
             If runs.Exists(Function(r) Not change(r.Item3).Equals(r.Item3)) Then Snap()
             For Each r In runs
@@ -406,6 +395,34 @@ Namespace TXTextControl
                 SelectionFont = change(r.Item3)
             Next
             [Select](s, n)
+        End Sub
+
+        ' The runs of one font and colour from s up to e, read a character at a time; the
+        ' selection is left on the last character.
+        Friend Function RunsIn(s As Integer, e As Integer) As List(Of Tuple(Of Integer, Integer, Font, Color))
+            Dim i = s, runs As New List(Of Tuple(Of Integer, Integer, Font, Color))
+            While i < e
+                [Select](i, 1)
+                Dim f = If(SelectionFont, Font), c = SelectionColor, j = i + 1
+                While j < e
+                    [Select](j, 1)
+                    If Not f.Equals(SelectionFont) OrElse c <> SelectionColor Then Exit While
+                    j += 1
+                End While
+                runs.Add(Tuple.Create(i, j - i, f, c))
+                i = j
+            End While
+            Return runs
+        End Function
+
+        ' Gives the paragraphs, from the first, the alignments in turn.
+        Friend Sub SetAlignments(aligns As IEnumerable(Of Windows.Forms.HorizontalAlignment))
+            Dim t = Text, p = 0
+            For Each a In aligns
+                [Select](p, 0)
+                SelectionAlignment = a
+                p = t.IndexOf(vbLf, p) + 1
+            Next
         End Sub
 
         Friend Shared Function LineStart(t As String, pos As Integer) As Integer

@@ -110,18 +110,7 @@ Namespace TXTextControl
             start = tc.SelectionStart
             length = tc.SelLength
             images = New Dictionary(Of Char, Image)(tc.Images.Items)
-            Dim i = 0
-            While i < text.Length
-                tc.Select(i, 1)
-                Dim f = If(tc.SelectionFont, tc.Font), c = tc.SelectionColor, j = i + 1
-                While j < text.Length
-                    tc.Select(j, 1)
-                    If Not f.Equals(tc.SelectionFont) OrElse c <> tc.SelectionColor Then Exit While
-                    j += 1
-                End While
-                If Not f.Equals(tc.Font) OrElse Not (c.IsEmpty OrElse c = tc.ForeColor) Then runs.Add(Tuple.Create(i, j - i, f, c))
-                i = j
-            End While
+            runs.AddRange(tc.RunsIn(0, text.Length).Where(Function(r) Not r.Item3.Equals(tc.Font) OrElse Not (r.Item4.IsEmpty OrElse r.Item4 = tc.ForeColor)))
             Dim p = 0
             Do
                 tc.Select(p, 0)
@@ -142,14 +131,7 @@ Namespace TXTextControl
                 If Not r.Item3.Equals(tc.Font) Then tc.SelectionFont = r.Item3
                 If Not (r.Item4.IsEmpty OrElse r.Item4 = tc.ForeColor) Then tc.SelectionColor = r.Item4
             Next
-            Dim p = 0
-            For Each a In aligns
-                If a <> Windows.Forms.HorizontalAlignment.Left Then
-                    tc.Select(p, 0)
-                    tc.SelectionAlignment = a
-                End If
-                p = text.IndexOf(vbLf, p) + 1
-            Next
+            tc.SetAlignments(aligns)
             tc.Images.Items.Clear()
             For Each i In images
                 tc.Images.Items.Add(i.Key, i.Value)
