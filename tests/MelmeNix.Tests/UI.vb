@@ -65,13 +65,14 @@ Friend Module UI
     Public Function Printed(Work As Action, Optional ByRef First As PointF = Nothing) As String()
         Dim spool As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(spool)
-        Dim before As String() = Directory.GetFiles(spool)
+        ' By time, not name: a new job may take the number, and so the name, of a PDF left from before.
+        Dim since As Date = Date.UtcNow.AddSeconds(-1)
         Run(Work)
         Dim made As String = Nothing, pdf As String = ""
         Dim watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
         Do While Not pdf.Contains("%%EOF") AndAlso watch.Elapsed.TotalSeconds < 60
             Thread.Sleep(200)
-            made = Directory.GetFiles(spool).Except(before).FirstOrDefault()
+            made = Directory.GetFiles(spool).FirstOrDefault(Function(f) File.GetLastWriteTimeUtc(f) >= since)
             If made IsNot Nothing Then pdf = File.ReadAllText(made)
         Loop
         Assert.True(made IsNot Nothing, "No PDF in " & spool)
