@@ -37,7 +37,7 @@ Namespace TXTextControl
                         Case Else : body.Append("\pard ")
                     End Select
                 End If
-                Dim f = If(tc.SelectionFont, tc.Font), fc = tc.SelectionColor
+                Dim fmt = tc.FormatAt(i), f = fmt.Item1, fc = fmt.Item2
                 Dim key = f.Name & f.SizeInPoints & f.Style.ToString() & fc.ToArgb()
                 If key <> last Then
                     last = key
@@ -193,7 +193,7 @@ Namespace TXTextControl
                     close = ""
                     Continue For
                 End If
-                Dim f = If(tc.SelectionFont, tc.Font), fc = tc.SelectionColor
+                Dim fmt = tc.FormatAt(i), f = fmt.Item1, fc = fmt.Item2
                 Dim key = f.Name & f.SizeInPoints & f.Style.ToString() & fc.ToArgb()
                 If key <> last Then
                     last = key

@@ -99,7 +99,7 @@ Namespace TXTextControl
 
         Public Property ForeColor As Color
             Get
-                Return tc.SelectionColor
+                Return tc.FirstFormat().Item2
             End Get
             Set(value As Color)
                 tc.Snap()
@@ -127,22 +127,42 @@ Namespace TXTextControl
                 Dim s = tc.SelectionStart, t = other.Text
                 tc.SelectedText = t
                 For i = 0 To t.Length - 1
-                    other.Select(i, 1)
+                    Dim f = other.FormatAt(i)
                     tc.Select(s + i, 1)
-                    tc.SelectionFont = If(other.SelectionFont, other.Font)
-                    tc.SelectionColor = other.SelectionColor
+                    tc.SelectionFont = f.Item1
+                    tc.SelectionColor = f.Item2
                     If i = 0 OrElse t(i - 1) = vbLf Then tc.SelectionAlignment = other.SelectionAlignment
                 Next
                 tc.Select(s + t.Length, 0)
             End Using
         End Sub
 
+        ' The new text takes the format of the selection's first character. Mono gives it that
+        ' of the text before, and may give its format to the text after, which gets its own back.
         Public Property Text As String
             Get
                 Return tc.SelectedText
             End Get
             Set(value As String)
-                tc.SelectedText = value
+                Dim s = tc.SelectionStart, n = tc.SelLength, first = tc.FirstFormat()
+                Dim after = tc.RunsIn(s + n, tc.TextLength), d = value.Length - n
+                tc.Select(s, n)
+                tc.OneChange(
+                    Sub()
+                        tc.SelectedText = value
+                        Dim s2 = tc.SelectionStart, n2 = tc.SelLength
+                        If n > 0 Then
+                            tc.Select(s, value.Length)
+                            tc.SelectionFont = first.Item1
+                            tc.SelectionColor = first.Item2
+                        End If
+                        For Each r In after
+                            tc.Select(r.Item1 + d, r.Item2)
+                            tc.SelectionFont = r.Item3
+                            tc.SelectionColor = r.Item4
+                        Next
+                        tc.Select(s2, n2)
+                    End Sub)
             End Set
         End Property
 

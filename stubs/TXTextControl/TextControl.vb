@@ -253,9 +253,11 @@ Namespace TXTextControl
             End Using
         End Function
 
+        ' Ignores case, as the RichTextBox's Find does; that one misses a match that begins
+        ' inside a partial one.
         Private Function FindFrom(what As String, start As Integer) As Integer
             If start >= TextLength Then Return -1
-            Return MyBase.Find(what, start, RichTextBoxFinds.None)
+            Return Text.IndexOf(what, start, StringComparison.OrdinalIgnoreCase)
         End Function
 
         ' ---- Printing: the plain text in the control's font, on the section's pages ----
@@ -296,9 +298,12 @@ Namespace TXTextControl
                 e.Graphics.PageUnit = GraphicsUnit.Point
                 area = New RectangleF(area.X * 0.72F, area.Y * 0.72F, area.Width * 0.72F, area.Height * 0.72F)
             End If
-            e.Graphics.MeasureString(part, Font, area.Size, StringFormat.GenericDefault, chars, lines)
-            If part.Length > 0 Then chars = Math.Max(1, chars)
-            e.Graphics.DrawString(part.Substring(0, chars), Font, Brushes.Black, area)
+            ' Only rows that fit whole: the next row starts the next page.
+            Using whole As New StringFormat(StringFormatFlags.LineLimit)
+                e.Graphics.MeasureString(part, Font, area.Size, whole, chars, lines)
+                If part.Length > 0 Then chars = Math.Max(1, chars)
+                e.Graphics.DrawString(part.Substring(0, chars), Font, Brushes.Black, area, whole)
+            End Using
             printPos += chars
             If printPos = ff Then printPos += 1
             e.HasMorePages = printPos < t.Length
@@ -359,6 +364,11 @@ Namespace TXTextControl
             MyBase.Select(start, length)
         End Sub
 
+        ' Mono's SelectAll selects nothing with the input position on an empty last line.
+        Public Shadows Sub SelectAll()
+            [Select](0, TextLength)
+        End Sub
+
         ' Mono's SelectionLength counts each line break twice; the selected text does not.
         Friend ReadOnly Property SelLength As Integer
             Get
@@ -366,16 +376,38 @@ Namespace TXTextControl
             End Get
         End Property
 
-        ' The font of the selection, or of its first character when it mixes fonts.
+        ' The font of the selection's first character, or at the input position.
         Friend Function FirstFont() As Font
-            Dim f = SelectionFont
-            If f Is Nothing AndAlso SelectionLength > 0 Then
-                Dim s = SelectionStart, n = SelLength
-                [Select](s, 1)
-                f = SelectionFont
-                [Select](s, n)
+            Return FirstFormat().Item1
+        End Function
+
+        ' Its font and colour. Mono gives none at an input position on an empty last line after
+        ' a change of format: there the character before it is read.
+        Friend Function FirstFormat() As Tuple(Of Font, Color)
+            Dim s = SelectionStart, n = SelLength, i = s
+            If n = 0 Then
+                Try
+                    Return Tuple.Create(If(SelectionFont, Font), SelectionColor)
+                Catch ex As NullReferenceException
+                    If s = 0 Then Return Tuple.Create(Font, ForeColor)
+                    i = s - 1
+                End Try
             End If
-            Return If(f, Font)
+            Dim f = FormatAt(i)
+            [Select](s, n)
+            Return f
+        End Function
+
+        ' The font and colour of the character at i, which is left selected. Mono's RichTextBox
+        ' reads the text's last character with the format of the one before it; the RTF it
+        ' writes of it is right, and is read back in a box of its own.
+        Friend Function FormatAt(i As Integer) As Tuple(Of Font, Color)
+            [Select](i, 1)
+            If i < TextLength - 1 Then Return Tuple.Create(If(SelectionFont, Font), SelectionColor)
+            Using box As New RichTextBox With {.Rtf = SelectedRtf}
+                box.Select(0, 1)
+                Return Tuple.Create(If(box.SelectionFont, Font), box.SelectionColor)
+            End Using
         End Function
 
         ' Gives each run of one font in the selection the font change makes from it. Only a
@@ -402,14 +434,13 @@ Namespace TXTextControl
         Friend Function RunsIn(s As Integer, e As Integer) As List(Of Tuple(Of Integer, Integer, Font, Color))
             Dim i = s, runs As New List(Of Tuple(Of Integer, Integer, Font, Color))
             While i < e
-                [Select](i, 1)
-                Dim f = If(SelectionFont, Font), c = SelectionColor, j = i + 1
+                Dim f = FormatAt(i), j = i + 1
                 While j < e
-                    [Select](j, 1)
-                    If Not f.Equals(SelectionFont) OrElse c <> SelectionColor Then Exit While
+                    Dim g = FormatAt(j)
+                    If Not f.Item1.Equals(g.Item1) OrElse f.Item2 <> g.Item2 Then Exit While
                     j += 1
                 End While
-                runs.Add(Tuple.Create(i, j - i, f, c))
+                runs.Add(Tuple.Create(i, j - i, f.Item1, f.Item2))
                 i = j
             End While
             Return runs

@@ -19,6 +19,12 @@ Friend Module Rich
         Raise(Tab().txcMain, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
     End Sub
 
+    ''' <summary>Clicks in the text Y pixels from its top.</summary>
+    Public Sub ClickAt(Y As Integer)
+        Raise(Tab().txcMain, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, Y, 0))
+        Raise(Tab().txcMain, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, Y, 0))
+    End Sub
+
     Private Sub Raise(Target As Control, Name As String, e As EventArgs)
         GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
     End Sub
@@ -276,6 +282,73 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
+    ' Jobs 15, 19: Select All takes the whole text with the input position on an empty last line;
+    ' after a change of its format, a click there reads the format at the input position.
+    <Fact>
+    Public Sub SelectsAllAndReadsTheLastLine()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab()
+                   Enter("plain text" & vbLf)
+                   t.SelectAllToolStripMenuItem.PerformClick()
+                   Assert.Equal("plain text" & vbLf, t.txcMain.SelectedText)
+                   t.btnBold.PerformClick()
+                   ClickAt(200)
+                   Assert.Equal(11, t.txcMain.SelectionStart)
+                   Assert.True(t.btnBold.Checked)
+               End Sub)
+    End Sub
+
+    ' Job 19: the new case takes the format of the selection's first character; the text after keeps its own.
+    <Fact>
+    Public Sub ChangesCaseKeepingFormats()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), s = t.txcMain.Selection
+                   Enter("plain bold red end")
+                   Pick(6, 4)
+                   t.btnBold.PerformClick()
+                   Pick(11, 3)
+                   AnswerColour()
+                   t.btnFontColour.PerformClick()
+                   t.txcMain.Select(8, 0)
+                   Enter("x")
+                   t.Undo_stripbutton.PerformClick()
+                   Pick(6, 8)
+                   t.UPPERCASEToolStripMenuItem.PerformClick()
+                   Assert.Equal("plain BOLD RED end", t.txcMain.Text)
+                   Pick(11, 3)
+                   Assert.True(s.Bold)
+                   Assert.NotEqual(LightRed, s.ForeColor.ToArgb())
+                   Pick(14, 4)
+                   Assert.False(s.Bold)
+                   Assert.NotEqual(LightRed, s.ForeColor.ToArgb())
+               End Sub)
+    End Sub
+
+    ' Job 19: Find and Replace take a match that begins inside a partial one.
+    <Fact>
+    Public Sub FindsMatchesInsidePartialOnes()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim tc = Tab().txcMain, said As String = Nothing
+                   Enter("with  cat xaaab yaab")
+                   tc.Select(0, 0)
+                   UI.Answer(Sub(w) Reply(w, " CAT"))
+                   Tab().Find_stripbutton.PerformClick()
+                   Assert.Equal(5, tc.SelectionStart)
+                   UI.Answer(Sub(w) Reply(w, "aab"))
+                   UI.Answer(Sub(w) Reply(w, "Q"))
+                   UI.Answer(Sub(w)
+                                 said = StartTests.Said(w)
+                                 UI.Click(w, "OK")
+                             End Sub)
+                   Tab().Replace_stripbutton.PerformClick()
+                   Assert.Equal("with  cat xaQ yQ", tc.Text)
+                   Assert.Equal("2 replaced.", said)
+               End Sub)
+    End Sub
+
     ' Job 19: Undo takes back each change, text and format, one by one; Redo does them again; the menu follows.
     <Fact>
     Public Sub UndoesAndRedoesEachChange()
@@ -466,16 +539,23 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Jobs 6, 15: a one-character run and words-only underline come back from an .rtf file.
+    ' Jobs 6, 15: one-character runs, the text's last character too, and words-only underline
+    ' come back from an .rtf file.
     <Fact>
     Public Sub RtfKeepsOneCharacterRuns()
         InFolder(Sub(dir)
                      Dim t = Tab()
-                     Enter("aXb Alpha beta gamma")
+                     Enter("aXb Alpha beta gamma Z")
                      Pick(1, 1)
                      t.btnBold.PerformClick()
                      Pick(4, 16)
                      t.SingleWordsOnlyToolStripMenuItem.PerformClick()
+                     Pick(21, 1)
+                     t.btnBold.PerformClick()
+                     AnswerColour()
+                     t.btnFontColour.PerformClick()
+                     Pick(21, 1)
+                     Assert.True(t.btnBold.Checked)
                      UI.PickFile(Path.Combine(dir, "x.rtf"))
                      UI.Main.SaveAsToolStripMenuItem.PerformClick()
                      UI.PickFile(Path.Combine(dir, "x.rtf"))
@@ -487,6 +567,9 @@ Public Class RichTextTests
                      Assert.False(s.Bold)
                      Pick(4, 16)
                      Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
+                     Pick(21, 1)
+                     Assert.True(s.Bold)
+                     Assert.Equal(LightRed, s.ForeColor.ToArgb())
                  End Sub)
     End Sub
 
@@ -603,10 +686,11 @@ Public Class RichTextTests
     End Sub
 
     ' Job 10: Print Preview shows the document, Page Setup turns the page, Print starts at the
-    ' margins and puts every word on the PDF, a long paragraph over two pages and a new page after.
+    ' margins and puts every word on the PDF, a long paragraph over two pages in rows that fit
+    ' whole within the margins, and a new page after.
     <Fact>
     Public Sub PrintsPreviewsAndSetsUpPages()
-        Dim words = String.Join(" ", Enumerable.Range(1, 1000).Select(Function(i) "w" & i)), first As PointF
+        Dim words = String.Join(" ", Enumerable.Range(1, 1000).Select(Function(i) "w" & i)), first As PointF, lowest As Single
         UI.Fresh(1)
         UI.Run(Sub()
                    Enter(words)
@@ -631,11 +715,13 @@ Public Class RichTextTests
         Dim pages = UI.Printed(Sub()
                                    UI.Press("OK")
                                    UI.Main.PrintToolStripMenuItem.PerformClick()
-                               End Sub, first)
+                               End Sub, first, lowest)
         Assert.Equal(words & " Printed", String.Join(" ", pages))
         Assert.Equal({"Printed", 3}, {pages.Last(), pages.Length})
         Assert.InRange(first.X, 70, 76)
         Assert.InRange(first.Y, 70, 76)
+        ' Letter turned is 612 points high; the bottom margin is an inch.
+        Assert.InRange(lowest, 500, 540)
     End Sub
 
     ' Job 11: zoom in, out and reset from the View menu with the label following; rich text always wraps.

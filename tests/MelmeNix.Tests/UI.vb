@@ -61,8 +61,8 @@ Friend Module UI
 
     ''' <summary>Runs Work, which prints once to the PDF printer, and gives each page's words (from
     ''' pdftotext) joined by spaces; First is where the first word starts, in points from the page's
-    ''' top left. No page may be turned on its side. The PDF is deleted.</summary>
-    Public Function Printed(Work As Action, Optional ByRef First As PointF = Nothing) As String()
+    ''' top left, and Lowest the lowest bottom of a word. No page may be turned on its side. The PDF is deleted.</summary>
+    Public Function Printed(Work As Action, Optional ByRef First As PointF = Nothing, Optional ByRef Lowest As Single = 0) As String()
         Dim spool As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Directory.CreateDirectory(spool)
         ' By time, not name: a new job may take the number, and so the name, of a PDF left from before.
@@ -82,6 +82,7 @@ Friend Module UI
         File.Delete(made)
         Dim at As Match = Regex.Match(html, "<word xMin=""([\d.]+)"" yMin=""([\d.]+)""")
         First = New PointF(CSng(Val(at.Groups(1).Value)), CSng(Val(at.Groups(2).Value)))
+        Lowest = Regex.Matches(html, "yMax=""([\d.]+)""").Cast(Of Match).Max(Function(m) CSng(Val(m.Groups(1).Value)))
         Return html.Split({"<page "}, StringSplitOptions.None).Skip(1).Select(Function(p) String.Join(" ", Regex.Matches(p, ">([^<]*)</word>").Cast(Of Match).Select(Function(w) w.Groups(1).Value))).ToArray()
     End Function
 
