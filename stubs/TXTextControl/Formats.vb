@@ -137,31 +137,22 @@ Namespace TXTextControl
             End Using
         End Sub
 
-        ' The new text takes the format of the selection's first character. Mono gives it that
-        ' of the text before, and may give its format to the text after, which gets its own back.
+        ' The new text takes the format of the selection's first character; Mono gives it that
+        ' of the text before.
         Public Property Text As String
             Get
                 Return tc.SelectedText
             End Get
             Set(value As String)
                 Dim s = tc.SelectionStart, n = tc.SelLength, first = tc.FirstFormat()
-                Dim after = tc.RunsIn(s + n, tc.TextLength), d = value.Length - n
-                tc.Select(s, n)
                 tc.OneChange(
                     Sub()
                         tc.SelectedText = value
-                        Dim s2 = tc.SelectionStart, n2 = tc.SelLength
-                        If n > 0 Then
-                            tc.Select(s, value.Length)
-                            tc.SelectionFont = first.Item1
-                            tc.SelectionColor = first.Item2
-                        End If
-                        For Each r In after
-                            tc.Select(r.Item1 + d, r.Item2)
-                            tc.SelectionFont = r.Item3
-                            tc.SelectionColor = r.Item4
-                        Next
-                        tc.Select(s2, n2)
+                        If n = 0 Then Return
+                        tc.Select(s, value.Length)
+                        tc.SelectionFont = first.Item1
+                        tc.SelectionColor = first.Item2
+                        tc.Select(s + value.Length, 0)
                     End Sub)
             End Set
         End Property

@@ -145,10 +145,17 @@ Namespace TXTextControl
         End Sub
 
         ' Overwrite mode: a typed character takes the place of the next one.
+        ' The selection a key takes away goes first, as DeleteSelection does it; backspace takes
+        ' only the selection.
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
-            If Not Char.IsControl(e.KeyChar) OrElse (vbBack & vbCr & vbTab).Contains(e.KeyChar) Then Typed()
+            Dim key = Not Char.IsControl(e.KeyChar) OrElse (vbBack & vbCr & vbTab).Contains(e.KeyChar)
+            If key Then Typed()
             If InsertionMode = InsertionMode.Overwrite AndAlso SelectionLength = 0 AndAlso Not Char.IsControl(e.KeyChar) _
                 AndAlso SelectionStart < TextLength AndAlso Text(SelectionStart) <> vbLf Then SelectionLength = 1
+            If key AndAlso SelLength > 0 Then
+                DeleteSelection()
+                e.Handled = e.KeyChar = vbBack
+            End If
             MyBase.OnKeyPress(e)
         End Sub
 
@@ -160,6 +167,7 @@ Namespace TXTextControl
                 Dim rest = Text.Length - SelectionStart - SelLength
                 OneChange(Sub()
                               Snap()
+                              DeleteSelection()
                               MyBase.Paste()
                           End Sub)
                 [Select](Text.Length - rest, 0)

@@ -64,13 +64,28 @@ Namespace TXTextControl
             End Get
             Set(value As String)
                 If value <> "" OrElse SelLength > 0 Then Snap()
+                DeleteSelection()
                 MyBase.SelectedText = value
             End Set
         End Property
 
         Public Shadows Sub Cut()
             Snap()
-            MyBase.Cut()
+            Copy()
+            DeleteSelection()
+        End Sub
+
+        ' Mono's RichTextBox breaks its text, so that painting it fails, when one deletion
+        ' takes three runs of different formats up to the end of the last: the selection goes
+        ' a run at a time, from the last.
+        Friend Sub DeleteSelection()
+            Dim s = SelectionStart, runs = RunsIn(s, s + SelLength)
+            runs.Reverse()
+            For Each r In runs
+                [Select](r.Item1, r.Item2)
+                MyBase.SelectedText = ""
+            Next
+            [Select](s, 0)
         End Sub
 
         ' A typed key keeps a copy unless it goes on where the last one left the input position.
@@ -90,7 +105,11 @@ Namespace TXTextControl
                 Case Keys.Control Or Keys.V, Keys.Shift Or Keys.Insert : Paste(ClipboardFormat.RichText)
                 Case Else
                     e.Handled = False
-                    If e.KeyCode = Keys.Delete Then Typed()
+                    If e.KeyCode = Keys.Delete Then
+                        Typed()
+                        e.Handled = SelLength > 0
+                        DeleteSelection()
+                    End If
             End Select
             MyBase.OnKeyDown(e)
         End Sub

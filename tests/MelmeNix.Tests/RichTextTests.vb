@@ -25,6 +25,12 @@ Friend Module Rich
         Raise(Tab().txcMain, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, Y, 0))
     End Sub
 
+    ''' <summary>Sends the text a key message (WM_KEYDOWN or WM_CHAR), as the keyboard does.</summary>
+    Public Sub Key(Msg As Integer, Code As Integer)
+        Dim tc = Tab().txcMain
+        GetType(TextControl).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tc, {Message.Create(tc.Handle, Msg, New IntPtr(Code), IntPtr.Zero)})
+    End Sub
+
     Private Sub Raise(Target As Control, Name As String, e As EventArgs)
         GetType(Control).GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {e})
     End Sub
@@ -317,12 +323,38 @@ Public Class RichTextTests
                    Pick(6, 8)
                    t.UPPERCASEToolStripMenuItem.PerformClick()
                    Assert.Equal("plain BOLD RED end", t.txcMain.Text)
+                   t.txcMain.Refresh()
                    Pick(11, 3)
                    Assert.True(s.Bold)
                    Assert.NotEqual(LightRed, s.ForeColor.ToArgb())
                    Pick(14, 4)
                    Assert.False(s.Bold)
                    Assert.NotEqual(LightRed, s.ForeColor.ToArgb())
+               End Sub)
+    End Sub
+
+    ' Job 19: a key over a selection of several formats takes it away whole; the text after keeps its format and paints.
+    <Fact>
+    Public Sub KeysReplaceMixedSelections()
+        UI.Fresh(1)
+        UI.Run(Sub()
+                   Dim t = Tab(), tc = t.txcMain
+                   Enter("plain bold red end")
+                   Pick(6, 4)
+                   t.btnBold.PerformClick()
+                   Pick(11, 3)
+                   AnswerColour()
+                   t.btnFontColour.PerformClick()
+                   For Each k In {"258|88|plain X end", "258|8|plain  end", "256|46|plain  end"}
+                       Dim p = k.Split("|"c)
+                       Pick(6, 8)
+                       Key(CInt(p(0)), CInt(p(1)))
+                       tc.Refresh()
+                       Assert.Equal(p(2), tc.Text)
+                       Pick(tc.TextLength - 3, 3)
+                       Assert.NotEqual(LightRed, tc.Selection.ForeColor.ToArgb())
+                       t.Undo_stripbutton.PerformClick()
+                   Next
                End Sub)
     End Sub
 
