@@ -15,13 +15,13 @@ Namespace TXTextControl
     ' character, so none is written.
     Friend Module RtfFormat
 
-        ' Selects each character of the text in turn and gives its index; the selection is
-        ' put back at the end. The RTF and HTML writers read the formats from it.
-        Public Iterator Function Walk(tc As TextControl) As IEnumerable(Of Integer)
+        ' Selects each character of the text in turn and gives its index, font and colour; the
+        ' selection is put back at the end. The RTF and HTML writers read the formats from it.
+        Public Iterator Function Walk(tc As TextControl) As IEnumerable(Of Tuple(Of Integer, Font, Color))
             Dim s0 = tc.SelectionStart, n0 = tc.SelLength
             For i = 0 To tc.Text.Length - 1
-                tc.Select(i, 1)
-                Yield i
+                Dim fmt = tc.FormatAt(i)
+                Yield Tuple.Create(i, fmt.Item1, fmt.Item2)
             Next
             tc.Select(s0, n0)
         End Function
@@ -29,7 +29,8 @@ Namespace TXTextControl
         Public Function Write(tc As TextControl) As String
             Dim fonts As New List(Of String), colors As New List(Of Color), body As New StringBuilder
             Dim t = tc.Text, last = ""
-            For Each i In Walk(tc)
+            For Each w In Walk(tc)
+                Dim i = w.Item1
                 If i = 0 OrElse t(i - 1) = vbLf Then
                     Select Case tc.SelectionAlignment
                         Case Windows.Forms.HorizontalAlignment.Center : body.Append("\pard\qc ")
@@ -37,7 +38,7 @@ Namespace TXTextControl
                         Case Else : body.Append("\pard ")
                     End Select
                 End If
-                Dim fmt = tc.FormatAt(i), f = fmt.Item1, fc = fmt.Item2
+                Dim f = w.Item2, fc = w.Item3
                 Dim key = f.Name & f.SizeInPoints & f.Style.ToString() & fc.ToArgb()
                 If key <> last Then
                     last = key
@@ -182,7 +183,8 @@ Namespace TXTextControl
         Public Function Write(tc As TextControl) As String
             Dim sb As New StringBuilder("<!DOCTYPE html>" & vbCrLf & "<html><head><meta charset=""utf-8""></head><body>" & vbCrLf)
             Dim t = tc.Text, last = "", close = ""
-            For Each i In RtfFormat.Walk(tc)
+            For Each w In RtfFormat.Walk(tc)
+                Dim i = w.Item1
                 If i = 0 OrElse t(i - 1) = vbLf Then
                     Dim al = tc.SelectionAlignment
                     sb.Append(If(al = Windows.Forms.HorizontalAlignment.Left, "<p>", "<p style=""text-align:" & al.ToString().ToLower() & """>"))
@@ -193,7 +195,7 @@ Namespace TXTextControl
                     close = ""
                     Continue For
                 End If
-                Dim fmt = tc.FormatAt(i), f = fmt.Item1, fc = fmt.Item2
+                Dim f = w.Item2, fc = w.Item3
                 Dim key = f.Name & f.SizeInPoints & f.Style.ToString() & fc.ToArgb()
                 If key <> last Then
                     last = key

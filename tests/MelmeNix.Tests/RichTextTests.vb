@@ -70,6 +70,19 @@ Friend Module Rich
         UI.Click(w, "OK")
     End Sub
 
+    ''' <summary>Replaces What with With from the toolbar and gives what the program then says.</summary>
+    Public Function ReplaceAll(What As String, [With] As String) As String
+        Dim said As String = Nothing
+        UI.Answer(Sub(w) Reply(w, What))
+        UI.Answer(Sub(w) Reply(w, [With]))
+        UI.Answer(Sub(w)
+                      said = StartTests.Said(w)
+                      UI.Click(w, "OK")
+                  End Sub)
+        Tab().Replace_stripbutton.PerformClick()
+        Return said
+    End Function
+
     ''' <summary>Answers a colour dialog with its light red square.</summary>
     Public Sub AnswerColour()
         UI.Answer(Sub(w)
@@ -280,10 +293,7 @@ Public Class RichTextTests
                    t.Find_stripbutton.PerformClick()
                    Assert.Equal(6, tc.SelectionStart)
                    Assert.Equal("WORLD", tc.SelectedText)
-                   UI.Answer(Sub(w) Reply(w, "hello"))
-                   UI.Answer(Sub(w) Reply(w, "bye"))
-                   UI.Press("OK")
-                   t.Replace_stripbutton.PerformClick()
+                   ReplaceAll("hello", "bye")
                    Assert.Equal("bye WORLDbyebye", tc.Text)
                End Sub)
     End Sub
@@ -363,21 +373,14 @@ Public Class RichTextTests
     Public Sub FindsMatchesInsidePartialOnes()
         UI.Fresh(1)
         UI.Run(Sub()
-                   Dim tc = Tab().txcMain, said As String = Nothing
+                   Dim tc = Tab().txcMain
                    Enter("with  cat xaaab yaab")
                    tc.Select(0, 0)
                    UI.Answer(Sub(w) Reply(w, " CAT"))
                    Tab().Find_stripbutton.PerformClick()
                    Assert.Equal(5, tc.SelectionStart)
-                   UI.Answer(Sub(w) Reply(w, "aab"))
-                   UI.Answer(Sub(w) Reply(w, "Q"))
-                   UI.Answer(Sub(w)
-                                 said = StartTests.Said(w)
-                                 UI.Click(w, "OK")
-                             End Sub)
-                   Tab().Replace_stripbutton.PerformClick()
+                   Assert.Equal("2 replaced.", ReplaceAll("aab", "Q"))
                    Assert.Equal("with  cat xaQ yQ", tc.Text)
-                   Assert.Equal("2 replaced.", said)
                End Sub)
     End Sub
 
@@ -422,17 +425,9 @@ Public Class RichTextTests
     Public Sub ReplacesWithNothing()
         UI.Fresh(1)
         UI.Run(Sub()
-                   Dim said As String = Nothing
                    Enter("foo bar foo")
-                   UI.Answer(Sub(w) Reply(w, "foo"))
-                   UI.Answer(Sub(w) Reply(w, ""))
-                   UI.Answer(Sub(w)
-                                 said = StartTests.Said(w)
-                                 UI.Click(w, "OK")
-                             End Sub)
-                   Tab().Replace_stripbutton.PerformClick()
+                   Assert.Equal("2 replaced.", ReplaceAll("foo", ""))
                    Assert.Equal(" bar ", Tab().txcMain.Text)
-                   Assert.Equal("2 replaced.", said)
                End Sub)
     End Sub
 
