@@ -87,18 +87,18 @@ Public Class CInputBox
         'Check if validation is even required
         If Validation_State = 0 Then Return True
 
-        ' The String is narrowed to a Char here, so only the first character is checked: for state
-        ' 1, "a1" passes and "1a" fails. State 2 works the same way with letters.
+        ' Every character is checked: for state 1, "a1" fails as "1a" does. State 2 works the same
+        ' way with letters.
         If Validation_State = 1 Then
             'Check for numbers and symbols here
-            If Char.IsNumber(txtInput.Text) = True Or Char.IsSymbol(txtInput.Text) = True Then
+            If txtInput.Text.Any(Function(c) Char.IsNumber(c) = True Or Char.IsSymbol(c) = True) Then
                 'Warn the user
                 CMsgBox.Show("Invalid character entered into the textbox. Numbers are not allowed, please remove it from the textbox.", "Invalid Character", "OK", MessageBoxButtons.OK, MessageBoxIcon.Error, "No", "Cancel")
                 Return False
             End If
         ElseIf Validation_State = 2 Then
             'Check for letters and symbols here
-            If Char.IsLetter(txtInput.Text) = True Or Char.IsSymbol(txtInput.Text) = True Then
+            If txtInput.Text.Any(Function(c) Char.IsLetter(c) = True Or Char.IsSymbol(c) = True) Then
                 'Warn the user
                 CMsgBox.Show("Invalid character entered into the textbox. Letters are not allowed, please remove it from the textbox.", "Invalid Character", "OK", MessageBoxButtons.OK, MessageBoxIcon.Error, "No", "Cancel")
                 Return False

@@ -15,9 +15,14 @@ Public Class ChartForm
             ' e.g. "Series3" when two series exist.
             Dim Ans As String = CInputBox.GetInput("Enter the name of the new series.", "Series" + (chtMain.Series.Count + 1).ToString, "New Series", MessageBoxIcon.None, "OK", "Cancel", 0)
             If Ans <> "cx.False" Then
-                ' Series names are unique within a chart, so adding a name that already exists
-                ' throws.
-                chtMain.Series.Add(Ans)
+                ' Series names are unique within a chart, so a name that already exists is refused
+                ' with a message.
+                Try
+                    chtMain.Series.Add(Ans)
+                Catch ex As ArgumentException
+                    CMsgBox.Show("Couldn't add the series! " & ex.Message, "New Series", "OK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, "No", "Cancel")
+                    Exit Sub
+                End Try
                 ' cmbSeriesList is kept in the same order as chtMain.Series, so most handlers use
                 ' its SelectedIndex directly as the series index. Anything that adds, removes or
                 ' reorders series must keep both in step, or call AddItems to rebuild the list
@@ -71,7 +76,12 @@ Public Class ChartForm
         If Ans <> "cx.False" Then
             ' The combo holds copies of the names, so it is rebuilt after a rename to show the new
             ' one.
-            chtMain.Series(cmbSeriesList.SelectedIndex).Name = Ans
+            ' A name another series has, or no series selected, is refused with a message.
+            Try
+                chtMain.Series(cmbSeriesList.SelectedIndex).Name = Ans
+            Catch ex As ArgumentException
+                CMsgBox.Show("Couldn't rename the series! " & ex.Message, "Rename Series", "OK", MessageBoxButtons.OK, MessageBoxIcon.Exclamation, "No", "Cancel")
+            End Try
             AddItems()
         End If
     End Sub
@@ -127,14 +137,17 @@ Public Class ChartForm
         lblTilt.Text = chtMain.ChartAreas("ChartArea1").Area3DStyle.Inclination.ToString
         chkInvertWall.Checked = chtMain.ChartAreas("ChartArea1").Area3DStyle.IsRightAngleAxes
 
-        ' The border box is only ever ticked here, never cleared.
+        ' The border boxes are ticked for a solid border and cleared for any other.
         If chtMain.ChartAreas("ChartArea1").BorderDashStyle = ChartDashStyle.Solid Then
             chkShowBorder.Checked = True
+        Else
+            chkShowBorder.Checked = False
         End If
 
-        ' The legend border box is only ever ticked here, never cleared.
         If chtMain.Legends("Default").BorderDashStyle = ChartDashStyle.Solid Then
             chkLegendBorder.Checked = True
+        Else
+            chkLegendBorder.Checked = False
         End If
     End Sub
 
@@ -144,6 +157,8 @@ Public Class ChartForm
     ''' the old point's colour and axis label are not carried over.
     ''' </summary>
     Private Sub btnAddtoPoint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddtoPoint.Click
+        ' Nothing happens unless a point is selected, as after its series' data is cleared.
+        If cmbPointRemove.SelectedIndex < 0 Then Exit Sub
         Dim Ans As String = CInputBox.GetInput("Enter your data into the box below. Only numbers may be entered into the chart.", "", "Add Data", MessageBoxIcon.None, "OK", "Cancel", 2)
         If Ans <> "cx.False" Then
             ' The index is read once so removal and insertion use the same slot. The point count
@@ -159,19 +174,20 @@ Public Class ChartForm
     ''' because the count drops by one.
     ''' </summary>
     Private Sub btnDeleteAtPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDeleteAtPoint.Click
+        If cmbPointRemove.SelectedIndex < 0 Then Exit Sub
         If CMsgBox.Show("Are you sure you want to remove the data from this point? All data in it will be lost forever!", "Delete Data", "OK", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, "No", "Cancel") = Windows.Forms.DialogResult.Yes Then
-            ' A duplicated point appears twice in the series, so it is removed by its place.
             chtMain.Series(cmbSeriesList.SelectedIndex).Points.RemoveAt(cmbPointRemove.SelectedIndex)
             GetPoints()
         End If
     End Sub
 
     ''' <summary>
-    ''' The selected point is appended at the end of the series.
+    ''' A copy of the selected point is appended at the end of the series.
     ''' </summary>
     Private Sub btnDuplicate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDuplicate.Click
+        If cmbPointRemove.SelectedIndex < 0 Then Exit Sub
         Dim p As DataVisualization.Charting.DataPoint = chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointRemove.SelectedIndex)
-        chtMain.Series(cmbSeriesList.SelectedIndex).Points.Add(p)
+        chtMain.Series(cmbSeriesList.SelectedIndex).Points.Add(p.Clone())
         GetPoints()
     End Sub
 
@@ -226,6 +242,7 @@ Public Class ChartForm
     ''' This colours only the selected point; the series colour is left unchanged.
     ''' </summary>
     Private Sub btnSetPointColour_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPointColour.Click
+        If cmbPointRemove.SelectedIndex < 0 Then Exit Sub
         Dim clrDlg As New ColorDialog
         clrDlg.Color = chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointRemove.SelectedIndex).Color
         If clrDlg.ShowDialog = DialogResult.OK Then
@@ -478,7 +495,7 @@ Public Class ChartForm
     End Sub
 
     Private Sub btnSetX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetX.Click
-        Dim Ans As String = CInputBox.GetInput("Enter your new point name.", chtMain.ChartAreas("ChartArea1").AxisY.Title, "Name points", MessageBoxIcon.None, "OK", "Cancel", 0)
+        Dim Ans As String = CInputBox.GetInput("Enter your new point name.", If(cmbPointsX.SelectedIndex < 0, "", chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointsX.SelectedIndex).AxisLabel), "Name points", MessageBoxIcon.None, "OK", "Cancel", 0)
         If Ans <> "cx.False" Then
             Try
                 ' An invalid point index, such as -1 when the series has no points, lands in the
@@ -506,6 +523,7 @@ Public Class ChartForm
     ''' value it just read.
     ''' </summary>
     Private Sub chkShowCount_CheckChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkShowCount.CheckedChanged
+        If cmbPointsX.SelectedIndex < 0 Then Exit Sub
         chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointsX.SelectedIndex).IsValueShownAsLabel = chkShowCount.Checked
     End Sub
 
@@ -522,15 +540,14 @@ Public Class ChartForm
     ''' <summary>
     ''' Both point lists show 1-based numbers while their SelectedIndex is the 0-based point index.
     ''' For example, three points list as "1","2","3", and picking "1" means Points(0). With no
-    ''' series selected, the lookup throws before the lists are cleared, and the empty Catch leaves
-    ''' both lists as they were.
+    ''' series selected, the lists are cleared, then the lookup throws into the empty Catch.
     ''' </summary>
     Private Sub GetPoints() 'Fill the labels and values in Point to make it easy for the user to work with.
         Try
-            Dim Count As Integer = chtMain.Series(cmbSeriesList.SelectedIndex).Points.Count
-            Dim I As Integer
             cmbPointsX.Items.Clear()
             cmbPointRemove.Items.Clear()
+            Dim Count As Integer = chtMain.Series(cmbSeriesList.SelectedIndex).Points.Count
+            Dim I As Integer
             While I < Count
                 cmbPointsX.Items.Add(I + 1)
                 cmbPointRemove.Items.Add(I + 1)
@@ -702,8 +719,14 @@ Public Class ChartForm
             reader.XmlResolver = Nothing
             ' Serializer.Load replaces the chart's contents. Every handler looks up the area as
             ' "ChartArea1" and the legend as "Default", so a loaded file must keep those names.
-            chtMain.Serializer.Load(reader)
-            reader.Close()
+            ' A file that is no chart is refused with a message, and closed either way.
+            Try
+                chtMain.Serializer.Load(reader)
+            Catch ex As Exception
+                CMsgBox.Show("Couldn't load this chart! " & ex.Message, "Load Chart", "OK", MessageBoxButtons.OK, MessageBoxIcon.Error, "No", "Cancel")
+            Finally
+                reader.Close()
+            End Try
         End If
         ' This runs even when the dialog is cancelled; it then just re-syncs the controls with the
         ' unchanged chart.

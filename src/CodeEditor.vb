@@ -104,6 +104,8 @@ Public Class CodeEditor
             ' prompt is skipped entirely when opening into a new tab.
             If saveResult = DialogResult.Yes Then
                 SaveChanges()
+                ' A Save As cancelled or a save that failed keeps the changes, and opens nothing.
+                If IsModified = True Then Exit Sub
             ElseIf saveResult <> DialogResult.No Then
                 Exit Sub
             End If
@@ -141,6 +143,8 @@ Public Class CodeEditor
 
         Catch ex As Exception
             MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The tab stays, so a later save does not close it.
+            IsClosing = False
         End Try
     End Sub
 
@@ -165,6 +169,7 @@ Public Class CodeEditor
                 End If
             Catch ex As Exception
                 MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                IsClosing = False
             End Try
         Else
             ' Cancelling the save dialog keeps the tab open, like Cancel in the close prompt.

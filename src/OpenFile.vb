@@ -7,10 +7,11 @@ Public Class OpenFile
             lblDefault.Show()
             My.Settings.DefEdit_override = True
 
+            ' Stored for the kind of file being opened, as a click on the choice stores it.
             If radCodeEditor.Checked = True Then
-                My.Settings.DefEdit_open_cde = 0
+                radCodeEditor_Click(sender, e)
             ElseIf radRTE.Checked = True Then
-                My.Settings.DefEdit_open_cde = 1
+                radRTE_Click(sender, e)
             End If
         Else
             lblDefault.Hide()
@@ -20,14 +21,18 @@ Public Class OpenFile
 
     Private Sub OpenFile_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = "MelmeNix - Open File '" & IO.Path.GetFileName(FileName_In) & "'"
-        ' Matches "dild" or "rtf" anywhere in the name, case-sensitively, so "NOTES.RTF" stays on
+        ' Matches "dild" or "rtf" at the end of the name, case-sensitively, so "NOTES.RTF" stays on
         ' the code editor.
-        If IO.Path.GetFileName(FileName_In).Contains("dild") Or IO.Path.GetFileName(FileName_In).Contains("rtf") = True Then
+        If IO.Path.GetFileName(FileName_In).EndsWith("dild") Or IO.Path.GetFileName(FileName_In).EndsWith("rtf") = True Then
             RTE = True
             radRTE.Text = "Richtext Processor (Recommended)"
             radRTE.Checked = True
+            ' Checked in code raises no Click, so the choice shown is stored here for Load File.
+            My.Settings.DefEdit_open_rte = 1
         Else
             RTE = False
+            radCodeEditor.Checked = True
+            My.Settings.DefEdit_open_cde = 0
         End If
     End Sub
 

@@ -17,16 +17,15 @@ Partial Public Class RTE_Adv
 #Region " Convert to ERTF "
 
     ''' <summary>
-    ''' Converts one chosen RTF or DILD file to ERTF by loading it into txcMain, saving it as HTML,
-    ''' and optionally deleting the source.
+    ''' Converts one chosen RTF or DILD file to ERTF by loading it into a spare control, saving it as
+    ''' HTML, and optionally deleting the source. The open document is left as it is.
     ''' </summary>
     Private Sub ConvertToERTFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConvertToERTFToolStripMenuItem.Click
         Dim AreYouSure As DialogResult = MessageBox.Show("You can convert any standard Rich-text files (including JunkPad's DILD extension) to MelmeNix's Enhanced Rich-text format." & Environment.NewLine & "However, they can only be opened in either MelmeNix or a webbrowser (NOT IE) in draft view. Continue?", "Convert Files", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation)
         If AreYouSure = DialogResult.Yes Then
-            ' Keeps the editor's current text in a spare control so it can be put back after
-            ' txcMain is used for the conversion.
+            ' The conversion runs in a spare control, so the editor keeps its document with its
+            ' formats, images and tables.
             Dim tx As New TextControl
-            tx.Text = txcMain.Text
             Dim OpenDlg As New OpenFileDialog
             With OpenDlg
                 .DefaultExt = "dild"
@@ -35,10 +34,14 @@ Partial Public Class RTE_Adv
                     Dim FS As New FileStream(OpenDlg.FileName, FileMode.OpenOrCreate)
 
                     Try
-                        txcMain.Load(FS, StreamType.RichTextFormat)
+                        tx.Load(FS, StreamType.RichTextFormat)
                     Catch ex As Exception
 
                         MessageBox.Show("Can't open this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        ' Nothing was read, so nothing is converted.
+                        FS.Close()
+                        tx.Dispose()
+                        Exit Sub
                     End Try
 
                     FS.Flush()
@@ -50,20 +53,26 @@ Partial Public Class RTE_Adv
                         .DefaultExt = "ertf"
                         .Filter = "ERTF File (*.ertf)|*.ertf"
                         If SaveDlg.ShowDialog() = DialogResult.OK Then
-                            Dim FS2 As New FileStream(SaveDlg.FileName, FileMode.Create)
+                            Dim FS2 As FileStream = Nothing
                             Try
+                                FS2 = New FileStream(SaveDlg.FileName, FileMode.Create)
                                 ' ERTF output is HTML written by the TextControl, which is why the
                                 ' result opens in a web browser.
-                                txcMain.Save(FS2, StreamType.HTMLFormat)
+                                tx.Save(FS2, StreamType.HTMLFormat)
                                 FS2.Flush()
                                 FS2.Close()
                                 FS2.Dispose()
                             Catch ex As Exception
 
                                 MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                                FS2.Flush()
-                                FS2.Close()
-                                FS2.Dispose()
+                                If FS2 IsNot Nothing Then
+                                    FS2.Flush()
+                                    FS2.Close()
+                                    FS2.Dispose()
+                                End If
+                                ' Not converted, so the old file is not offered for deletion.
+                                tx.Dispose()
+                                Exit Sub
                             End Try
 
                             Dim DeleteAsk As DialogResult = MessageBox.Show("Sucessfully converted the file " & OpenDlg.SafeFileName & " to the ERTF format! Would you like to delete the old DILD file?", "Converted OK!", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
@@ -80,8 +89,7 @@ Partial Public Class RTE_Adv
                 End If
 
             End With
-            ' Restores the text held before the conversion and releases the spare control.
-            txcMain.Text = tx.Text
+            ' Releases the spare control.
             tx.Dispose()
         End If
 
@@ -92,7 +100,7 @@ Partial Public Class RTE_Adv
 #Region " RtL button "
 
     Private Sub RightToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        If txcMain.Images.GetItem().GetType() IsNot Nothing Then
+        If txcMain.Images.GetItem() IsNot Nothing Then
 
             ' Negating the horizontal scaling mirrors the image, so a second click flips it back.
             txcMain.Images.GetItem().HorizontalScaling *= -1

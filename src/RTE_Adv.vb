@@ -82,11 +82,14 @@ Partial Public Class RTE_Adv
 
         currentTable = txcMain.Tables.GetItem()
 
+        ' The context menu's row and column items share the handlers, so they follow too.
         If currentTable Is Nothing Then
             mnuTable_Delete_Table.Enabled = False
             mnuTable_Delete_Column.Enabled = False
             mnuTable_Delete_Rows.Enabled = False
             mnuTable_Delete_Cells.Enabled = False
+            tsmColumn.Enabled = False
+            tsmRow.Enabled = False
         Else
 
             mnuTable_Delete_Table.Enabled = currentTable.Columns.CanRemove
@@ -95,6 +98,8 @@ Partial Public Class RTE_Adv
             mnuTable_Delete_Cells.Enabled = currentTable.Cells.CanRemove
             mnuTable_Delete_Cells_entireColumn.Enabled = currentTable.Columns.CanRemove
             mnuTable_Delete_Cells_entireRow.Enabled = currentTable.Rows.CanRemove
+            tsmColumn.Enabled = currentTable.Columns.CanRemove
+            tsmRow.Enabled = currentTable.Rows.CanRemove
         End If
     End Sub
     Private Sub mnuTable_Delete_Table_Click(sender As System.Object, e As System.EventArgs) Handles mnuTable_Delete_Table.Click, tsmWholeTable.Click
@@ -248,7 +253,6 @@ Partial Public Class RTE_Adv
         If mnuFormat_List_ArabicNumbers.Checked Then
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbers
 
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
             txcMain.Selection.ListFormat.NumberFormat = TXTextControl.NumberFormat.Arabic
         Else
@@ -263,7 +267,6 @@ Partial Public Class RTE_Adv
         If mnuFormat_List_CapitalLetters.Checked Then
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbers
             txcMain.Selection.ListFormat.NumberFormat = TXTextControl.NumberFormat.UpperCaseLetter
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
         Else
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.NotSpecified
@@ -277,7 +280,6 @@ Partial Public Class RTE_Adv
         If mnuFormat_List_Letters.Checked Then
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbers
             txcMain.Selection.ListFormat.NumberFormat = TXTextControl.NumberFormat.LowerCaseLetter
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
         Else
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.NotSpecified
@@ -291,7 +293,6 @@ Partial Public Class RTE_Adv
         If mnuFormat_List_RomanNumbers.Checked Then
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbers
             txcMain.Selection.ListFormat.NumberFormat = TXTextControl.NumberFormat.UpperCaseRoman
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
         Else
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.NotSpecified
@@ -305,7 +306,6 @@ Partial Public Class RTE_Adv
         If mnuFormat_List_SmallRomanNumbers.Checked Then
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbers
             txcMain.Selection.ListFormat.NumberFormat = TXTextControl.NumberFormat.LowerCaseRoman
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
         Else
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.NotSpecified
@@ -320,7 +320,6 @@ Partial Public Class RTE_Adv
             ' Bullets set no NumberFormat. Any number format left over stays until the list is
             ' switched off.
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Bullet
-            txcMain.Selection.ListFormat.Level += 1
             txcMain.Selection.ListFormat.FormatCharacter = TXTextControl.ListFormatCharacter.None
         Else
             txcMain.Selection.ListFormat.Type = TXTextControl.ListType.NotSpecified

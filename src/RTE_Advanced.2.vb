@@ -21,6 +21,8 @@ Partial Public Class RTE_Adv
         newpage.Controls.Add(newcontrol)
         MainForm.tbcMain.TabPages.Add(newpage)
         MainForm.tbcMain.SelectTab(newpage)
+        ' The empty document is the first snapshot, so a new tab starts unmodified.
+        newcontrol.UpdateMonitor()
         ' The tab number is the count after adding, so the third open tab is named "unnamed 3".
         ' The trailing spaces are padding, which CloseDocument trims off for its prompt.
         DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
@@ -36,6 +38,8 @@ Partial Public Class RTE_Adv
         ' Set first so SaveChanges or SaveAs, reached from the Yes answer, know to close the tab
         ' once the save succeeds.
         IsClosing = True
+        ' Formats and images change with no key pressed, so the modified mark is read again.
+        ChangeMonitor(True)
 
         If IsModified = True Then
             Dim result As DialogResult = CType(CMsgBox.Show("Save changes to " & DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text.Trim & "?" _
@@ -80,7 +84,10 @@ Partial Public Class RTE_Adv
             End If
 
         Catch ex As Exception
-            MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Can't open this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            ' The tab is not bound to a file it could not read, so a later save cannot empty it.
+            filex.Close()
+            Exit Sub
         End Try
 
 
@@ -109,10 +116,13 @@ Partial Public Class RTE_Adv
         opendox.DefaultExt = "ertf"
         opendox.Filter = rte_FileTypeFilter
 
+        If NewTab = False Then ChangeMonitor(True)
         If NewTab = False And IsModified = True Then
             Dim saveResult As DialogResult = SaveChangesBox()
             If saveResult = DialogResult.Yes Then
                 SaveChanges()
+                ' A Save As cancelled or a save that failed keeps the changes, and opens nothing.
+                If IsModified = True Then Exit Sub
             ElseIf saveResult = DialogResult.No Then
                 ' Choosing No discards the changes before the open dialog is shown. The prompt is
                 ' skipped entirely when opening into a new tab.
@@ -141,7 +151,10 @@ Partial Public Class RTE_Adv
                 UpdateMonitor()
 
             Catch ex As Exception
-                MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                MessageBox.Show("Can't open this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                ' The tab is not bound to a file it could not read, so a later save cannot empty it.
+                filex.Close()
+                Exit Sub
             End Try
 
             DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = opendox.FileName
@@ -167,10 +180,12 @@ Partial Public Class RTE_Adv
             Exit Sub
         End If
 
-        ' FileMode.Create truncates an existing file before the document is written.
-        Dim savebox As New IO.FileStream(CStr(DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag), IO.FileMode.Create)
+        ' FileMode.Create truncates an existing file before the document is written. A file that
+        ' can't be written lands in the Catch.
+        Dim savebox As IO.FileStream = Nothing
 
         Try
+            savebox = New IO.FileStream(CStr(DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag), IO.FileMode.Create)
 
             If DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".ertf") Or DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".html") Then
                 txcMain.Save(savebox, StreamType.HTMLFormat)
@@ -200,9 +215,13 @@ Partial Public Class RTE_Adv
 
         Catch ex As Exception
             MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            savebox.Flush()
-            savebox.Close()
-            savebox.Dispose()
+            ' The tab stays, so a later save does not close it.
+            IsClosing = False
+            If savebox IsNot Nothing Then
+                savebox.Flush()
+                savebox.Close()
+                savebox.Dispose()
+            End If
         End Try
     End Sub
     Public Sub SaveAs()
@@ -211,9 +230,10 @@ Partial Public Class RTE_Adv
         savebox.Filter = rte_FileTypeFilter
         If savebox.ShowDialog = DialogResult.OK Then
             Dim filename As String
-            Dim filex As New IO.FileStream(savebox.FileName, IO.FileMode.Create)
+            Dim filex As IO.FileStream = Nothing
 
             Try
+                filex = New IO.FileStream(savebox.FileName, IO.FileMode.Create)
 
                 If savebox.FileName.Contains(".ertf") Or savebox.FileName.Contains(".html") Then
                     txcMain.Save(filex, StreamType.HTMLFormat)
@@ -226,7 +246,7 @@ Partial Public Class RTE_Adv
                         txcMain.Save(filex, StreamType.RichTextFormat, settings)
                     Else
 
-                        txcMain.Save(filex, StreamType.PlainAnsiText)
+                        txcMain.Save(filex, StreamType.PlainText)
                     End If
                 End If
                 DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
@@ -246,9 +266,12 @@ Partial Public Class RTE_Adv
                 End If
             Catch ex As Exception
                 MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                filex.Flush()
-                filex.Close()
-                filex.Dispose()
+                IsClosing = False
+                If filex IsNot Nothing Then
+                    filex.Flush()
+                    filex.Close()
+                    filex.Dispose()
+                End If
             End Try
         Else
             ' Cancelling the save dialog keeps the tab open, because CloseDocument is then never
@@ -293,17 +316,24 @@ Partial Public Class RTE_Adv
 
         If MyFile.ShowDialog = DialogResult.OK Then
             Dim filex As New IO.FileStream(MyFile.FileName, IO.FileMode.OpenOrCreate)
-            If MyFile.FileName.Contains(".ertf") Or MyFile.FileName.Contains(".html") Then
-                txcMain.Selection.Load(filex, StreamType.HTMLFormat)
-            Else
-                If MyFile.FileName.Contains(".rtf") Or MyFile.FileName.Contains(".dild") Then
-                    txcMain.Selection.Load(filex, StreamType.RichTextFormat)
+            ' A file that can't be read is said so, and closed again as any other.
+            Try
+                If MyFile.FileName.Contains(".ertf") Or MyFile.FileName.Contains(".html") Then
+                    txcMain.Selection.Load(filex, StreamType.HTMLFormat)
                 Else
+                    If MyFile.FileName.Contains(".rtf") Or MyFile.FileName.Contains(".dild") Then
+                        txcMain.Selection.Load(filex, StreamType.RichTextFormat)
+                    Else
 
-                    txcMain.Selection.Load(filex, StreamType.PlainText)
+                        txcMain.Selection.Load(filex, StreamType.PlainText)
+                    End If
                 End If
-            End If
+            Catch ex As Exception
+                MessageBox.Show("Can't open this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
             filex.Close()
+            ' The appended text is a change to the document.
+            ChangeMonitor()
         End If
 
     End Sub
@@ -314,16 +344,27 @@ Partial Public Class RTE_Adv
     Public Sub UpdateMonitor()
         countwords()
         BeginText = DirectCast(txcMain, TextControl).Text
+        ' The formats and images too, which ChangeMonitor compares before a close or an open.
+        txcMain.Save(BeginDocument, StringStreamType.RichTextFormat)
         IsModified = False
         DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
 
     End Sub
-    Public Sub ChangeMonitor()
+    ''' <summary>
+    ''' Each key compares only the plain text with the snapshot. With Formats set, as before a close
+    ''' or an open, the formats and images are compared too, so a change of format alone sets the
+    ''' modified mark; writing the document out takes too long to do for every key.
+    ''' </summary>
+    Public Sub ChangeMonitor(Optional Formats As Boolean = False)
         SetButtons()
         countwords()
-        ' Only the plain text is compared with the snapshot. Editing back to the saved text clears
-        ' the modified mark, and a change that leaves Text the same never sets it.
-        If DirectCast(txcMain, TextControl).Text = BeginText Then
+        ' Editing back to the saved document clears the modified mark.
+        Dim CurrentText As String = DirectCast(txcMain, TextControl).Text, SavedText As String = BeginText
+        If Formats Then
+            txcMain.Save(CurrentText, StringStreamType.RichTextFormat)
+            SavedText = BeginDocument
+        End If
+        If CurrentText = SavedText Then
             IsModified = False
             DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
         Else
@@ -473,7 +514,7 @@ Partial Public Class RTE_Adv
                 End If
 
             End While
-            If txcMain.Text.Length >= 1 Then
+            If Words.Length >= 1 Then
                 Count += 1
             Else
                 Count = 0
@@ -642,7 +683,9 @@ Partial Public Class RTE_Adv
     Private Sub NewPageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewPageToolStripMenuItem.Click
         ' Pixels-to-twips factor, where 1440 twips make an inch. At 96 DPI this is 15; at 120 DPI
         ' it is 12.
-        Dim toTwip As Integer = CInt(1440F / Me.txcMain.CreateGraphics().DpiX)
+        Dim g As Graphics = Me.txcMain.CreateGraphics()
+        Dim toTwip As Integer = CInt(1440F / g.DpiX)
+        g.Dispose()
 
         ' insert page break
         txcMain.Selection.Text = vbNewPage

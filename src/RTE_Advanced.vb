@@ -11,6 +11,10 @@ Partial Public Class RTE_Adv
     ''' </summary>
     Private BeginText As String
     ''' <summary>
+    ''' The document as RTF when BeginText was taken, with its formats and images.
+    ''' </summary>
+    Private BeginDocument As String
+    ''' <summary>
     ''' A public field, not a property. Writing it runs no code and raises no event, so anything
     ''' that shows the changed state has to be refreshed by whoever sets it. It starts as False.
     ''' </summary>

@@ -21,13 +21,13 @@ Public Class SyntaxManager
     Sub UpdateList()
         lstSyntax.Items.Clear()
         Dim di As New IO.DirectoryInfo(Me.StyleDir)
-        ' Searches subfolders too, and "*.xml*" also matches names like "c.xml.bak"; only the bare
-        ' file name is listed, not its path.
+        ' Searches subfolders too, and "*.xml*" also matches names like "c.xml.bak"; each file is
+        ' listed by its path below the lang folder, so Delete finds one in a subfolder.
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.xml*", IO.SearchOption.AllDirectories)
         Dim fi As IO.FileInfo
 
         For Each fi In aryFi
-            Me.lstSyntax.Items.Add(fi.Name)
+            Me.lstSyntax.Items.Add(fi.FullName.Substring(di.FullName.Length + 1))
         Next
 
         ' The count is the number of listed files, so three lexers show "3".

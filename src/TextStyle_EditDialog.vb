@@ -81,6 +81,8 @@ Public Class TextStyle_EditDialog
                 If srcTb.Lines(1).Contains("Italic") Then
                     txcMain.Selection.Italic = True
                     If srcTb.Lines(1).Contains("Strikeout") Then txcMain.Selection.Strikeout = True
+                ElseIf srcTb.Lines(1).Contains("Strikeout") Then
+                    txcMain.Selection.Strikeout = True
                 End If
             ElseIf srcTb.Lines(1).Contains("Italic") Then
                 txcMain.Selection.Italic = True
@@ -186,6 +188,8 @@ Public Class TextStyle_EditDialog
                 If txcMain.Selection.Strikeout Then
                     gStyle += FontStyle.Strikeout
                 End If
+            ElseIf txcMain.Selection.Strikeout Then
+                gStyle += FontStyle.Strikeout
             End If
         ElseIf txcMain.Selection.Italic Then
             gStyle = FontStyle.Italic
@@ -206,6 +210,11 @@ Public Class TextStyle_EditDialog
 
         If DocName = "" Then
             DocName = CInputBox.GetInput("Enter the name for the style", , "New Style", vbInformation, "OK", "Cancel", 0)
+            ' Cancel or an empty name saves nothing, and asks again on the next save.
+            If DocName = "cx.False" Or DocName = "" Then
+                DocName = ""
+                Exit Sub
+            End If
         End If
         ' File layout, one value per line: name, font style and underline, "font, points", fore
         ' colour, back colour, alignment, list type. StartEditing reads these lines by index, so
@@ -261,11 +270,11 @@ Public Class TextStyle_EditDialog
 
     ''' <summary>
     ''' ConstructMainFile runs before Close, so the file is written before FormClosing refreshes the
-    ''' style list.
+    ''' style list. A new style that was given no name keeps the dialog open.
     ''' </summary>
     Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         ConstructMainFile()
-        Me.Close()
+        If DocName <> "" Then Me.Close()
     End Sub
 
     ''' <summary>
@@ -300,7 +309,9 @@ Public Class TextStyle_EditDialog
     End Sub
 
     Private Sub btnGetFromDocument_Click(sender As Object, e As EventArgs) Handles btnGetFromDocument.Click
-        GetDocStyle()
+        If GetDocStyle() = False Then
+            CMsgBox.Show("Unable to get the style of the document's selection!", "Get From Document", "OK", MessageBoxButtons.OK, MessageBoxIcon.Error, "No", "Cancel")
+        End If
     End Sub
 
     Private Function GetDocStyle() As Boolean

@@ -56,6 +56,8 @@ Public Class TextStyles
             Catch ex As Exception
                 CMsgBox.Show("The styles directory couldn't be made! " & ex.Message & Environment.NewLine & "You need to have a styles directory to use Text Styles", "Rich Text Styles", "OK", MessageBoxButtons.OK, MessageBoxIcon.Error, "No", "Cancel")
                 Close()
+                ' There is no folder to list.
+                Exit Sub
             End Try
         End If
 
@@ -74,9 +76,9 @@ Public Class TextStyles
         'UPDATE 5/15/2019: Yes, the astrisk is intentional, SEARCH ALL FILES, not just directory!
         currentStyle = DirInfo.GetFiles("*.cxstl*", SearchOption.AllDirectories)
 
-        'Add each file
+        'Add each file, by its path below StyleDir, so a style in a subfolder is found again
         For Each currFile As IO.FileInfo In currentStyle
-            lstStyles.Items.Add(currFile.Name)
+            lstStyles.Items.Add(currFile.FullName.Substring(DirInfo.FullName.Length + 1))
         Next
 
         'Update the amount
@@ -199,6 +201,9 @@ Public Class TextStyles
                         txcMain.Selection.Strikeout = True
                     End If
 
+                ElseIf txtCodeInput.Lines(1).Contains("Strikeout") Then
+                    'Stike is on, too!
+                    txcMain.Selection.Strikeout = True
                 End If
 
             ElseIf txtCodeInput.Lines(1).Contains("Italic") Then
@@ -371,14 +376,14 @@ Public Class TextStyles
         'Lastly apply said style!
         Try
             ' The file is read again here, so changes saved since it was selected are applied. A
-            ' read failure leaves the dialog open with no message.
+            ' read failure leaves the dialog open and says why.
             Dim objReader As String = File.ReadAllText(StyleDir & "\" + lstStyles.SelectedItem)
             txtCodeInput.Text = objReader
             ' The dialog closes only on success. On failure ApplyStyle has already shown the
             ' error.
             If ApplyStyle() = True Then Close()
         Catch ex As Exception
-
+            MessageBox.Show("Couldn't read " + lstStyles.SelectedItem + "! " + ex.Message, "Rich Text Styles", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 End Class

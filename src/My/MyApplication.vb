@@ -12,9 +12,9 @@ Partial Class MyApplication
             Console.WriteLine("File found in command-line. Sending request to handler.")
 
             FileName_In = e.CommandLine(0).ToString
-            ' The match is a substring of the whole file name, not only the extension, so a name
-            ' like "rtfnotes.txt" also opens in the rich-text editor.
-            If (System.IO.Path.GetFileName(FileName_In).Contains("dild")) Or (System.IO.Path.GetFileName(FileName_In).Contains("rtf")) Then
+            ' The file name's end is matched, so "notes.ertf" opens in the rich-text editor and
+            ' "rtfnotes.txt" does not.
+            If (System.IO.Path.GetFileName(FileName_In).EndsWith("dild")) Or (System.IO.Path.GetFileName(FileName_In).EndsWith("rtf")) Then
                 RTE = True
             Else
                 RTE = False
@@ -56,7 +56,7 @@ Partial Class MyApplication
             Console.WriteLine("File found in command-line. Sending request to handler.")
 
             FileName_In = e.CommandLine(0).ToString
-            If (System.IO.Path.GetFileName(FileName_In).Contains("dild")) Or (System.IO.Path.GetFileName(FileName_In).Contains("rtf")) Then
+            If (System.IO.Path.GetFileName(FileName_In).EndsWith("dild")) Or (System.IO.Path.GetFileName(FileName_In).EndsWith("rtf")) Then
                 RTE = True
             Else
                 RTE = False

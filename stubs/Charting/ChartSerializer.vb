@@ -57,6 +57,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         ''' <summary>Replaces the chart's series, areas, legends and settings with those in the XML.</summary>
         Public Sub Load(reader As XmlReader)
             Dim root = XElement.Load(reader)
+            ' A file of another kind leaves the chart as it is.
+            If root.Name <> "Chart" Then Throw New XmlException("The file holds no chart.")
             Owner.Series.Clear()
             Owner.ChartAreas.Clear()
             Owner.Legends.Clear()

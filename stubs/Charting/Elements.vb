@@ -184,6 +184,13 @@ Namespace System.Windows.Forms.DataVisualization.Charting
                 _isValueShownAsLabel = value : Chart.Redraw()
             End Set
         End Property
+
+        ''' <summary>A new point with the same value, colour and labels.</summary>
+        Public Function Clone() As Object
+            Dim copy = DirectCast(MemberwiseClone(), DataPoint)
+            copy.YValues = DirectCast(YValues.Clone(), Double())
+            Return copy
+        End Function
     End Class
 
     Public Class ChartArea

@@ -98,7 +98,9 @@ Namespace TXTextControl
             End Using
         End Function
 
+        ' Data that is no RTF is refused, as the real control refuses it.
         Public Sub Load(tc As TextControl, rtf As String)
+            If Not rtf.TrimStart().StartsWith("{\rtf") Then Throw New FormatException("The file is not in the Rich Text Format.")
             rtf = Regex.Replace(rtf, "\{\\pict((?:\\[a-z]+-?\d*)*)\s*([0-9a-fA-F\s]+)\}",
                 Function(m)
                     Dim hex = Regex.Replace(m.Groups(2).Value, "\s", "")

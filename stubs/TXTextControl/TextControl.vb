@@ -207,6 +207,11 @@ Namespace TXTextControl
             End Using
         End Sub
 
+        ' The document as a string, written as Save writes it to a stream.
+        Public Sub Save(ByRef text As String, type As StringStreamType)
+            text = RtfFormat.Write(Me)
+        End Sub
+
         ' ---- Find and replace ----
 
         ' Selects the next match, from the end of the selection round to the start.

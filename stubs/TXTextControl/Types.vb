@@ -10,6 +10,10 @@ Namespace TXTextControl
         HTMLFormat
     End Enum
 
+    Public Enum StringStreamType
+        RichTextFormat
+    End Enum
+
     Public Enum ClipboardFormat
         PlainText
         RichText

@@ -18,11 +18,16 @@ Public Class ChartTests
                       UI.Press(f.btnRenameSeries)
                       Assert.Equal({"Series1", "Sales"}, Names(f))
                       f.cmbSeriesList.SelectedIndex = 1
-                      ' A name in use is refused as Add refuses it, so Remove and Clear Data below meet the right series.
+                      ' A name in use is refused with a message, in adding and in renaming.
                       Input("Series1")
-                      Dim refused = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() UI.Press(f.btnRenameSeries))
-                      Assert.Equal("The chart already has an element named ""Series1"".", refused.InnerException.Message)
+                      Note()
+                      UI.Press(f.btnAddSeries)
+                      Input("Series1")
+                      Note()
+                      UI.Press(f.btnRenameSeries)
+                      Assert.Equal({"New Series", "Rename Series"}, Seen)
                       Assert.Equal({"Series1", "Sales"}, Names(f))
+                      f.cmbSeriesList.SelectedIndex = 1
                       Input("4")
                       UI.Press(f.btnAddData)
                       Input("6")
@@ -31,6 +36,10 @@ Public Class ChartTests
                       UI.Press(f.btnClearData)
                       Assert.Empty(cht.Series("Sales").Points)
                       Assert.Empty(f.cmbPointRemove.Items)
+                      ' With no point left, the point buttons do nothing.
+                      UI.Press(f.btnDeleteAtPoint)
+                      UI.Press(f.btnDuplicate)
+                      Seen.Clear()
                       f.cmbSeriesList.SelectedIndex = 0
                       UI.Press("OK")
                       UI.Press(f.btnRemoveSeries)
@@ -59,20 +68,23 @@ Public Class ChartTests
                                     box.Text = "x5"
                                     Note()
                                     UI.Click(w, "OK")
+                                    box.Text = "5x"
+                                    Note()
+                                    UI.Click(w, "OK")
                                     box.Text = "5"
                                     UI.Click(w, "OK")
                                 End Sub)
                       UI.Press(f.btnAddData)
-                      Assert.Equal({"Invalid Character"}, Seen)
+                      Assert.Equal({"Invalid Character", "Invalid Character"}, Seen)
                       Input("7")
                       UI.Press(f.btnAddData)
                       Input("9")
                       UI.Press(f.btnAddData)
                       Assert.Equal({5.0, 7, 9}, Values(s))
-                      ' A duplicate is the same point again, at the end and selected; it is changed and deleted by its place.
+                      ' A duplicate is a copy of the point, at the end and selected; it is changed and deleted by its place.
                       f.cmbPointRemove.SelectedIndex = 0
                       UI.Press(f.btnDuplicate)
-                      Assert.Same(s.Points(0), s.Points(3))
+                      Assert.NotSame(s.Points(0), s.Points(3))
                       Input("6")
                       UI.Press(f.btnAddtoPoint)
                       Assert.Equal({5.0, 7, 9, 6}, Values(s))
@@ -90,6 +102,16 @@ Public Class ChartTests
                       Assert.Equal("Feb", s.Points(1).AxisLabel)
                       f.cmbPointsX.SelectedIndex = 2
                       Assert.False(f.chkShowCount.Checked)
+                      ' A box with filter 1 refuses a digit anywhere, as the number box refuses a letter.
+                      UI.Answer(Sub(w)
+                                    Dim box = UI.Find(Of TextBox)(w).First()
+                                    box.Text = "a1"
+                                    Note()
+                                    UI.Click(w, "OK")
+                                    Reply(w, "ab")
+                                End Sub)
+                      Assert.Equal("ab", App.Forms.CInputBox.GetInput("Name", "", "", MessageBoxIcon.None, "OK", "Cancel", 1))
+                      Assert.Equal(3, Seen.Count)
                   End Sub)
     End Sub
 
@@ -176,6 +198,14 @@ Public Class ChartTests
                           Assert.Equal({"Series1", "Series2"}, Names(f))
                           Assert.Equal({12.0, 4}, Values(cht.Series(0)))
                           Assert.Equal({8.0}, Values(cht.Series(1)))
+                          ' A file that holds no chart is refused, and closed again; the chart stays.
+                          Dim notes = Path.Combine(dir, "notes.cxcht")
+                          IO.File.WriteAllText(notes, "<notes/>")
+                          UI.PickFile(notes)
+                          Note()
+                          f.btnLoadChart.PerformClick()
+                          IO.File.WriteAllText(notes, "")
+                          Assert.Equal({"Series1", "Series2"}, Names(f))
 
                           ' The picture shows the columns: the coloured point's column is there.
                           UI.PickFile(png)
@@ -205,7 +235,7 @@ Public Class ChartTests
                               Note()
                               helpItem.PerformClick()
                           Next
-                          Assert.Equal({"Export to RTE", "Rename Points", "Wrong name in series legend", "Charts in RTE", "Using charts in another program"}, Seen)
+                          Assert.Equal({"Load Chart", "Export to RTE", "Rename Points", "Wrong name in series legend", "Charts in RTE", "Using charts in another program"}, Seen)
                       End Sub)
         Finally
             Directory.Delete(dir, True)

@@ -282,9 +282,11 @@ Public Class CodeEditorTests
         Dim lang As String = Path.Combine(data, "lang")
         Dim made As Boolean = Not Directory.Exists(data)
         Dim old As String = Path.Combine(lang, "melmenix-test-old.xml")
+        Dim deep As String = Path.Combine(lang, "melmenix-test-sub", "deep.xml")
         Dim import As String = Write("melmenix-test-new.xml", "<Lexer/>")
-        Directory.CreateDirectory(lang)
+        Directory.CreateDirectory(Path.GetDirectoryName(deep))
         File.WriteAllText(old, "<Lexer/>")
+        File.WriteAllText(deep, "<Lexer/>")
         Dim listed As String() = {}, imported As String() = {}, left As String() = {}, count As String = "", added As String = "", kept As Boolean
         Try
             UI.Fresh(0)
@@ -310,6 +312,11 @@ Public Class CodeEditorTests
                                      UI.Press("Yes")
                                      UI.Press("OK")
                                      UI.Press(m.btnDelete)
+                                     ' A lexer in a subfolder is deleted there.
+                                     m.lstSyntax.SelectedItem = m.lstSyntax.Items.Cast(Of String).First(Function(i) i.EndsWith("deep.xml"))
+                                     UI.Press("Yes")
+                                     UI.Press("OK")
+                                     UI.Press(m.btnDelete)
                                      left = m.lstSyntax.Items.Cast(Of String).ToArray()
                                      m.Close()
                                  End Sub)
@@ -322,9 +329,10 @@ Public Class CodeEditorTests
             Assert.Equal("<Lexer/>", File.ReadAllText(Path.Combine(lang, "melmenix-test-new.xml")))
             Assert.True(kept)
             Assert.DoesNotContain("melmenix-test-old.xml", left)
-            Assert.False(File.Exists(old))
+            Assert.False(File.Exists(old) OrElse File.Exists(deep))
         Finally
             File.Delete(old)
+            Directory.Delete(Path.GetDirectoryName(deep), True)
             File.Delete(Path.Combine(lang, "melmenix-test-new.xml"))
             If made Then Directory.Delete(data, True)
         End Try

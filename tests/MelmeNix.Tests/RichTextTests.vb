@@ -159,7 +159,9 @@ Public Class RichTextTests
                    Assert.Equal(ListType.Numbered, tc.Selection.ListFormat.Type)
                    Assert.Contains("1." & vbTab & "one" & vbLf, tc.Text)
                    Assert.Contains("2." & vbTab & "two", tc.Text)
+                   ' A list starts at the first level, and another kind of list keeps the level.
                    Dim level = tc.Selection.ListFormat.Level
+                   Assert.Equal(1, level)
                    Choose(t.btnBullets, "Increase Level")
                    Assert.Equal(level + 1, tc.Selection.ListFormat.Level)
                    Choose(t.btnBullets, "Decrease Level")
@@ -169,6 +171,7 @@ Public Class RichTextTests
                        Choose(t.btnBullets, p(0))
                        Assert.Contains(p(1) & vbTab & "two", tc.Text)
                    Next
+                   Assert.Equal(level, tc.Selection.ListFormat.Level)
                    Assert.Equal(ListType.Bulleted, tc.Selection.ListFormat.Type)
                    UI.Press("OK")
                    Choose(t.btnBullets, "Properties...")
@@ -481,13 +484,17 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 22: Convert to ERTF saves an .rtf as .ertf and deletes the old file on request.
+    ' Job 22: Convert to ERTF saves an .rtf as .ertf and deletes the old file on request; the open
+    ' document keeps its formats. A file it can't read or write is kept, and not offered for deletion.
     <Fact>
     Public Sub ConvertsRtfToErtf()
         InFolder(Sub(dir)
-                     Dim rtf = Path.Combine(dir, "old.rtf"), ertf = Path.Combine(dir, "new.ertf")
+                     Dim rtf = Path.Combine(dir, "old.rtf"), ertf = Path.Combine(dir, "new.ertf"), bad = Path.Combine(dir, "bad.rtf")
                      File.WriteAllText(rtf, "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0\b Converted\b0  text}")
+                     File.WriteAllText(bad, "no rich text")
                      Enter("Mine")
+                     Pick(0, 4)
+                     Tab().btnBold.PerformClick()
                      UI.Press("Yes")
                      UI.PickFile(rtf)
                      UI.PickFile(ertf)
@@ -496,16 +503,36 @@ Public Class RichTextTests
                      Assert.False(File.Exists(rtf))
                      Assert.Contains("<b>Converted</b>", File.ReadAllText(ertf))
                      Assert.Equal("Mine", Tab().txcMain.Text)
+                     Pick(0, 4)
+                     Assert.True(Tab().txcMain.Selection.Bold)
+                     UI.Press("Yes")
+                     UI.PickFile(bad)
+                     UI.Press("OK")
+                     Tab().ConvertToERTFToolStripMenuItem.PerformClick()
+                     File.WriteAllText(rtf, "{\rtf1 Again}")
+                     Using held = File.Open(ertf, FileMode.Open, FileAccess.Read, FileShare.Read)
+                         UI.Press("Yes")
+                         UI.PickFile(rtf)
+                         UI.PickFile(ertf)
+                         ' Mono asks before replacing the file; then the save fails.
+                         UI.Press("OK")
+                         UI.Press("OK")
+                         Tab().ConvertToERTFToolStripMenuItem.PerformClick()
+                     End Using
+                     Assert.True(File.Exists(bad) AndAlso File.Exists(rtf))
                  End Sub)
     End Sub
 
-    ' Job 5: open a file in a new tab and in the current one, which asks to save its changes first.
+    ' Job 5: open a file in a new tab and in the current one, which asks to save its changes first;
+    ' a file that is no rich text is not opened, and the tab keeps its own. Job 6: a file held open
+    ' elsewhere is not saved, and the tab stays modified.
     <Fact>
     Public Sub OpensInNewAndCurrentTab()
         InFolder(Sub(dir)
-                     Dim a = Path.Combine(dir, "a.txt"), b = Path.Combine(dir, "b.txt")
+                     Dim a = Path.Combine(dir, "a.txt"), b = Path.Combine(dir, "b.txt"), bad = Path.Combine(dir, "bad.rtf")
                      File.WriteAllText(a, "First file")
                      File.WriteAllText(b, "Second file")
+                     File.WriteAllText(bad, "no rich text")
                      UI.PickFile(a)
                      UI.Main.OpenInNewTabToolStripMenuItem.PerformClick()
                      Assert.Equal(2, UI.Main.tbcMain.TabCount)
@@ -519,6 +546,33 @@ Public Class RichTextTests
                      Assert.Equal("b.txt", UI.Main.tbcMain.SelectedTab.Text.Trim())
                      Assert.Equal("Second file", Tab().txcMain.Text)
                      Assert.Equal("First file", File.ReadAllText(a))
+                     UI.PickFile(bad)
+                     UI.Press("OK")
+                     UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
+                     Assert.Equal("b.txt", UI.Main.tbcMain.SelectedTab.Text.Trim())
+                     UI.Main.SaveToolStripMenuItem.PerformClick()
+                     Assert.Equal("no rich text", File.ReadAllText(bad))
+                     Using held = File.Open(b, FileMode.Open, FileAccess.Read, FileShare.Read)
+                         Enter("More ")
+                         UI.Press("OK")
+                         UI.Main.SaveToolStripMenuItem.PerformClick()
+                     End Using
+                     Assert.True(Tab().IsModified)
+                 End Sub)
+    End Sub
+
+    ' Job 9: a change of format alone, with no key pressed after it, asks before the tab closes.
+    <Fact>
+    Public Sub ClosingAfterAFormatChangeAsks()
+        InFolder(Sub(dir)
+                     Enter("Plain words")
+                     UI.PickFile(Path.Combine(dir, "f.rtf"))
+                     UI.Main.SaveAsToolStripMenuItem.PerformClick()
+                     Pick(0, 5)
+                     Tab().btnBold.PerformClick()
+                     UI.Press("Cancel")
+                     Tab().Close_stripbutton.PerformClick()
+                     Assert.Equal("f.rtf", UI.Main.tbcMain.SelectedTab.Text.Trim())
                  End Sub)
     End Sub
 
@@ -535,6 +589,11 @@ Public Class RichTextTests
                    UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
                    Assert.Equal("Kept", Tab().txcMain.Text)
                    Assert.True(Tab().IsModified)
+                   ' Yes, then Cancel in Save As: nothing was saved, so nothing is opened.
+                   UI.Press("Yes")
+                   UI.Press("Cancel")
+                   UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
+                   Assert.Equal("Kept", Tab().txcMain.Text)
                End Sub)
     End Sub
 
@@ -677,17 +736,20 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 7: Append to current adds a file's text at the input position.
+    ' Job 7: Append to current adds a file's text at the input position, a change to the document.
     <Fact>
     Public Sub AppendsAFile()
         InFolder(Sub(dir)
-                     Dim a = Path.Combine(dir, "add.txt")
+                     Dim a = Path.Combine(dir, "add.txt"), doc = Path.Combine(dir, "doc.txt")
                      File.WriteAllText(a, "one" & Environment.NewLine & "two")
-                     Enter("Start end")
+                     File.WriteAllText(doc, "Start end")
+                     UI.PickFile(doc)
+                     UI.Main.OpenInCurrentTabToolStripMenuItem.PerformClick()
                      Tab().txcMain.Select(6, 0)
                      UI.PickFile(a)
                      UI.Main.AppendTextToolStripMenuItem.PerformClick()
                      Assert.Equal("Start one" & vbLf & "twoend", Tab().txcMain.Text)
+                     Assert.True(Tab().IsModified)
                      ' The file is closed again: it can be written.
                      File.WriteAllText(a, "")
                  End Sub)
@@ -766,6 +828,9 @@ Public Class RichTextTests
                    Assert.Equal("100", t.lblZoomLevel.Text)
                    Assert.Equal(100, t.txcMain.ZoomFactor)
                    m.ViewToolStripMenuItem.HideDropDown()
+                   ' The main menu sets the tab's status-bar button, which keeps the choice.
+                   m.ShowStatusBarToolStripMenuItem.PerformClick()
+                   Assert.False(App.Settings.ShowStatusBar)
                    Dim wrap = m.WordWrapToolStripMenuItem.Checked, said As String = Nothing
                    UI.Answer(Sub(w)
                                  said = w.Text

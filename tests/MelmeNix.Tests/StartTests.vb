@@ -149,6 +149,8 @@ Public Class StartTests
                        Assert.Equal(1, UI.Main.tbcMain.TabCount)
                        Assert.Equal("letter.rtf", UI.Main.tbcMain.SelectedTab.Text.Trim())
                        Assert.Equal("Dear reader", Doc(Of RTE_Adv).txcMain.Text)
+                       ' The choice is kept for rich-text files; the one for plain files stays.
+                       Assert.Equal({0, 1}, {App.Settings.DefEdit_open_cde, App.Settings.DefEdit_open_rte})
 
                        Start(txt)
                        Assert.Equal(1, UI.Main.tbcMain.TabCount)
@@ -176,6 +178,10 @@ Public Class StartTests
                        Start(rtf)
                        Assert.Equal("{\rtf1 Memo}", Doc(Of CodeEditor).ScintillaText.Text)
                        Assert.Equal("memo.rtf", UI.Main.tbcMain.SelectedTab.Text.Trim())
+                       ' Next time the dialog shows its recommendation, and that is what opens.
+                       UI.Press("Load File")
+                       Start(rtf)
+                       Assert.Equal("Memo", Doc(Of RTE_Adv).txcMain.Text)
                        UI.Press("Cancel")
                        Start(rtf)
                        Assert.Equal(1, UI.Main.tbcMain.TabCount)

@@ -35,19 +35,25 @@ Public Class TextStyleTests
         Return ts.lstStyles.Items.Cast(Of String).Where(Function(n) n.StartsWith("zzRte"))
     End Function
 
-    ' Job 23: a new style made from the document's selection, named in the input box, is listed.
+    ' Job 23: a new style made from the document's selection, named in the input box, is listed;
+    ' with no name given nothing is saved and the window stays.
     <Fact>
     Public Sub CreatesAStyleFromTheSelection()
         Styled(Sub()
                    Enter("Hello big world")
                    Pick(0, 5)
                    Tab().btnBold.PerformClick()
+                   Tab().txcMain.Selection.Strikeout = True
                    Tab().cmbFontSize.SelectedItem = "14"
                    Tab().btnCenterAlign.PerformClick()
                    Dim ts = Open()
                    UI.Press(ts.btnCreateStyle)
                    Dim ed = App.Forms.TextStyle_EditDialog
                    UI.Press(ed.btnGetFromDocument)
+                   UI.Press("Cancel")
+                   UI.Press(ed.btnOK)
+                   Assert.True(ed.Visible)
+                   Assert.False(File.Exists(Path.Combine(Dir, "cx.False.cxstl")))
                    Dim asked As String = Nothing
                    UI.Answer(Sub(w)
                                  asked = w.Text
@@ -59,7 +65,7 @@ Public Class TextStyleTests
                    Assert.Equal({"zzRteHeading.cxstl"}, Listed(ts))
                    Assert.Equal(ts.lstStyles.Items.Count.ToString(), ts.lblStyleNum.Text)
                    Dim saved = File.ReadAllLines(Path.Combine(Dir, "zzRteHeading.cxstl"))
-                   Assert.Equal({"zzRteHeading", "Bold, None"}, saved.Take(2))
+                   Assert.Equal({"zzRteHeading", "Bold, Strikeout, None"}, saved.Take(2))
                    Assert.EndsWith(", 14", saved(2))
                    Assert.Equal("Center", saved(5))
                End Sub)
@@ -105,23 +111,46 @@ Public Class TextStyleTests
                End Sub)
     End Sub
 
-    ' Job 23: Apply sets the style on the selection, words-only underline included.
+    ' Job 23: Apply sets the style on the selection, strikeout and words-only underline included.
     <Fact>
     Public Sub AppliesAStyleToTheSelection()
         Styled(Sub()
                    Dim face = Tab().cmbFonts.Items(0).ToString()
                    Enter("Hello big world")
                    Pick(6, 9)
-                   Dim ts = Open({"zzRteLink", "Bold, SingleWordsOnly", face & ", 12", "Blue", "White", "Right", "None"})
+                   Dim ts = Open({"zzRteLink", "Bold, Strikeout, SingleWordsOnly", face & ", 12", "Blue", "White", "Right", "None"})
                    UI.Press(ts.btnOK)
                    Assert.False(ts.Visible)
                    Dim s = Tab().txcMain.Selection
-                   Assert.True(s.Bold)
+                   Assert.True(s.Bold AndAlso s.Strikeout)
                    Assert.Equal(FontUnderlineStyle.SingleWordsOnly, s.Underline)
                    Assert.Equal(face, s.FontName)
                    Assert.Equal(240, s.FontSize)
                    Assert.Equal(Color.Blue.ToArgb(), s.ForeColor.ToArgb())
                    Assert.Equal(TXTextControl.HorizontalAlignment.Right, s.ParagraphFormat.Alignment)
                End Sub)
+    End Sub
+
+    ' The styles window says so when its folder can't be made, and closes.
+    <Fact>
+    Public Sub SaysWhenTheFolderCannotBeMade()
+        Dim aside = Dir & ".aside"
+        If Directory.Exists(Dir) Then Directory.Move(Dir, aside)
+        File.WriteAllText(Dir, "")
+        Try
+            Styled(Sub()
+                       Dim said As String = Nothing
+                       UI.Answer(Sub(w)
+                                     said = w.Text
+                                     UI.Click(w, "OK")
+                                 End Sub)
+                       Choose(Tab().btnFormat, "Format Text Style")
+                       Assert.Equal("Rich Text Styles", said)
+                       Assert.False(App.Forms.TextStyles.Visible)
+                   End Sub)
+        Finally
+            File.Delete(Dir)
+            If Directory.Exists(aside) Then Directory.Move(aside, Dir)
+        End Try
     End Sub
 End Class
