@@ -83,6 +83,16 @@ Friend Module Rich
         Return said
     End Function
 
+    ''' <summary>Types "plain bold red end" and makes "bold" bold and "red" light red.</summary>
+    Public Sub EnterMixedFormats()
+        Enter("plain bold red end")
+        Pick(6, 4)
+        Tab().btnBold.PerformClick()
+        Pick(11, 3)
+        AnswerColour()
+        Tab().btnFontColour.PerformClick()
+    End Sub
+
     ''' <summary>Answers a colour dialog with its light red square.</summary>
     Public Sub AnswerColour()
         UI.Answer(Sub(w)
@@ -324,12 +334,7 @@ Public Class RichTextTests
         UI.Fresh(1)
         UI.Run(Sub()
                    Dim t = Tab(), s = t.txcMain.Selection
-                   Enter("plain bold red end")
-                   Pick(6, 4)
-                   t.btnBold.PerformClick()
-                   Pick(11, 3)
-                   AnswerColour()
-                   t.btnFontColour.PerformClick()
+                   EnterMixedFormats()
                    t.txcMain.Select(8, 0)
                    Enter("x")
                    t.Undo_stripbutton.PerformClick()
@@ -352,12 +357,7 @@ Public Class RichTextTests
         UI.Fresh(1)
         UI.Run(Sub()
                    Dim t = Tab(), tc = t.txcMain
-                   Enter("plain bold red end")
-                   Pick(6, 4)
-                   t.btnBold.PerformClick()
-                   Pick(11, 3)
-                   AnswerColour()
-                   t.btnFontColour.PerformClick()
+                   EnterMixedFormats()
                    For Each k In {"258|88|plain X end", "258|8|plain  end", "256|46|plain  end"}
                        Dim p = k.Split("|"c)
                        Pick(6, 8)
