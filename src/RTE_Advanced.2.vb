@@ -688,7 +688,7 @@ Partial Public Class RTE_Adv
         g.Dispose()
 
         ' insert page break
-        txcMain.Selection.Text = vbNewPage
+        txcMain.Selection.Text = vbFormFeed
 
         ' scroll to inserted page break
         txcMain.ScrollLocation = New Point(txcMain.ScrollLocation.X,

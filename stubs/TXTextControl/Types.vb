@@ -99,11 +99,6 @@ Namespace TXTextControl
         Left = 131072
     End Enum
 
-    ' The page break that RTE_Adv inserts with Selection.Text.
-    Public Module Characters
-        Public Const vbNewPage As String = vbFormFeed
-    End Module
-
     Public Class SaveSettings
         Public Property ImageSaveMode As ImageSaveMode
         Public Property ImageExportFilterIndex As Integer
