@@ -42,11 +42,11 @@ Module Common
         End Select
         ' Theme values outside 0 to 2 leave TabStyles as they are.
         If My.Settings.tbcMain_TabTheme = 0 Then
-            MainForm.tbcMain.TabStyles = 0
+            MainForm.tbcMain.TabStyles = KRBTabControl.KRBTabControl.TabStyle.KRBStyle
         ElseIf My.Settings.tbcMain_TabTheme = 1 Then
-            MainForm.tbcMain.TabStyles = 1
+            MainForm.tbcMain.TabStyles = KRBTabControl.KRBTabControl.TabStyle.OfficeXP
         ElseIf My.Settings.tbcMain_TabTheme = 2 Then
-            MainForm.tbcMain.TabStyles = 2
+            MainForm.tbcMain.TabStyles = KRBTabControl.KRBTabControl.TabStyle.VS2010
         End If
         If My.Settings.tbcMain_HorizonalGrad = True Then
             MainForm.tbcMain.TabGradient.GradientStyle = Drawing2D.LinearGradientMode.Horizontal

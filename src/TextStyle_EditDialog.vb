@@ -41,13 +41,13 @@ Public Class TextStyle_EditDialog
             Console.WriteLine("[REV-LOAD]: Getting Underline...")
             Dim valsUnderline As String = srcTb.Lines(1), iUnderline As TXTextControl.FontUnderlineStyle
             If valsUnderline.Contains("Doubled") Then
-                iUnderline = 4672
+                iUnderline = TXTextControl.FontUnderlineStyle.Doubled
             ElseIf valsUnderline.Contains("SingleWordsOnly") Then
-                iUnderline = 16528
+                iUnderline = TXTextControl.FontUnderlineStyle.SingleWordsOnly
             ElseIf valsUnderline.Contains("Single") Then
-                iUnderline = 16912
+                iUnderline = TXTextControl.FontUnderlineStyle.Single
             Else
-                iUnderline = 20992
+                iUnderline = TXTextControl.FontUnderlineStyle.None
             End If
 
             stage = 1
@@ -94,21 +94,20 @@ Public Class TextStyle_EditDialog
             stage = 4
             Dim valAlign As String
             Console.WriteLine("[REV-LOAD]: Getting text alignment...")
-            ' The alignment values set here match the ones the radio button handlers apply, for
-            ' example 4 for radJustify.
+            ' The alignment values set here match the ones the radio button handlers apply.
             valAlign = srcTb.Lines(5)
 
             If valAlign.Contains("Left") Then
-                txcMain.Selection.ParagraphFormat.Alignment = 1
+                txcMain.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Left
                 radLeft.Checked = True
             ElseIf valAlign.Contains("Center") Then
-                txcMain.Selection.ParagraphFormat.Alignment = 3
+                txcMain.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Center
                 radCenter.Checked = True
             ElseIf valAlign.Contains("Right") Then
-                txcMain.Selection.ParagraphFormat.Alignment = 2
+                txcMain.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
                 radRight.Checked = True
             ElseIf valAlign.Contains("Justify") Then
-                txcMain.Selection.ParagraphFormat.Alignment = 4
+                txcMain.Selection.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Justify
                 radJustify.Checked = True
             End If
 
@@ -130,13 +129,13 @@ Public Class TextStyle_EditDialog
             Console.WriteLine("[REV-LOAD]: Getting bullet config...")
             Dim rawBul As String = srcTb.Lines(6)
             If rawBul.Contains("Bulleted") Then
-                txcMain.Selection.ListFormat.Type = 2
+                txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Bulleted
             ElseIf rawBul.Contains("Numbered") Then
-                txcMain.Selection.ListFormat.Type = 4
+                txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Numbered
             ElseIf rawBul.Contains("Structured") Then
-                txcMain.Selection.ListFormat.Type = 8
+                txcMain.Selection.ListFormat.Type = TXTextControl.ListType.Structured
             Else
-                txcMain.Selection.ListFormat.Type = 1
+                txcMain.Selection.ListFormat.Type = TXTextControl.ListType.None
             End If
         Catch ex As Exception
             Console.WriteLine("[REV-LOAD]: Failed to apply the style. " + ex.Message + ex.StackTrace)
@@ -261,7 +260,7 @@ Public Class TextStyle_EditDialog
     End Sub
 
     Private Sub radJustify_CheckedChanged(sender As Object, e As EventArgs) Handles radJustify.Click
-        If radJustify.Checked Then txcMain.ParagraphFormat.Alignment = 4
+        If radJustify.Checked Then txcMain.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Justify
     End Sub
 
     Private Sub btnBullets_Click(sender As Object, e As EventArgs) Handles btnBullets.Click

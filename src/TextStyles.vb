@@ -137,19 +137,19 @@ Public Class TextStyles
 
             If txtCodeInput.Lines(1).Contains(", Doubled") Then
                 'UNDERLINE_T_DOUBLE
-                usingUL = 4672
+                usingUL = TXTextControl.FontUnderlineStyle.Doubled
 
             ElseIf txtCodeInput.Lines(1).Contains(", SingleWordsOnly") Then
                 'UNDERLINE_T_WORDS
-                usingUL = 16528
+                usingUL = TXTextControl.FontUnderlineStyle.SingleWordsOnly
 
             ElseIf txtCodeInput.Lines(1).Contains(", Single") Then
                 'UNDERLINE_T_SINGLE
-                usingUL = 16912
+                usingUL = TXTextControl.FontUnderlineStyle.Single
 
             Else
                 'UNDERLINE_T_NONE
-                usingUL = 20992
+                usingUL = TXTextControl.FontUnderlineStyle.None
             End If
 
             '2

@@ -8,7 +8,6 @@ Namespace KRBTabControl
     Public Class KRBTabControl
         Inherits TabControl
 
-        ' KRBStyle, OfficeXP and VS2010 must stay 0, 1 and 2 (Common.RunStartupOptions).
         Public Enum TabStyle
             KRBStyle = 0
             OfficeXP = 1
