@@ -44,11 +44,11 @@ Public Class CodeEditor
         MainForm.tbcMain.SelectTab(newpage)
         ' Named like the rich text tabs: the third open tab is "unnamed 3", and the trailing
         ' spaces are padding that the save prompt trims off.
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
+        MainForm.tbcMain.SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
         ' numcheck titles the window after the tab.
         Common.numcheck()
 
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+        MainForm.tbcMain.SelectedTab.ImageIndex = 0
     End Sub
 
     Public Sub CloseDocument()
@@ -62,7 +62,7 @@ Public Class CodeEditor
                 SaveChanges()
             ElseIf result = DialogResult.No Then
                 IsClosing = False
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+                MainForm.tbcMain.SelectedTab.Dispose()
             Else
                 ' Cancel keeps the tab, and stops a Close All at this tab.
                 IsClosing = False
@@ -70,7 +70,7 @@ Public Class CodeEditor
                 Exit Sub
             End If
         Else
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+            MainForm.tbcMain.SelectedTab.Dispose()
         End If
     End Sub
 
@@ -86,8 +86,8 @@ Public Class CodeEditor
             ScintillaText.Text = IO.File.ReadAllText(Filename)
             UpdateMonitor()
 
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = Filename
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = FilenameTitle & "  "
+            MainForm.tbcMain.SelectedTab.Tag = Filename
+            MainForm.tbcMain.SelectedTab.Text = FilenameTitle & "  "
             MainForm.Text = "MelmeNix - " & FilenameTitle
         Catch ex As Exception
             MessageBox.Show("Can't open this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -116,10 +116,10 @@ Public Class CodeEditor
 
         ElseIf NewTab = True Then
             ' Cancelled in a new tab: the empty tab goes and the one in use before comes back.
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+            MainForm.tbcMain.SelectedTab.Dispose()
 
             If MainForm.tbcMain.TabCount > 1 Then
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab = MainForm.tbcMain.TabPages(index)
+                MainForm.tbcMain.SelectedTab = MainForm.tbcMain.TabPages(index)
             End If
         End If
     End Sub
@@ -127,13 +127,13 @@ Public Class CodeEditor
     Public Sub SaveChanges()
 
         ' An untitled tab has no path in Tag, so saving falls back to the Save As dialog.
-        If DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag Is Nothing Then
+        If MainForm.tbcMain.SelectedTab.Tag Is Nothing Then
             SaveAs()
             Exit Sub
         End If
 
         Try
-            IO.File.WriteAllText(CStr(DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag), ScintillaText.Text)
+            IO.File.WriteAllText(CStr(MainForm.tbcMain.SelectedTab.Tag), ScintillaText.Text)
             UpdateMonitor()
             If IsClosing = True Then
                 ' Re-entering CloseDocument finds IsModified already False from UpdateMonitor and
@@ -161,8 +161,8 @@ Public Class CodeEditor
                 filename = IO.Path.GetFileName(savebox.FileName)
                 ' The full path goes into Tag so that later saves write straight to it without
                 ' prompting.
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = savebox.FileName
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = filename & "  "
+                MainForm.tbcMain.SelectedTab.Tag = savebox.FileName
+                MainForm.tbcMain.SelectedTab.Text = filename & "  "
                 MainForm.Text = "MelmeNix - " & filename
                 If IsClosing = True Then
                     CloseDocument()
@@ -179,7 +179,7 @@ Public Class CodeEditor
     End Sub
 
     Public Sub Print(ByVal ActionType As Short)
-        pdcMain.DocumentName = DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text.Trim
+        pdcMain.DocumentName = MainForm.tbcMain.SelectedTab.Text.Trim
 
         ' 0 prints, 1 previews and 2 opens page setup. Any other value does nothing. The page
         ' setup is kept in pdcMain, so later prints and previews use it.
@@ -275,17 +275,17 @@ Public Class CodeEditor
     Private Sub UpdateMonitor()
         BeginText = ScintillaText.Text
         IsModified = False
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+        MainForm.tbcMain.SelectedTab.ImageIndex = 0
     End Sub
 
     Private Sub ChangeMonitor()
         ' Editing back to the saved text clears the modified mark.
         If ScintillaText.Text = BeginText Then
             IsModified = False
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+            MainForm.tbcMain.SelectedTab.ImageIndex = 0
         Else
             IsModified = True
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 1
+            MainForm.tbcMain.SelectedTab.ImageIndex = 1
         End If
     End Sub
 

@@ -405,9 +405,9 @@ Partial Public Class RTE_Adv
 
         btnBold.Checked = txcMain.Selection.Bold
         btnItalic.Checked = txcMain.Selection.Italic
-        If txcMain.Selection.Underline = CType(FontUnderlineStyle.Single, TXTextControl.FontUnderlineStyle) Then
+        If txcMain.Selection.Underline = FontUnderlineStyle.Single Then
             SingleToolStripMenuItem.Checked = True
-        ElseIf txcMain.Selection.Underline = CType(FontUnderlineStyle.SingleWordsOnly, TXTextControl.FontUnderlineStyle) Then
+        ElseIf txcMain.Selection.Underline = FontUnderlineStyle.SingleWordsOnly Then
             SingleWordsOnlyToolStripMenuItem.Checked = True
         End If
 
@@ -467,7 +467,7 @@ Partial Public Class RTE_Adv
         ' size box. Any other exception leaves both boxes as they were, or only the name updated
         ' if the failure comes after it is set.
         Try
-            Dim tw As Integer = CInt(txcMain.InputFormat.FontSize)
+            Dim tw As Integer = txcMain.InputFormat.FontSize
             ' Converts twips to points for the size box, rounding to the nearest whole point. For
             ' example, 240 twips gives 12 pt, and 250 twips (12.5) rounds to even, giving 12.
             Dim pt As Integer = tw / 20
@@ -526,19 +526,19 @@ Partial Public Class RTE_Adv
         ' Single and words-only underline are exclusive. Checking one unchecks the other, and
         ' unchecking either removes underlining.
         If SingleToolStripMenuItem.Checked Then
-            txcMain.Selection.Underline = CType(FontUnderlineStyle.Single, TXTextControl.FontUnderlineStyle)
+            txcMain.Selection.Underline = FontUnderlineStyle.Single
             SingleWordsOnlyToolStripMenuItem.Checked = False
         Else
-            txcMain.Selection.Underline = CType(FontUnderlineStyle.None, TXTextControl.FontUnderlineStyle)
+            txcMain.Selection.Underline = FontUnderlineStyle.None
         End If
     End Sub
     Private Sub SingleWordsOnlyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SingleWordsOnlyToolStripMenuItem.Click
 
         If SingleWordsOnlyToolStripMenuItem.Checked Then
-            txcMain.Selection.Underline = CType(FontUnderlineStyle.SingleWordsOnly, TXTextControl.FontUnderlineStyle)
+            txcMain.Selection.Underline = FontUnderlineStyle.SingleWordsOnly
             SingleToolStripMenuItem.Checked = False
         Else
-            txcMain.Selection.Underline = CType(FontUnderlineStyle.None, TXTextControl.FontUnderlineStyle)
+            txcMain.Selection.Underline = FontUnderlineStyle.None
         End If
     End Sub
     Private Sub NoneToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NoneToolStripMenuItem.Click
@@ -547,7 +547,7 @@ Partial Public Class RTE_Adv
         ' underline that is no longer applied.
         SingleToolStripMenuItem.Checked = False
         SingleWordsOnlyToolStripMenuItem.Checked = False
-        txcMain.Selection.Underline = CType(FontUnderlineStyle.None, TXTextControl.FontUnderlineStyle)
+        txcMain.Selection.Underline = FontUnderlineStyle.None
     End Sub
     Private Sub btnFontColour_Click(sender As System.Object, e As System.EventArgs) Handles btnFontColour.Click
 

@@ -25,12 +25,12 @@ Partial Public Class RTE_Adv
         newcontrol.UpdateMonitor()
         ' The tab number is the count after adding, so the third open tab is named "unnamed 3".
         ' The trailing spaces are padding, which CloseDocument trims off for its prompt.
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
+        MainForm.tbcMain.SelectedTab.Text = "unnamed " & MainForm.tbcMain.TabCount.ToString() & "  "
         MainForm.Text = "MelmeNix - " & "unnamed " & MainForm.tbcMain.TabCount.ToString()
         Common.numcheck()
         KeyMon()
 
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+        MainForm.tbcMain.SelectedTab.ImageIndex = 0
         Console.WriteLine("RTE_ADV version " & My.Application.Info.Version.ToString & " loaded.")
     End Sub
 
@@ -42,22 +42,22 @@ Partial Public Class RTE_Adv
         ChangeMonitor(True)
 
         If IsModified = True Then
-            Dim result As DialogResult = CType(CMsgBox.Show("Save changes to " & DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text.Trim & "?" _
+            Dim result As DialogResult = CMsgBox.Show("Save changes to " & MainForm.tbcMain.SelectedTab.Text.Trim & "?" _
                                                                  & Environment.NewLine & "You will lose any changes if you don't save.",
                                                                  "MelmeNix", "Yes", MessageBoxButtons.YesNoCancel,
-                                                                 MessageBoxIcon.Information, "No", "Cancel"), DialogResult)
+                                                                 MessageBoxIcon.Information, "No", "Cancel")
             If result = DialogResult.Yes Then
                 SaveChanges()
             ElseIf result = DialogResult.No Then
                 IsClosing = False
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+                MainForm.tbcMain.SelectedTab.Dispose()
             ElseIf result = DialogResult.Cancel Then
                 IsClosing = False
                 CancelClose = True
                 Exit Sub
             End If
         ElseIf IsClosing = True Then
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+            MainForm.tbcMain.SelectedTab.Dispose()
         End If
     End Sub
 
@@ -93,8 +93,8 @@ Partial Public Class RTE_Adv
 
         UpdateMonitor()
 
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = Filename
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = FilenameTitle & "  "
+        MainForm.tbcMain.SelectedTab.Tag = Filename
+        MainForm.tbcMain.SelectedTab.Text = FilenameTitle & "  "
         MainForm.Text = "MelmeNix - " + FilenameTitle
         filex.Flush()
         filex.Close()
@@ -157,25 +157,25 @@ Partial Public Class RTE_Adv
                 Exit Sub
             End Try
 
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = opendox.FileName
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = opendox.SafeFileName & "    "
+            MainForm.tbcMain.SelectedTab.Tag = opendox.FileName
+            MainForm.tbcMain.SelectedTab.Text = opendox.SafeFileName & "    "
             MainForm.Text = "MelmeNix - " + opendox.SafeFileName
             filex.Flush()
             filex.Close()
             filex.Dispose()
 
         ElseIf NewTab = True Then
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Dispose()
+            MainForm.tbcMain.SelectedTab.Dispose()
 
             If MainForm.tbcMain.TabCount > 1 Then
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab = MainForm.tbcMain.TabPages(index)
+                MainForm.tbcMain.SelectedTab = MainForm.tbcMain.TabPages(index)
             End If
         End If
     End Sub
     Public Sub SaveChanges()
 
         ' An untitled tab has no path in Tag, so saving falls back to the Save As dialog.
-        If DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = Nothing Then
+        If MainForm.tbcMain.SelectedTab.Tag = Nothing Then
             SaveAs()
             Exit Sub
         End If
@@ -185,12 +185,12 @@ Partial Public Class RTE_Adv
         Dim savebox As IO.FileStream = Nothing
 
         Try
-            savebox = New IO.FileStream(CStr(DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag), IO.FileMode.Create)
+            savebox = New IO.FileStream(CStr(MainForm.tbcMain.SelectedTab.Tag), IO.FileMode.Create)
 
-            If DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".ertf") Or DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".html") Then
+            If MainForm.tbcMain.SelectedTab.Tag.Contains(".ertf") Or MainForm.tbcMain.SelectedTab.Tag.Contains(".html") Then
                 txcMain.Save(savebox, StreamType.HTMLFormat)
             Else
-                If DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".rtf") Or DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag.Contains(".dild") Then
+                If MainForm.tbcMain.SelectedTab.Tag.Contains(".rtf") Or MainForm.tbcMain.SelectedTab.Tag.Contains(".dild") Then
 
                     Dim settings As New SaveSettings
                     ' Images are embedded in the RTF output, with the same export settings that
@@ -249,13 +249,13 @@ Partial Public Class RTE_Adv
                         txcMain.Save(filex, StreamType.PlainText)
                     End If
                 End If
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+                MainForm.tbcMain.SelectedTab.ImageIndex = 0
                 UpdateMonitor()
                 filename = IO.Path.GetFileName(savebox.FileName)
                 ' The full path goes into Tag so that later saves write straight to it without
                 ' prompting.
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Tag = savebox.FileName
-                DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text = filename & "  "
+                MainForm.tbcMain.SelectedTab.Tag = savebox.FileName
+                MainForm.tbcMain.SelectedTab.Text = filename & "  "
                 MainForm.Text = "MelmeNix - " & filename
                 DocName = filename
                 filex.Flush()
@@ -293,7 +293,7 @@ Partial Public Class RTE_Adv
 
     Public Sub Print(ByVal ActionType As Short)
         Dim PrintName As String
-        PrintName = DirectCast(MainForm.tbcMain, TabControl).SelectedTab.Text
+        PrintName = MainForm.tbcMain.SelectedTab.Text
 
         ' 0 prints, 1 previews and 2 opens page setup. Any other value does nothing. The tab text,
         ' padding included, is passed as the document name.
@@ -343,11 +343,11 @@ Partial Public Class RTE_Adv
     ''' </summary>
     Public Sub UpdateMonitor()
         countwords()
-        BeginText = DirectCast(txcMain, TextControl).Text
+        BeginText = txcMain.Text
         ' The formats and images too, which ChangeMonitor compares before a close or an open.
         txcMain.Save(BeginDocument, StringStreamType.RichTextFormat)
         IsModified = False
-        DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+        MainForm.tbcMain.SelectedTab.ImageIndex = 0
 
     End Sub
     ''' <summary>
@@ -359,17 +359,17 @@ Partial Public Class RTE_Adv
         SetButtons()
         countwords()
         ' Editing back to the saved document clears the modified mark.
-        Dim CurrentText As String = DirectCast(txcMain, TextControl).Text, SavedText As String = BeginText
+        Dim CurrentText As String = txcMain.Text, SavedText As String = BeginText
         If Formats Then
             txcMain.Save(CurrentText, StringStreamType.RichTextFormat)
             SavedText = BeginDocument
         End If
         If CurrentText = SavedText Then
             IsModified = False
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 0
+            MainForm.tbcMain.SelectedTab.ImageIndex = 0
         Else
             IsModified = True
-            DirectCast(MainForm.tbcMain, TabControl).SelectedTab.ImageIndex = 1
+            MainForm.tbcMain.SelectedTab.ImageIndex = 1
         End If
 
     End Sub
@@ -418,10 +418,10 @@ Partial Public Class RTE_Adv
     Private Sub cmsMain_Opening(sender As Object, e As CancelEventArgs) Handles cmsMain.Opening
         ' GetItem returns Nothing when the caret is not on an image or in a table. These items are
         ' shown only when they have something to act on.
-        FormatImageToolStripMenuItem.Visible = CBool(Not (Me.txcMain.Images.GetItem Is Nothing))
-        FormatTableToolStripMenuItem.Visible = CBool(Not (Me.txcMain.Tables.GetItem Is Nothing))
-        TableToolStripMenuItem.Visible = CBool(Not (Me.txcMain.Tables.GetItem Is Nothing))
-        RemoveFromTableToolStripMenuItem.Visible = CBool(Not (Me.txcMain.Tables.GetItem Is Nothing))
+        FormatImageToolStripMenuItem.Visible = Not (Me.txcMain.Images.GetItem Is Nothing)
+        FormatTableToolStripMenuItem.Visible = Not (Me.txcMain.Tables.GetItem Is Nothing)
+        TableToolStripMenuItem.Visible = Not (Me.txcMain.Tables.GetItem Is Nothing)
+        RemoveFromTableToolStripMenuItem.Visible = Not (Me.txcMain.Tables.GetItem Is Nothing)
     End Sub
 
     Private Sub TableOptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -325,7 +325,7 @@ Public Class TextStyle_EditDialog
         ' False.
         Select Case Common.GetDocType()
             Case 1
-                txcDoc = DirectCast(DirectCast(MainForm.tbcMain.SelectedTab.Controls(0), RTE_Adv).txcMain, TXTextControl.TextControl)
+                txcDoc = DirectCast(MainForm.tbcMain.SelectedTab.Controls(0), RTE_Adv).txcMain
             Case Else
                 Exit Select
         End Select

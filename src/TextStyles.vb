@@ -40,7 +40,7 @@ Public Class TextStyles
         'This shouldn't happen but if we open a Safe Doc the user gets all kinds of whacky "files"
         If docType = 1 Then
             'Cast the current control to our global txc var
-            txcMain = CType(CType(MainForm.tbcMain, TabControl).SelectedTab.Controls(0), RTE_Adv).txcMain
+            txcMain = CType(MainForm.tbcMain.SelectedTab.Controls(0), RTE_Adv).txcMain
         End If
     End Sub
 
