@@ -312,9 +312,7 @@ Module Common
     End Sub
 
     Public Sub ChangeButtonState(ByVal ButtonsEnabled As Boolean)
-        Dim True_State As Boolean = True
         ' Both branches set the same eight menu items, so a new item needs adding to both.
-        ' True_State is always True, so the ElseIf matches exactly when ButtonsEnabled is True.
         If ButtonsEnabled = False Then
             MainForm.SaveToolStripMenuItem.Enabled = False
             MainForm.SaveAsToolStripMenuItem.Enabled = False
@@ -324,7 +322,7 @@ Module Common
             MainForm.AppendTextToolStripMenuItem.Enabled = False
             MainForm.SearchToolStripMenuItem.Enabled = False
             MainForm.ViewToolStripMenuItem.Enabled = False
-        ElseIf ButtonsEnabled = True_State Then
+        Else
             MainForm.CloseAllDocumentsToolStripMenuItem.Enabled = True
             MainForm.AppendTextToolStripMenuItem.Enabled = True
             MainForm.SaveToolStripMenuItem.Enabled = True
@@ -343,8 +341,7 @@ Module Common
     ''' <remarks></remarks>
     Public Function SaveChangesBox() As DialogResult
         ' Needs a selected tab; its title is trimmed for the prompt.
-        Dim result As DialogResult = CMsgBox.Show("Save changes to " & MainForm.tbcMain.SelectedTab.Text.Trim & "?" & Environment.NewLine & "You will lose any changes if you don't save.", "MelmeNix", "Yes", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, "No", "Cancel")
-        Return result
+        Return CMsgBox.Show("Save changes to " & MainForm.tbcMain.SelectedTab.Text.Trim & "?" & Environment.NewLine & "You will lose any changes if you don't save.", "MelmeNix", "Yes", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Exclamation, "No", "Cancel")
     End Function
     ''' <summary>
     ''' Par fo the File Managment function

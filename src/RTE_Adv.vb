@@ -572,16 +572,14 @@ Partial Public Class RTE_Adv
     ''' button and the menu item for each command always get the same value.
     ''' </summary>
     Private Sub SetButtons()
-        Dim doc As TextControl
-        doc = txcMain
-        If doc.CanUndo Then
+        If txcMain.CanUndo Then
             Undo_stripbutton.Enabled = True
             UndoToolStripMenuItem.Enabled = True
         Else
             Undo_stripbutton.Enabled = False
             UndoToolStripMenuItem.Enabled = False
         End If
-        If doc.CanRedo Then
+        If txcMain.CanRedo Then
             Redo_stripbutton.Enabled = True
             RedoToolStripMenuItem.Enabled = True
         Else
@@ -590,7 +588,7 @@ Partial Public Class RTE_Adv
         End If
 
         ' Cut follows CanCopy, so cut is offered whenever there is something to copy.
-        If doc.CanCopy Then
+        If txcMain.CanCopy Then
             CutToolStripButton.Enabled = True
             CutToolStripMenuItem.Enabled = True
             CopyToolStripButton.Enabled = True
