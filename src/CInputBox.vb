@@ -61,7 +61,7 @@ Public Class CInputBox
     ''' DialogResult is only set when validation passes; setting it closes the modal form, so failed
     ''' input keeps the dialog open.
     ''' </summary>
-    Private Sub btn1_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
         'Make sure it passes the test (aka does not meet the set criteria)
         If ValidateText() Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
@@ -73,7 +73,7 @@ Public Class CInputBox
     ''' <summary>
     ''' Cancel closes the dialog without validating the text.
     ''' </summary>
-    Private Sub btn3_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
+    Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles btnCancel.Click
         Me.DialogResult = Windows.Forms.DialogResult.Cancel
     End Sub
 

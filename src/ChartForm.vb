@@ -241,7 +241,7 @@ Public Class ChartForm
     ''' <summary>
     ''' This colours only the selected point; the series colour is left unchanged.
     ''' </summary>
-    Private Sub btnSetPointColour_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPointColour.Click
+    Private Sub btnSetPointColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetPointColour.Click
         If cmbPointRemove.SelectedIndex < 0 Then Exit Sub
         Dim clrDlg As New ColorDialog
         clrDlg.Color = chtMain.Series(cmbSeriesList.SelectedIndex).Points(cmbPointRemove.SelectedIndex).Color
@@ -282,7 +282,7 @@ Public Class ChartForm
         End If
     End Sub
 
-    Private Sub chkWholeChartBorder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLegendBorder.CheckedChanged
+    Private Sub chkLegendBorder_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkLegendBorder.CheckedChanged
         If chkLegendBorder.Checked = True Then
             chtMain.Legends("Default").BorderDashStyle = ChartDashStyle.Solid
         Else
@@ -480,7 +480,7 @@ Public Class ChartForm
 #End Region
 
 #Region "Change the data and labels for the chart"
-    Private Sub btnAddLabelX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTitleX.Click
+    Private Sub btnTitleX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTitleX.Click
         Dim Ans As String = CInputBox.GetInput("Enter your new title name for the X Axis.", chtMain.ChartAreas("ChartArea1").AxisX.Title, "Rename Series", MessageBoxIcon.None, "OK", "Cancel", 0)
         If Ans <> "cx.False" Then
             chtMain.ChartAreas("ChartArea1").AxisX.Title = Ans

@@ -1,6 +1,6 @@
 Public Class ConfigMan_GUI
 
-    Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(sender As Object, e As EventArgs) Handles btnOK.Click
 
         SetFlags()
         My.Settings.Save()
@@ -95,7 +95,7 @@ Public Class ConfigMan_GUI
         If cmbTheme.SelectedItem = "VS 2010" Then MainForm.tbcMain.TabStyles = KRBTabControl.KRBTabControl.TabStyle.VS2010
     End Sub
 
-    Private Sub btnApply_Click_1(sender As Object, e As EventArgs) Handles btnApply.Click
+    Private Sub btnApply_Click(sender As Object, e As EventArgs) Handles btnApply.Click
         SetFlags()
         My.Settings.Save()
     End Sub

@@ -251,7 +251,7 @@ Public Class MainForm
 
     End Sub
 
-    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutMelmeNixToolStripMenuItem.Click
+    Private Sub AboutMelmeNixToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutMelmeNixToolStripMenuItem.Click
         AboutForm.ShowDialog()
     End Sub
 

@@ -182,13 +182,13 @@ Partial Public Class RTE_Adv
 
         ' FileMode.Create truncates an existing file before the document is written. A file that
         ' can't be written lands in the Catch.
-        Dim savebox As IO.FileStream = Nothing
+        Dim filex As IO.FileStream = Nothing
 
         Try
-            savebox = New IO.FileStream(CStr(MainForm.tbcMain.SelectedTab.Tag), IO.FileMode.Create)
+            filex = New IO.FileStream(CStr(MainForm.tbcMain.SelectedTab.Tag), IO.FileMode.Create)
 
             If MainForm.tbcMain.SelectedTab.Tag.Contains(".ertf") Or MainForm.tbcMain.SelectedTab.Tag.Contains(".html") Then
-                txcMain.Save(savebox, StreamType.HTMLFormat)
+                txcMain.Save(filex, StreamType.HTMLFormat)
             Else
                 If MainForm.tbcMain.SelectedTab.Tag.Contains(".rtf") Or MainForm.tbcMain.SelectedTab.Tag.Contains(".dild") Then
 
@@ -198,15 +198,15 @@ Partial Public Class RTE_Adv
                     settings.ImageSaveMode = ImageSaveMode.EmbeddedFiles
                     settings.ImageExportFilterIndex = 2
                     settings.ImageCompressionQuality = 1
-                    txcMain.Save(savebox, StreamType.RichTextFormat, settings)
+                    txcMain.Save(filex, StreamType.RichTextFormat, settings)
                 Else
-                    txcMain.Save(savebox, StreamType.PlainText)
+                    txcMain.Save(filex, StreamType.PlainText)
                 End If
             End If
             UpdateMonitor()
-            savebox.Flush()
-            savebox.Close()
-            savebox.Dispose()
+            filex.Flush()
+            filex.Close()
+            filex.Dispose()
             If IsClosing = True Then
                 ' Re-entering CloseDocument after a save finds IsModified already False from
                 ' UpdateMonitor. It then takes the IsClosing branch and disposes the tab.
@@ -217,10 +217,10 @@ Partial Public Class RTE_Adv
             MessageBox.Show("Can't save this file! " & ex.Message, "MelmeNix Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             ' The tab stays, so a later save does not close it.
             IsClosing = False
-            If savebox IsNot Nothing Then
-                savebox.Flush()
-                savebox.Close()
-                savebox.Dispose()
+            If filex IsNot Nothing Then
+                filex.Flush()
+                filex.Close()
+                filex.Dispose()
             End If
         End Try
     End Sub

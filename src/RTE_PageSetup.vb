@@ -23,19 +23,19 @@ Public Class RTE_PageSetup
         pageSetupDialog.PageSettings.PaperSize = GetTxPaperSize(tc.Selection.SectionFormat.PageSize, tc.Selection.SectionFormat.Landscape)
         Dim margins As Margins = pageSetupDialog.PageSettings.Margins
 
-        Dim txtxmargins As PageMargins = tc.Selection.SectionFormat.PageMargins
-        margins.Top = CType(txtxmargins.Top, Integer)
-        margins.Right = CType(txtxmargins.Right, Integer)
-        margins.Bottom = CType(txtxmargins.Bottom, Integer)
-        margins.Left = CType(txtxmargins.Left, Integer)
+        Dim txMargins As PageMargins = tc.Selection.SectionFormat.PageMargins
+        margins.Top = CType(txMargins.Top, Integer)
+        margins.Right = CType(txMargins.Right, Integer)
+        margins.Bottom = CType(txMargins.Bottom, Integer)
+        margins.Left = CType(txMargins.Left, Integer)
         pageSetupDialog.PageSettings.Landscape = tc.Selection.SectionFormat.Landscape
 
         If pageSetupDialog.ShowDialog() = DialogResult.OK Then
             margins = pageSetupDialog.PageSettings.Margins
-            txtxmargins.Top = margins.Top
-            txtxmargins.Right = margins.Right
-            txtxmargins.Bottom = margins.Bottom
-            txtxmargins.Left = margins.Left
+            txMargins.Top = margins.Top
+            txMargins.Right = margins.Right
+            txMargins.Bottom = margins.Bottom
+            txMargins.Left = margins.Left
             ' Orientation is cleared before the width and height are written and reapplied
             ' afterwards.
             tc.Selection.SectionFormat.Landscape = False

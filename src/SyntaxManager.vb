@@ -1,12 +1,12 @@
 Public Class SyntaxManager
-    Public StyleDir As String
+    Public LexerDir As String
     Private times_ran As Integer, errors As Boolean
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
-    Private Sub RTEStyles_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub SyntaxManager_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         GetCurrentDir()
 
@@ -14,13 +14,13 @@ Public Class SyntaxManager
 
     'Sets the lexer directory below the installation path
     Sub GetCurrentDir()
-        Me.StyleDir = Application.StartupPath & "\data\lang"
+        Me.LexerDir = Application.StartupPath & "\data\lang"
         UpdateList()
     End Sub
 
     Sub UpdateList()
         lstSyntax.Items.Clear()
-        Dim di As New IO.DirectoryInfo(Me.StyleDir)
+        Dim di As New IO.DirectoryInfo(Me.LexerDir)
         ' Searches subfolders too, and "*.xml*" also matches names like "c.xml.bak"; each file is
         ' listed by its path below the lang folder, so Delete finds one in a subfolder.
         Dim aryFi As IO.FileInfo() = di.GetFiles("*.xml*", IO.SearchOption.AllDirectories)
@@ -34,7 +34,7 @@ Public Class SyntaxManager
         lblStyleNum.Text = lstSyntax.Items.Count
     End Sub
 
-    Private Sub lstStyles_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstSyntax.SelectedIndexChanged
+    Private Sub lstSyntax_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lstSyntax.SelectedIndexChanged
         If lstSyntax.SelectedItems.Count > 0 Then
             btnDelete.Enabled = True
 
@@ -77,7 +77,7 @@ Public Class SyntaxManager
         ' DialogResult.Yes and MsgBoxResult.Yes share the same value, so this comparison holds.
         If confirm = MsgBoxResult.Yes Then
             Try
-                IO.File.Delete(Me.StyleDir + "\" + lstSyntax.SelectedItem)
+                IO.File.Delete(Me.LexerDir + "\" + lstSyntax.SelectedItem)
 
                 MessageBox.Show("Deleted " + lstSyntax.SelectedItem, "Syntax Manager", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ' Runs after the message because rebuilding the list clears the selection the
@@ -98,7 +98,7 @@ Public Class SyntaxManager
             Try
                 ' Copy does not overwrite, so a lexer whose name already exists throws here and
                 ' lands in the error message.
-                IO.File.Copy(importdlg.FileName, Me.StyleDir & "\" & importdlg.SafeFileName)
+                IO.File.Copy(importdlg.FileName, Me.LexerDir & "\" & importdlg.SafeFileName)
 
                 MessageBox.Show("Added the lexer " & importdlg.SafeFileName & " to the lang directory.", "Syntax Manager", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 UpdateList()

@@ -51,23 +51,23 @@ Public Class TextStyle_EditDialog
             End If
 
             stage = 1
-            Dim val3 As String, val4 As String, iFontSize As Integer
+            Dim valFont As String, valSize As String, iFontSize As Integer
             Console.WriteLine("[REV-LOAD]: Getting Font size and face...")
-            val3 = srcTb.Lines(2)
+            valFont = srcTb.Lines(2)
             ' Everything before the first comma is the font face; the rest, with any further
             ' commas removed, is the point size. Convert.ToInt32 accepts the leading space left
             ' after the comma.
-            val3 = val3.Substring(0, val3.IndexOf(","))
-            val4 = srcTb.Lines(2)
-            val4 = val4.Substring(val4.IndexOf(",") + 1)
-            val4 = val4.Replace(",", "")
-            iFontSize = Convert.ToInt32(val4)
+            valFont = valFont.Substring(0, valFont.IndexOf(","))
+            valSize = srcTb.Lines(2)
+            valSize = valSize.Substring(valSize.IndexOf(",") + 1)
+            valSize = valSize.Replace(",", "")
+            iFontSize = Convert.ToInt32(valSize)
             stage = 2
             Console.WriteLine("[REV-LOAD]: Applying stage 1 and 2...")
-            txcMain.Selection.FontName = val3
+            txcMain.Selection.FontName = valFont
             ' The file stores whole points, but TX Text Control sizes are in twips (1/20 pt), so
             ' 12 becomes 240.
-            txcMain.Selection.FontSize = CType(CType(val4, Double) * 20, Integer)
+            txcMain.Selection.FontSize = CType(CType(valSize, Double) * 20, Integer)
             txcMain.Selection.Underline = iUnderline
 
             stage = 3
@@ -144,7 +144,7 @@ Public Class TextStyle_EditDialog
         Return True
     End Function
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnFormatFont.Click
+    Private Sub btnFormatFont_Click(sender As Object, e As EventArgs) Handles btnFormatFont.Click
         txcMain.SelectAll()
         txcMain.FontDialog()
         lblForeColour.ForeColor = txcMain.Selection.ForeColor
@@ -259,7 +259,7 @@ Public Class TextStyle_EditDialog
         If radRight.Checked Then txcMain.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Right
     End Sub
 
-    Private Sub radJustify_CheckedChanged(sender As Object, e As EventArgs) Handles radJustify.Click
+    Private Sub radJustify_Click(sender As Object, e As EventArgs) Handles radJustify.Click
         If radJustify.Checked Then txcMain.ParagraphFormat.Alignment = TXTextControl.HorizontalAlignment.Justify
     End Sub
 
@@ -337,15 +337,15 @@ Public Class TextStyle_EditDialog
             Console.WriteLine("[REV-LOAD]: Getting Underline...")
             Dim iUnderline As TXTextControl.FontUnderlineStyle = txcDoc.Selection.Underline
             stage = 1
-            Dim val3 As String, iFontSize As Integer
+            Dim valFont As String, iFontSize As Integer
             Console.WriteLine("[REV-LOAD]: Getting Font size and face...")
-            val3 = txcDoc.Selection.FontName
+            valFont = txcDoc.Selection.FontName
             ' The size comes from the editor's font size combo in points. It is then scaled to
             ' twips, as in StartEditing.
             iFontSize = CType(DirectCast(MainForm.tbcMain.SelectedTab.Controls(0), RTE_Adv).cmbFontSize.SelectedItem, Integer)
             stage = 2
             Console.WriteLine("[REV-LOAD]: Applying stage 1 and 2...")
-            txcMain.Selection.FontName = val3
+            txcMain.Selection.FontName = valFont
             txcMain.Selection.FontSize = iFontSize * 20
             txcMain.Selection.Underline = iUnderline
 

@@ -28,7 +28,7 @@ Public Class TextStyles
     ''' <summary>
     ''' GetCurrentDir runs first so the list fills even when no text control is found.
     ''' </summary>
-    Private Sub RTEStyles_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub TextStyles_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'Run loaded script
         GetCurrentDir()
 
