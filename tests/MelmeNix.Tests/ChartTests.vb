@@ -5,7 +5,7 @@ Public Class ChartTests
     Private ReadOnly Seen As New List(Of String)
     Private Shared ReadOnly KeyPress As Reflection.MethodInfo = GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
-    ' Job 24: series added (up to 64), renamed, removed, their data cleared.
+    ' Series added (up to 64), renamed, removed, their data cleared.
     <Fact>
     Public Sub AddsRenamesRemovesAndClearsSeries()
         WithChart(Sub(f, rte)
@@ -58,7 +58,7 @@ Public Class ChartTests
                   End Sub)
     End Sub
 
-    ' Job 25: numbers added (a letter refused), a value changed, points duplicated and deleted, a value shown, a point named.
+    ' Numbers added (a letter refused), a value changed, points duplicated and deleted, a value shown, a point named.
     <Fact>
     Public Sub EditsPoints()
         WithChart(Sub(f, rte)
@@ -115,7 +115,7 @@ Public Class ChartTests
                   End Sub)
     End Sub
 
-    ' Job 26: chart type, palette, colours, borders, the 3D settings, axis and legend titles.
+    ' Chart type, palette, colours, borders, the 3D settings, axis and legend titles.
     <Fact>
     Public Sub ChangesTheLook()
         WithChart(Sub(f, rte)
@@ -171,7 +171,7 @@ Public Class ChartTests
                   End Sub)
     End Sub
 
-    ' Job 27: saved as .cxcht and loaded back, exported to PNG and to the rich-text editor; the help messages.
+    ' Saved as .cxcht and loaded back, exported to PNG and to the rich-text editor; the help messages.
     <Fact>
     Public Sub SavesLoadsAndExports()
         Dim dir = Path.Combine(Path.GetTempPath(), "MelmeNixChartTests")

@@ -29,7 +29,7 @@ Public Class CodeEditorTests
         Return DirectCast(Tab().Controls(0), CodeEditor)
     End Function
 
-    ' Job 4: File > New Document > Code Editor / Rich Text adds an "unnamed N" tab of that editor.
+    ' File > New Document > Code Editor / Rich Text adds an "unnamed N" tab of that editor.
     <Fact>
     Public Sub NewDocumentAddsUnnamedTab()
         UI.Fresh(0)
@@ -44,7 +44,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 5: Open in new tab, and Open in current tab asking to save the modified tab first.
+    ' Open in new tab, and Open in current tab asking to save the modified tab first.
     <Fact>
     Public Sub OpensInNewAndCurrentTab()
         Dim a As String = Write("a.txt", "first"), b As String = Write("b.txt", "second")
@@ -83,7 +83,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 6: Save As writes a .txt file, Save rewrites it.
+    ' Save As writes a .txt file, Save rewrites it.
     <Fact>
     Public Sub SaveAsThenSave()
         Dim saved As String = Path.Combine(Dir, "saved.txt")
@@ -103,7 +103,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 7: Append to current adds a file's text to the end of the document.
+    ' Append to current adds a file's text to the end of the document.
     <Fact>
     Public Sub AppendsFileText()
         Dim tail As String = Write("tail.txt", "tail")
@@ -118,7 +118,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 8: Reload Document asks first, then reads the file again.
+    ' Reload Document asks first, then reads the file again.
     <Fact>
     Public Sub ReloadsAfterAsking()
         Dim a As String = Write("a.txt", "on disk")
@@ -146,7 +146,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 9: Close All asks for each modified tab: Cancel keeps it, No drops it, Yes saves and closes.
+    ' Close All asks for each modified tab: Cancel keeps it, No drops it, Yes saves and closes.
     <Fact>
     Public Sub CloseAllAsksForModifiedTabs()
         Dim one As String = Path.Combine(Dir, "one.txt")
@@ -173,7 +173,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 10: Page Setup keeps its margins and landscape, Print Preview shows the tab, Print makes
+    ' Page Setup keeps its margins and landscape, Print Preview shows the tab, Print makes
     ' landscape pages on the PDF printer with a line wider than the page wrapped.
     <Fact>
     Public Sub PrintsPreviewsAndSetsUpPage()
@@ -204,7 +204,7 @@ Public Class CodeEditorTests
         Assert.Equal(wide & String.Concat(Enumerable.Repeat(" printed line", 40)), String.Join(" ", pages))
     End Sub
 
-    ' Job 11: View > Zoom In / Zoom Out / Reset Zoom, WordWrap, Show Status Bar and Auto-Hide Menu Bar.
+    ' View > Zoom In / Zoom Out / Reset Zoom, WordWrap, Show Status Bar and Auto-Hide Menu Bar.
     <Fact>
     Public Sub ViewMenuZoomsWrapsAndTogglesBars()
         UI.Fresh(0)
@@ -245,7 +245,7 @@ Public Class CodeEditorTests
                End Sub)
     End Sub
 
-    ' Job 28: typing marks the tab modified (saving clears it: job 6); the toolbar toggles the status and menu bars.
+    ' Typing marks the tab modified (saving clears it); the toolbar toggles the status and menu bars.
     <Fact>
     Public Sub TypingMarksTabAndToolbarTogglesBars()
         UI.Fresh(0)
@@ -274,7 +274,7 @@ Public Class CodeEditorTests
         GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {EventArgs.Empty})
     End Sub
 
-    ' Job 29: the lexer manager from the code tab's toolbar lists data\lang, imports an .xml lexer, deletes one.
+    ' The lexer manager from the code tab's toolbar lists data\lang, imports an .xml lexer, deletes one.
     <Fact>
     Public Sub LexerManagerListsImportsAndDeletes()
         ' The manager looks beside the running program: here the test runner's folder.

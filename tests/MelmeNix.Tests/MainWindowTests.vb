@@ -46,7 +46,7 @@ Public Class MainWindowTests
         File.WriteAllText(Cast, "<rss><channel><item><version>" & Version.ToString() & "</version><url>" & Url & "</url></item></channel></rss>")
     End Sub
 
-    ' Job 9: a modified tab asks Yes/No/Cancel before its close mark, Close All or Exit closes it; Cancel keeps it and the program.
+    ' A modified tab asks Yes/No/Cancel before its close mark, Close All or Exit closes it; Cancel keeps it and the program.
     <Fact>
     Public Sub ClosingAModifiedTabAsks()
         UI.Fresh(0)
@@ -77,7 +77,7 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' Job 9: with the caret in an editor, Exit and Close All ask about each modified tab in turn and the window lives on.
+    ' With the caret in an editor, Exit and Close All ask about each modified tab in turn and the window lives on.
     <Fact>
     Public Sub ClosingWithTheCaretInAnEditor()
         Dim dir As String = StartTests.TempDir(), saved As String = Path.Combine(dir, "draft.txt")
@@ -112,7 +112,7 @@ Public Class MainWindowTests
         End Try
     End Sub
 
-    ' Job 12: Settings change the tab strip at once, OK keeps every choice, and the next start shows them.
+    ' Settings change the tab strip at once, OK keeps every choice, and the next start shows them.
     <Fact>
     Public Sub SettingsAreKept()
         UI.Fresh(0)
@@ -155,7 +155,7 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' Job 12: Apply keeps the choices and leaves the dialog open; Cancel keeps none made since, and the dialog shows the kept ones.
+    ' Apply keeps the choices and leaves the dialog open; Cancel keeps none made since, and the dialog shows the kept ones.
     <Fact>
     Public Sub SettingsApplyAndCancel()
         UI.Fresh(0)
@@ -185,7 +185,7 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' Job 12: Draw Header fills the strip beside the tabs with a hatch; unticked, the strip is plain again.
+    ' Draw Header fills the strip beside the tabs with a hatch; unticked, the strip is plain again.
     <Fact>
     Public Sub DrawHeaderPaintsTheStrip()
         UI.Fresh(0)
@@ -210,7 +210,7 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' Job 13: About MelmeNix shows the name and version; OK closes it.
+    ' About MelmeNix shows the name and version; OK closes it.
     <Fact>
     Public Sub AboutShowsNameAndVersion()
         UI.Fresh(0)
@@ -227,7 +227,7 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
-    ' Job 14: Check for Updates says the program is up to date, offers a newer version and downloads it; the start offers it quietly.
+    ' Check for Updates says the program is up to date, offers a newer version and downloads it; the start offers it quietly.
     <Fact>
     Public Sub CheckForUpdates()
         UI.Fresh(0)
@@ -267,7 +267,7 @@ Public Class MainWindowTests
         End Try
     End Sub
 
-    ' Job 14: an unreadable appcast is reported by the manual check; with the auto-updater off the start offers nothing.
+    ' An unreadable appcast is reported by the manual check; with the auto-updater off the start offers nothing.
     <Fact>
     Public Sub UpdateErrorsAndSwitchedOff()
         UI.Fresh(0)

@@ -105,7 +105,7 @@ End Module
 Public Class RichTextTests
     Private Shared ReadOnly LightRed As Integer = Color.FromArgb(255, 128, 128).ToArgb()
 
-    ' Job 15: character and paragraph format from the toolbar, which follows the selection.
+    ' Character and paragraph format from the toolbar, which follows the selection.
     <Fact>
     Public Sub FormatsCharactersAndParagraphs()
         UI.Fresh(1)
@@ -157,7 +157,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 16: bullets, numbers, letters and roman numbers, level up and down, list properties.
+    ' Bullets, numbers, letters and roman numbers, level up and down, list properties.
     <Fact>
     Public Sub MakesLists()
         UI.Fresh(1)
@@ -212,7 +212,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 17: insert a table, add and remove rows and columns, grid lines, delete the table.
+    ' Insert a table, add and remove rows and columns, grid lines, delete the table.
     <Fact>
     Public Sub EditsTables()
         UI.Fresh(1)
@@ -243,7 +243,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 18: insert an image, its attributes, a new page, delete the image.
+    ' Insert an image, its attributes, a new page, delete the image.
     <Fact>
     Public Sub InsertsImagesAndPages()
         InFolder(Sub(dir)
@@ -269,7 +269,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 19: cut, copy, paste plain and formatted, undo, redo, select all, case, find and replace.
+    ' Cut, copy, paste plain and formatted, undo, redo, select all, case, find and replace.
     <Fact>
     Public Sub EditsText()
         UI.Fresh(1)
@@ -311,7 +311,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Jobs 15, 19: Select All takes the whole text with the input position on an empty last line;
+    ' Select All takes the whole text with the input position on an empty last line;
     ' after a change of its format, a click there reads the format at the input position.
     <Fact>
     Public Sub SelectsAllAndReadsTheLastLine()
@@ -328,7 +328,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 19: the new case takes the format of the selection's first character; the text after keeps its own.
+    ' The new case takes the format of the selection's first character; the text after keeps its own.
     <Fact>
     Public Sub ChangesCaseKeepingFormats()
         UI.Fresh(1)
@@ -351,7 +351,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 19: a key over a selection of several formats takes it away whole; the text after keeps its format and paints.
+    ' A key over a selection of several formats takes it away whole; the text after keeps its format and paints.
     <Fact>
     Public Sub KeysReplaceMixedSelections()
         UI.Fresh(1)
@@ -371,7 +371,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 19: Find and Replace take a match that begins inside a partial one.
+    ' Find and Replace take a match that begins inside a partial one.
     <Fact>
     Public Sub FindsMatchesInsidePartialOnes()
         UI.Fresh(1)
@@ -387,7 +387,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 19: Undo takes back each change, text and format, one by one; Redo does them again; the menu follows.
+    ' Undo takes back each change, text and format, one by one; Redo does them again; the menu follows.
     <Fact>
     Public Sub UndoesAndRedoesEachChange()
         UI.Fresh(1)
@@ -423,7 +423,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 19: an empty replacement deletes every match and says how many.
+    ' An empty replacement deletes every match and says how many.
     <Fact>
     Public Sub ReplacesWithNothing()
         UI.Fresh(1)
@@ -434,7 +434,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 20: draft and page layout, rulers, text frame and target markers.
+    ' Draft and page layout, rulers, text frame and target markers.
     <Fact>
     Public Sub ChangesTheView()
         UI.Fresh(1)
@@ -458,7 +458,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 21: the status bar counts characters, words and pages, shows zoom, INS and the locks.
+    ' The status bar counts characters, words and pages, shows zoom, INS and the locks.
     <Fact>
     Public Sub StatusBarFollowsTheText()
         UI.Fresh(1)
@@ -484,7 +484,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 22: Convert to ERTF saves an .rtf as .ertf and deletes the old file on request; the open
+    ' Convert to ERTF saves an .rtf as .ertf and deletes the old file on request; the open
     ' document keeps its formats. A file it can't read or write is kept, and not offered for deletion.
     <Fact>
     Public Sub ConvertsRtfToErtf()
@@ -523,8 +523,8 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 5: open a file in a new tab and in the current one, which asks to save its changes first;
-    ' a file that is no rich text is not opened, and the tab keeps its own. Job 6: a file held open
+    ' Open a file in a new tab and in the current one, which asks to save its changes first;
+    ' a file that is no rich text is not opened, and the tab keeps its own. A file held open
     ' elsewhere is not saved, and the tab stays modified.
     <Fact>
     Public Sub OpensInNewAndCurrentTab()
@@ -561,7 +561,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 9: a change of format alone, with no key pressed after it, asks before the tab closes.
+    ' A change of format alone, with no key pressed after it, asks before the tab closes.
     <Fact>
     Public Sub ClosingAfterAFormatChangeAsks()
         InFolder(Sub(dir)
@@ -597,7 +597,7 @@ Public Class RichTextTests
                End Sub)
     End Sub
 
-    ' Job 6: Save As .txt, .rtf and .ertf, each reopened with its text; .rtf and .ertf keep the formatting.
+    ' Save As .txt, .rtf and .ertf, each reopened with its text; .rtf and .ertf keep the formatting.
     <Fact>
     Public Sub SavesAsEachFormat()
         InFolder(Sub(dir)
@@ -625,7 +625,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Jobs 6, 15: one-character runs, the text's last character too, and words-only underline
+    ' One-character runs, the text's last character too, and words-only underline
     ' come back from an .rtf file.
     <Fact>
     Public Sub RtfKeepsOneCharacterRuns()
@@ -659,7 +659,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Jobs 6, 22: .ertf keeps each run's format and each paragraph's alignment, as HTML.
+    ' .ertf keeps each run's format and each paragraph's alignment, as HTML.
     <Fact>
     Public Sub ErtfKeepsFormatting()
         InFolder(Sub(dir)
@@ -692,7 +692,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 18: image scaling is saved and read back; a file that is no image is not inserted.
+    ' Image scaling is saved and read back; a file that is no image is not inserted.
     <Fact>
     Public Sub ScalesImagesAndRefusesOthers()
         InFolder(Sub(dir)
@@ -725,7 +725,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 6: Save As without an extension adds .ertf.
+    ' Save As without an extension adds .ertf.
     <Fact>
     Public Sub SaveAsAddsTheExtension()
         InFolder(Sub(dir)
@@ -736,7 +736,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 7: Append to current adds a file's text at the input position, a change to the document.
+    ' Append to current adds a file's text at the input position, a change to the document.
     <Fact>
     Public Sub AppendsAFile()
         InFolder(Sub(dir)
@@ -755,7 +755,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 8: Reload Document asks first; No keeps the changes, Yes reads the file again.
+    ' Reload Document asks first; No keeps the changes, Yes reads the file again.
     <Fact>
     Public Sub ReloadsFromDisk()
         InFolder(Sub(dir)
@@ -774,7 +774,7 @@ Public Class RichTextTests
                  End Sub)
     End Sub
 
-    ' Job 10: Print Preview shows the document, Page Setup turns the page, Print starts at the
+    ' Print Preview shows the document, Page Setup turns the page, Print starts at the
     ' margins and puts every word on the PDF, a long paragraph over two pages in rows that fit
     ' whole within the margins, and a new page after.
     <Fact>
@@ -813,7 +813,7 @@ Public Class RichTextTests
         Assert.InRange(lowest, 500, 540)
     End Sub
 
-    ' Job 11: zoom in, out and reset from the View menu with the label following; rich text always wraps.
+    ' Zoom in, out and reset from the View menu with the label following; rich text always wraps.
     <Fact>
     Public Sub ZoomsAndAlwaysWraps()
         UI.Fresh(1)

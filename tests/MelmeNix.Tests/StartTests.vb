@@ -75,13 +75,13 @@ Public Class StartTests
         End Using
     End Function
 
-    ' Job 1: the built program starts under Mono and shows its main window.
+    ' The built program starts under Mono and shows its main window.
     <Fact>
     Public Sub ProgramShowsItsWindow()
         Assert.True(Shows("MelmeNix - unnamed 1"), "No main window")
     End Sub
 
-    ' Job 1: a start opens one tab of the default editor with the saved tab look and window bounds; closing stores the bounds.
+    ' A start opens one tab of the default editor with the saved tab look and window bounds; closing stores the bounds.
     <Fact>
     Public Sub StartRestoresTheLastRun()
         UI.Run(Sub()
@@ -109,7 +109,7 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    ' Job 1: on a first start every setting has its default; the close's Save keeps them, so the next start has the same tab colours.
+    ' On a first start every setting has its default; the close's Save keeps them, so the next start has the same tab colours.
     <Fact>
     Public Sub DefaultsSurviveARestart()
         ' No user.config, as on a first start: Mono keeps the runner's under <company>/<exe>_*/.
@@ -129,7 +129,7 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    ' Job 2: a file on the command line: the Open File dialog asks which editor and the file opens in it; "don't show again" opens straight away.
+    ' A file on the command line: the Open File dialog asks which editor and the file opens in it; "don't show again" opens straight away.
     <Fact>
     Public Sub StartWithAFile()
         Dim dir As String = TempDir()
@@ -162,7 +162,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    ' Job 2: the editor picked in the Open File dialog takes the file; Cancel opens nothing.
+    ' The editor picked in the Open File dialog takes the file; Cancel opens nothing.
     <Fact>
     Public Sub OpenFileDialogChoiceAndCancel()
         Dim dir As String = TempDir()
@@ -192,7 +192,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    ' Job 2: /clean_postupdate deletes the updater extractor beside the program and reports the update.
+    ' /clean_postupdate deletes the updater extractor beside the program and reports the update.
     <Fact>
     Public Sub CleanAfterUpdate()
         Dim extractor As String = Path.Combine(Path.GetDirectoryName(Program), "MelmeNix1030.exe")
@@ -205,7 +205,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    ' Job 3: a second launch hands its file to the running window in a new tab; without a file it says the program runs.
+    ' A second launch hands its file to the running window in a new tab; without a file it says the program runs.
     <Fact>
     Public Sub SecondLaunch()
         Dim dir As String = TempDir()
@@ -233,7 +233,7 @@ Public Class StartTests
         End Try
     End Sub
 
-    ' Job 3: with "don't show again" a second launch opens its file at once, a .rtf in a rich-text tab.
+    ' With "don't show again" a second launch opens its file at once, a .rtf in a rich-text tab.
     <Fact>
     Public Sub SecondLaunchWithoutDialog()
         Dim dir As String = TempDir()

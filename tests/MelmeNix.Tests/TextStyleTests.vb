@@ -35,7 +35,7 @@ Public Class TextStyleTests
         Return ts.lstStyles.Items.Cast(Of String).Where(Function(n) n.StartsWith("zzRte"))
     End Function
 
-    ' Job 23: a new style made from the document's selection, named in the input box, is listed;
+    ' A new style made from the document's selection, named in the input box, is listed;
     ' with no name given nothing is saved and the window stays.
     <Fact>
     Public Sub CreatesAStyleFromTheSelection()
@@ -71,7 +71,7 @@ Public Class TextStyleTests
                End Sub)
     End Sub
 
-    ' Job 23: Modify opens a style in the edit window and saves the change under its own name.
+    ' Modify opens a style in the edit window and saves the change under its own name.
     <Fact>
     Public Sub ModifiesAStyle()
         Styled(Sub()
@@ -89,7 +89,7 @@ Public Class TextStyleTests
                End Sub)
     End Sub
 
-    ' Job 23: Rename, where Cancel keeps the old name; Delete after Yes.
+    ' Rename, where Cancel keeps the old name; Delete after Yes.
     <Fact>
     Public Sub RenamesAndDeletesAStyle()
         Styled(Sub()
@@ -111,7 +111,7 @@ Public Class TextStyleTests
                End Sub)
     End Sub
 
-    ' Job 23: Apply sets the style on the selection, strikeout and words-only underline included.
+    ' Apply sets the style on the selection, strikeout and words-only underline included.
     <Fact>
     Public Sub AppliesAStyleToTheSelection()
         Styled(Sub()
